@@ -1,0 +1,272 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FR_Settings_Ping
+    Inherits System.Windows.Forms.Form
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FR_Settings_Ping))
+        Me.lb_bezeichnung = New System.Windows.Forms.Label()
+        Me.tb_ip = New Guna.UI2.WinForms.Guna2TextBox()
+        Me.bt_test = New Guna.UI2.WinForms.Guna2Button()
+        Me.bt_close = New Guna.UI2.WinForms.Guna2Button()
+        Me.bt_add = New Guna.UI2.WinForms.Guna2Button()
+        Me.lb_status = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.bt_mail = New Guna.UI2.WinForms.Guna2Button()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.tb_interval = New Guna.UI2.WinForms.Guna2TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'lb_bezeichnung
+        '
+        Me.lb_bezeichnung.BackColor = System.Drawing.Color.White
+        Me.lb_bezeichnung.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lb_bezeichnung.Location = New System.Drawing.Point(0, 0)
+        Me.lb_bezeichnung.Name = "lb_bezeichnung"
+        Me.lb_bezeichnung.Size = New System.Drawing.Size(807, 73)
+        Me.lb_bezeichnung.TabIndex = 10
+        Me.lb_bezeichnung.Text = "PING"
+        Me.lb_bezeichnung.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'tb_ip
+        '
+        Me.tb_ip.BorderColor = System.Drawing.Color.DimGray
+        Me.tb_ip.BorderRadius = 5
+        Me.tb_ip.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.tb_ip.DefaultText = ""
+        Me.tb_ip.DisabledState.BorderColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(208, Byte), Integer), CType(CType(208, Byte), Integer))
+        Me.tb_ip.DisabledState.FillColor = System.Drawing.Color.FromArgb(CType(CType(226, Byte), Integer), CType(CType(226, Byte), Integer), CType(CType(226, Byte), Integer))
+        Me.tb_ip.DisabledState.ForeColor = System.Drawing.Color.FromArgb(CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer))
+        Me.tb_ip.DisabledState.PlaceholderForeColor = System.Drawing.Color.FromArgb(CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer))
+        Me.tb_ip.FocusedState.BorderColor = System.Drawing.Color.FromArgb(CType(CType(3, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(243, Byte), Integer))
+        Me.tb_ip.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tb_ip.ForeColor = System.Drawing.Color.Black
+        Me.tb_ip.HoverState.BorderColor = System.Drawing.Color.FromArgb(CType(CType(3, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(243, Byte), Integer))
+        Me.tb_ip.Location = New System.Drawing.Point(119, 113)
+        Me.tb_ip.Margin = New System.Windows.Forms.Padding(4)
+        Me.tb_ip.Name = "tb_ip"
+        Me.tb_ip.Padding = New System.Windows.Forms.Padding(14, 0, 0, 0)
+        Me.tb_ip.PasswordChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.tb_ip.PlaceholderText = ""
+        Me.tb_ip.SelectedText = ""
+        Me.tb_ip.Size = New System.Drawing.Size(352, 39)
+        Me.tb_ip.TabIndex = 1
+        '
+        'bt_test
+        '
+        Me.bt_test.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.bt_test.BackColor = System.Drawing.Color.Transparent
+        Me.bt_test.BorderRadius = 5
+        Me.bt_test.DisabledState.BorderColor = System.Drawing.Color.DarkGray
+        Me.bt_test.DisabledState.CustomBorderColor = System.Drawing.Color.DarkGray
+        Me.bt_test.DisabledState.FillColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer))
+        Me.bt_test.DisabledState.ForeColor = System.Drawing.Color.FromArgb(CType(CType(141, Byte), Integer), CType(CType(141, Byte), Integer), CType(CType(141, Byte), Integer))
+        Me.bt_test.FillColor = System.Drawing.Color.FromArgb(CType(CType(3, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(243, Byte), Integer))
+        Me.bt_test.Font = New System.Drawing.Font("Segoe UI", 10.2!)
+        Me.bt_test.ForeColor = System.Drawing.Color.White
+        Me.bt_test.Location = New System.Drawing.Point(613, 118)
+        Me.bt_test.Name = "bt_test"
+        Me.bt_test.Size = New System.Drawing.Size(129, 39)
+        Me.bt_test.TabIndex = 2
+        Me.bt_test.Text = "Test"
+        '
+        'bt_close
+        '
+        Me.bt_close.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.bt_close.BackColor = System.Drawing.Color.Transparent
+        Me.bt_close.BorderRadius = 5
+        Me.bt_close.DisabledState.BorderColor = System.Drawing.Color.DarkGray
+        Me.bt_close.DisabledState.CustomBorderColor = System.Drawing.Color.DarkGray
+        Me.bt_close.DisabledState.FillColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer))
+        Me.bt_close.DisabledState.ForeColor = System.Drawing.Color.FromArgb(CType(CType(141, Byte), Integer), CType(CType(141, Byte), Integer), CType(CType(141, Byte), Integer))
+        Me.bt_close.FillColor = System.Drawing.Color.FromArgb(CType(CType(3, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(243, Byte), Integer))
+        Me.bt_close.Font = New System.Drawing.Font("Segoe UI", 10.2!)
+        Me.bt_close.ForeColor = System.Drawing.Color.White
+        Me.bt_close.Location = New System.Drawing.Point(12, 359)
+        Me.bt_close.Name = "bt_close"
+        Me.bt_close.Size = New System.Drawing.Size(204, 65)
+        Me.bt_close.TabIndex = 6
+        Me.bt_close.Text = "Close"
+        '
+        'bt_add
+        '
+        Me.bt_add.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.bt_add.BackColor = System.Drawing.Color.Transparent
+        Me.bt_add.BorderRadius = 5
+        Me.bt_add.DisabledState.BorderColor = System.Drawing.Color.DarkGray
+        Me.bt_add.DisabledState.CustomBorderColor = System.Drawing.Color.DarkGray
+        Me.bt_add.DisabledState.FillColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer))
+        Me.bt_add.DisabledState.ForeColor = System.Drawing.Color.FromArgb(CType(CType(141, Byte), Integer), CType(CType(141, Byte), Integer), CType(CType(141, Byte), Integer))
+        Me.bt_add.FillColor = System.Drawing.Color.FromArgb(CType(CType(3, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(243, Byte), Integer))
+        Me.bt_add.Font = New System.Drawing.Font("Segoe UI", 10.2!)
+        Me.bt_add.ForeColor = System.Drawing.Color.White
+        Me.bt_add.Location = New System.Drawing.Point(584, 359)
+        Me.bt_add.Name = "bt_add"
+        Me.bt_add.Size = New System.Drawing.Size(204, 65)
+        Me.bt_add.TabIndex = 5
+        Me.bt_add.Text = "Update"
+        '
+        'lb_status
+        '
+        Me.lb_status.AutoSize = True
+        Me.lb_status.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lb_status.Location = New System.Drawing.Point(500, 118)
+        Me.lb_status.Name = "lb_status"
+        Me.lb_status.Size = New System.Drawing.Size(19, 25)
+        Me.lb_status.TabIndex = 33
+        Me.lb_status.Text = "-"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(21, 118)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(91, 25)
+        Me.Label1.TabIndex = 32
+        Me.Label1.Text = "Address:"
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.White
+        Me.Panel1.Controls.Add(Me.lb_bezeichnung)
+        Me.Panel1.Location = New System.Drawing.Point(-3, 0)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(807, 75)
+        Me.Panel1.TabIndex = 31
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.2!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.Location = New System.Drawing.Point(43, 277)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(352, 20)
+        Me.Label3.TabIndex = 52
+        Me.Label3.Text = "(Interval for checking the sensor for new data)"
+        '
+        'bt_mail
+        '
+        Me.bt_mail.BackColor = System.Drawing.Color.Transparent
+        Me.bt_mail.BorderRadius = 5
+        Me.bt_mail.DisabledState.BorderColor = System.Drawing.Color.DarkGray
+        Me.bt_mail.DisabledState.CustomBorderColor = System.Drawing.Color.DarkGray
+        Me.bt_mail.DisabledState.FillColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer))
+        Me.bt_mail.DisabledState.ForeColor = System.Drawing.Color.FromArgb(CType(CType(141, Byte), Integer), CType(CType(141, Byte), Integer), CType(CType(141, Byte), Integer))
+        Me.bt_mail.FillColor = System.Drawing.Color.FromArgb(CType(CType(3, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(243, Byte), Integer))
+        Me.bt_mail.Font = New System.Drawing.Font("Segoe UI", 10.2!)
+        Me.bt_mail.ForeColor = System.Drawing.Color.White
+        Me.bt_mail.Location = New System.Drawing.Point(584, 232)
+        Me.bt_mail.Name = "bt_mail"
+        Me.bt_mail.Size = New System.Drawing.Size(204, 65)
+        Me.bt_mail.TabIndex = 4
+        Me.bt_mail.Text = "Mail Settings"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(309, 239)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(86, 25)
+        Me.Label2.TabIndex = 50
+        Me.Label2.Text = "seconds"
+        '
+        'tb_interval
+        '
+        Me.tb_interval.BorderColor = System.Drawing.Color.DimGray
+        Me.tb_interval.BorderRadius = 5
+        Me.tb_interval.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.tb_interval.DefaultText = ""
+        Me.tb_interval.DisabledState.BorderColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(208, Byte), Integer), CType(CType(208, Byte), Integer))
+        Me.tb_interval.DisabledState.FillColor = System.Drawing.Color.FromArgb(CType(CType(226, Byte), Integer), CType(CType(226, Byte), Integer), CType(CType(226, Byte), Integer))
+        Me.tb_interval.DisabledState.ForeColor = System.Drawing.Color.FromArgb(CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer))
+        Me.tb_interval.DisabledState.PlaceholderForeColor = System.Drawing.Color.FromArgb(CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer))
+        Me.tb_interval.FocusedState.BorderColor = System.Drawing.Color.FromArgb(CType(CType(3, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(243, Byte), Integer))
+        Me.tb_interval.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tb_interval.ForeColor = System.Drawing.Color.Black
+        Me.tb_interval.HoverState.BorderColor = System.Drawing.Color.FromArgb(CType(CType(3, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(243, Byte), Integer))
+        Me.tb_interval.Location = New System.Drawing.Point(180, 234)
+        Me.tb_interval.Margin = New System.Windows.Forms.Padding(4)
+        Me.tb_interval.Name = "tb_interval"
+        Me.tb_interval.Padding = New System.Windows.Forms.Padding(14, 0, 0, 0)
+        Me.tb_interval.PasswordChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.tb_interval.PlaceholderText = ""
+        Me.tb_interval.SelectedText = ""
+        Me.tb_interval.Size = New System.Drawing.Size(124, 39)
+        Me.tb_interval.TabIndex = 3
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.Location = New System.Drawing.Point(21, 239)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(149, 25)
+        Me.Label4.TabIndex = 48
+        Me.Label4.Text = "Update Interval:"
+        '
+        'FR_Settings_Ping
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(800, 433)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.bt_mail)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.tb_interval)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.tb_ip)
+        Me.Controls.Add(Me.bt_test)
+        Me.Controls.Add(Me.bt_close)
+        Me.Controls.Add(Me.bt_add)
+        Me.Controls.Add(Me.lb_status)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Panel1)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximumSize = New System.Drawing.Size(818, 480)
+        Me.MinimumSize = New System.Drawing.Size(818, 480)
+        Me.Name = "FR_Settings_Ping"
+        Me.Text = "Settings"
+        Me.Panel1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents lb_bezeichnung As Label
+    Friend WithEvents tb_ip As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents bt_test As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents bt_close As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents bt_add As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents lb_status As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Label3 As Label
+    Friend WithEvents bt_mail As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents Label2 As Label
+    Friend WithEvents tb_interval As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents Label4 As Label
+End Class
