@@ -120,21 +120,21 @@ Public Class Form1
         ' The server name "smtp.server.com" is treated like an empty one: both count as no mail
         ' server configured.
         If d_settings.smtp_server = "smtp.server.com" Or d_settings.smtp_server = "" Then
-            Form1.Status_Mail_Server = False
+            Me.Status_Mail_Server = False
             If Lizenz_Status = True Then
                 lb_demo.Text = "CHECK MAIL SERVER SETTINGS"
             Else
                 lb_demo.Text = lb_demo.Text & "  |  CHECK MAIL SERVER SETTINGS"
             End If
         Else
-            Form1.Status_Mail_Server = True
+            Me.Status_Mail_Server = True
         End If
         Dim d As New CL_Mail
         d.SMTP_Daten_Einlesen()
         ' The recipient warning appears only when a mail server is set, so at most one mail
         ' warning is shown.
         If d.to_mail_counter < 1 Then
-            If Form1.Status_Mail_Server = True Then
+            If Me.Status_Mail_Server = True Then
                 If lb_demo.Text = "" Then
                     lb_demo.Text = "NO RECIPIENTS"
                 Else
@@ -542,137 +542,137 @@ Public Class Form1
     ''' </summary>
     Public Sub DGV_markierungen()
         Dim dgv_zeile_start As Integer = 0
-        Dim dgv_zeile_ende As Integer = Form1.dgv_sensor.Rows.Count
+        Dim dgv_zeile_ende As Integer = Me.dgv_sensor.Rows.Count
 
         Dim Sensor As String = ""
         If dgv_zeile_ende > 0 Then
             While dgv_zeile_start < dgv_zeile_ende
-                Sensor = Form1.dgv_sensor(0, dgv_zeile_start).Value
+                Sensor = Me.dgv_sensor(0, dgv_zeile_start).Value
                 ' Each Length test comes before its Substring, which throws
                 ' ArgumentOutOfRangeException when the ID is shorter than the requested length.
                 If Sensor.Length > 6 Then
                     If Sensor.Substring(0, 6) = "backup" Then
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.FloralWhite
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.FloralWhite
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.FloralWhite
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.FloralWhite
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.FloralWhite
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.FloralWhite
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.FloralWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.FloralWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.FloralWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.FloralWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.FloralWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.FloralWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.FloralWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.FloralWhite
                     End If
                 End If
                 If Sensor.Length > 7 Then
                     If Sensor.Substring(0, 7) = "service" Then
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.AntiqueWhite
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.AntiqueWhite
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.AntiqueWhite
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.AntiqueWhite
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.AntiqueWhite
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.AntiqueWhite
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.AntiqueWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.AntiqueWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.AntiqueWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.AntiqueWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.AntiqueWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.AntiqueWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.AntiqueWhite
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.AntiqueWhite
                     End If
                 End If
                 If Sensor.Length > 7 Then
                     If Sensor.Substring(0, 7) = "storage" Then
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.LightYellow
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.LightYellow
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.LightYellow
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.LightYellow
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.LightYellow
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.LightYellow
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.LightYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.LightYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.LightYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.LightYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.LightYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.LightYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.LightYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.LightYellow
                     End If
                 End If
 
                 If Sensor.Length > 4 Then
                     If Sensor.Substring(0, 4) = "snmp" Then
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.Beige
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.Beige
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.Beige
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.Beige
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.Beige
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.Beige
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.Beige
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.Beige
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.Beige
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.Beige
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.Beige
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.Beige
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.Beige
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.Beige
                     End If
                 End If
                 If Sensor.Length > 5 Then
                     If Sensor.Substring(0, 5) = "event" Then
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.Linen
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.Linen
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.Linen
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.Linen
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.Linen
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.Linen
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.Linen
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.Linen
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.Linen
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.Linen
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.Linen
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.Linen
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.Linen
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.Linen
                     End If
                 End If
                 If Sensor.Length > 3 Then
                     If Sensor.Substring(0, 3) = "cpu" Then
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.Wheat
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.Wheat
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.Wheat
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.Wheat
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.Wheat
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.Wheat
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.Wheat
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.Wheat
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.Wheat
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.Wheat
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.Wheat
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.Wheat
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.Wheat
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.Wheat
                     End If
                 End If
 
                 If Sensor.Length > 5 Then
                     If Sensor.Substring(0, 5) = "smart" Then
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.Cornsilk
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.Cornsilk
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.Cornsilk
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.Cornsilk
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.Cornsilk
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.Cornsilk
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.Cornsilk
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.Cornsilk
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.Cornsilk
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.Cornsilk
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.Cornsilk
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.Cornsilk
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.Cornsilk
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.Cornsilk
                     End If
                 End If
                 If Sensor.Length > 4 Then
                     If Sensor.Substring(0, 4) = "ping" Then
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.LightGoldenrodYellow
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.LightGoldenrodYellow
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.LightGoldenrodYellow
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.LightGoldenrodYellow
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.LightGoldenrodYellow
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.LightGoldenrodYellow
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.LightGoldenrodYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.LightGoldenrodYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.LightGoldenrodYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.LightGoldenrodYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.LightGoldenrodYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.LightGoldenrodYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.LightGoldenrodYellow
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.LightGoldenrodYellow
                     End If
                 End If
                 If Sensor.Length > 7 Then
                     If Sensor.Substring(0, 7) = "network" Then
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.BlanchedAlmond
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.BlanchedAlmond
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.BlanchedAlmond
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.BlanchedAlmond
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.BlanchedAlmond
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.BlanchedAlmond
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.BlanchedAlmond
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.BlanchedAlmond
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.BlanchedAlmond
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.BlanchedAlmond
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.BlanchedAlmond
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.BlanchedAlmond
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.BlanchedAlmond
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.BlanchedAlmond
                     End If
                 End If
 
                 If Sensor.Length > 7 Then
                     If Sensor.Substring(0, 6) = "dhcpsc" Then
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.MintCream
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.LightPink
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.Sienna
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.Thistle
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.BlanchedAlmond
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.BlanchedAlmond
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.BlanchedAlmond
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.MintCream
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.LightPink
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.Sienna
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.Thistle
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.BlanchedAlmond
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.BlanchedAlmond
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.BlanchedAlmond
                     End If
                 End If
 
                 If Sensor.Length > 7 Then
                     If Sensor.Substring(0, 6) = "dhcpip" Then
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.MintCream
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.LightPink
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.Sienna
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.Thistle
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.BlanchedAlmond
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.BlanchedAlmond
-                        Form1.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.BlanchedAlmond
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(1).Style.BackColor = Color.MintCream
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(2).Style.BackColor = Color.LightPink
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(3).Style.BackColor = Color.Sienna
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(4).Style.BackColor = Color.Thistle
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(5).Style.BackColor = Color.BlanchedAlmond
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(6).Style.BackColor = Color.BlanchedAlmond
+                        Me.dgv_sensor.Rows(dgv_zeile_start).Cells(7).Style.BackColor = Color.BlanchedAlmond
                     End If
                 End If
                 dgv_zeile_start = dgv_zeile_start + 1
