@@ -413,8 +413,9 @@ Public Class CL_Backup
                     End If
 
                     ' The status is written only when it differs from the stored one, which avoids
-                    ' a database update on every cycle.
-                    If Not DBB.Backup_Status_Auslesen(DBB.Backups(Counter, 0)) = DGC_Value Then DBB.Backup_Status_Update(DBB.Backups(Counter, 0), DGC_Value)
+                    ' a database update on every cycle. A change to the alarm sends the mail below.
+                    Dim Geaendert As Boolean = Not DBB.Backup_Status_Auslesen(DBB.Backups(Counter, 0)) = DGC_Value
+                    If Geaendert Then DBB.Backup_Status_Update(DBB.Backups(Counter, 0), DGC_Value)
 
                     Dim DBS As New CL_DB_Settings
 
@@ -441,6 +442,7 @@ Public Class CL_Backup
                     Mailsubject = Replace(Mailsubject, "$backupstart", DBB.last_backup(2))
                     Mailsubject = Replace(Mailsubject, "$backupend", DBB.last_backup(6))
                     Mailsubject = Replace(Mailsubject, "$backupstatus", DBB.last_backup(7))
+                    If Geaendert And DGC_Value.Contains("ALARM") And DBB.Mail_aktiv(DBB.Backups(Counter, 0)) = True Then CMail.SMTP_Mail_Send(Mailsubject, Mailbody, "", True)
 
                     Monitoring.Form1.dgv_sensor.Item(8, i).Value = DGC_Value
                     Monitoring.Form1.dgv_sensor.Item(5, i).Value = Status

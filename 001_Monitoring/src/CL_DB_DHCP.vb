@@ -817,9 +817,9 @@ Public Class CL_DB_DHCP
         Dim locDatabaseName As New FileInfo(locPathAndName)
         Dim connection As OleDb.OleDbConnection = GetConnection(locDatabaseName)
 
-        ' A row is deleted only when both [ID] and [To] match. With no match, the statement
+        ' A row is deleted only when both [SensorID] and [To] match. With no match, the statement
         ' affects no rows and raises no error.
-        sql_qerry &= "WHERE [ID]= ? AND [To]= ?"
+        sql_qerry &= "WHERE [SensorID]= ? AND [To]= ?"
         Dim Sql2 = New OleDb.OleDbCommand(sql_qerry, connection)
         Sql2.Parameters.AddWithValue("@ID", SensorID)
         Sql2.Parameters.AddWithValue("@To", If(MailTo, ""))
@@ -946,7 +946,7 @@ Public Class CL_DB_DHCP
         Dim locDatabaseName As New FileInfo(locPathAndName)
         Dim connection As OleDb.OleDbConnection = GetConnection(locDatabaseName)
 
-        sql_qerry &= "WHERE [ID]= ? AND [To]= ?"
+        sql_qerry &= "WHERE [SensorID]= ? AND [To]= ?"
         Dim Sql2 = New OleDb.OleDbCommand(sql_qerry, connection)
         Sql2.Parameters.AddWithValue("@ID", SensorID)
         Sql2.Parameters.AddWithValue("@To", If(MailTo, ""))

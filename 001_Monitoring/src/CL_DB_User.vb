@@ -916,9 +916,9 @@ Public Class CL_DB_User
 
         sql = "Delete * From MailTo "
         Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        ' The SensorID argument is matched against the MailTo row's ID column, together with the
-        ' address.
-        sql &= "WHERE [ID]= ? AND [To]= ?"
+        ' The SensorID argument is matched against the MailTo row's SensorID column, together with
+        ' the address.
+        sql &= "WHERE [SensorID]= ? AND [To]= ?"
         Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
         SQLInsert.Parameters.AddWithValue("@ID", CDbl(SensorID))
         SQLInsert.Parameters.AddWithValue("@To", MailTo)

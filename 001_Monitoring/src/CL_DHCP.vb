@@ -205,8 +205,8 @@ Public Class CL_DHCP
                                 db_allgemein.Mail_subject_auslesen()
                                 db_allgemein.Mail_body_auslesen()
 
-                                mail_subject1 = db_dhcp.Get_Mail_Subject_DHCP(db_dhcp.DHCP(counter, 0))
-                                body = db_dhcp.Get_Mail_Body_DHCP(db_dhcp.DHCP(counter, 0))
+                                mail_subject1 = db_dhcp.Get_Mail_Subject_Service(db_dhcp.Services(counter, 0))
+                                body = db_dhcp.Get_Mail_Body_Service(db_dhcp.Services(counter, 0))
 
                                 ' Empty per-sensor templates fall back to the global DHCP service
                                 ' templates.
@@ -219,12 +219,12 @@ Public Class CL_DHCP
                                 End If
 
                                 body = Replace(body, "$computername", My.Computer.Name)
-                                body = Replace(body, "$dhcptime", db_dhcp.DHCP_aktiv(3))
+                                body = Replace(body, "$dhcptime", db_dhcp.Service_aktiv(3))
                                 body = Replace(body, "$dhcpstatus", name_zum_vergleich)
                                 body = Replace(body, "$dhcpservice", "dhcpsc")
 
                                 mail_subject1 = Replace(mail_subject1, "$computername", My.Computer.Name)
-                                mail_subject1 = Replace(mail_subject1, "$dhcptime", db_dhcp.DHCP_aktiv(3))
+                                mail_subject1 = Replace(mail_subject1, "$dhcptime", db_dhcp.Service_aktiv(3))
                                 mail_subject1 = Replace(mail_subject1, "$dhcpstatus", name_zum_vergleich)
                                 mail_subject1 = Replace(mail_subject1, "$dhcpservice", "dhcpsc")
 

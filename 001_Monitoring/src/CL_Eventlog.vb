@@ -51,14 +51,12 @@ Public Class CL_Eventlog
         eventlogs_array = Split(eventlogs_string, vbCrLf)
         For lauf = 0 To eventlogs_array.Length - 1
             If eventlogs_array(lauf) <> "" Then
-                If lauf > 2 Then
                     eventlogs_array(lauf) = Replace(eventlogs_array(lauf), "  ", "")
                     If Right(eventlogs_array(lauf), 1) = " " Then
                         eventlogs_array(lauf) = eventlogs_array(lauf).TrimEnd(" ")
                     End If
                     EventLogs(write) = eventlogs_array(lauf)
                     write += 1
-                End If
             End If
         Next
         EventLogs_Counter = write
@@ -155,12 +153,14 @@ Public Class CL_Eventlog
 
                     Aktualisierung = db_events_class.Events_Last(5)
                     last_event_data = db_events_class.Events_Last(6)
+                    If Aktualisierung <> "" Then
                     Form1.dgv_sensor.Rows(lauf_dgv).Cells.Item(5).Style.ForeColor = Color.Red
                     Form1.dgv_sensor.Rows(lauf_dgv).Cells.Item(8).Style.ForeColor = Color.Red
                     Form1.dgv_sensor.Rows(lauf_dgv).Cells.Item(1).Style.BackColor = Color.FromArgb(245, 21, 24)
                     Form1.dgv_sensor(8, lauf_dgv).Value = "Last Event: " & Aktualisierung
                     Form1.dgv_sensor(5, lauf_dgv).Value = Aktualisierung
                     Form1.dgv_sensor(7, lauf_dgv).Value = db_events_class.Events_Last(7)
+                    End If
                 End If
                 lauf_dgv += 1
             End While
@@ -224,12 +224,12 @@ Public Class CL_Eventlog
                         add_event_id = True
                     End If
                     If Level_Error = True Then
-                        If record.Level = 1 Then
+                        If record.Level = 2 Then
                             add_event = True
                         End If
                     End If
                     If Level_Critical = True Then
-                        If record.Level = 2 Then
+                        If record.Level = 1 Then
                             add_event = True
                         End If
                     End If

@@ -58,7 +58,7 @@ Public Class CL_Mail
         End While
     End Sub
 
-    Function SMTP_Mail_Send(ByVal MailBetreff As String, ByVal Mailbody As String, ByVal Anhang As String, ByVal Silent As Boolean) As Boolean
+    Function SMTP_Mail_Send(ByVal MailBetreff As String, ByVal Mailbody As String, ByVal Anhang As String, ByVal Silent As Boolean, Optional ByVal MailTo As String() = Nothing, Optional ByVal MailTo_Counter As Integer = 0) As Boolean
         Dim ret As Boolean = False
 
         ' Settings are loaded only when the server is empty or still the literal smtp.server.com.
@@ -67,6 +67,14 @@ Public Class CL_Mail
         If smtp_server = "" Or smtp_server = "smtp.server.com" Then
             'Keine Daten eingetragen
             SMTP_Daten_Einlesen()
+        End If
+        ' A sensor passes its own recipients (its store's MailTo and MailTo_Counter). Without any,
+        ' the To list above is used, which SMTP_Daten_Einlesen fills with the global recipients.
+        Dim empfaenger As String() = to_mail
+        Dim empfaenger_counter As Integer = to_mail_counter
+        If MailTo_Counter > 0 Then
+            empfaenger = MailTo
+            empfaenger_counter = MailTo_Counter
         End If
 
         Dim MyMailMessage As New MailMessage
@@ -115,9 +123,9 @@ Public Class CL_Mail
                         End If
 
                         index = 0
-                        If to_mail_counter > 0 Then
-                            While index < to_mail_counter
-                                MyMailMessage.[To].Add(to_mail(index))
+                        If empfaenger_counter > 0 Then
+                            While index < empfaenger_counter
+                                MyMailMessage.[To].Add(empfaenger(index))
                                 index = index + 1
                             End While
                         End If

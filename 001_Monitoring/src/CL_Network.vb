@@ -14,7 +14,7 @@ Public Class CL_Network
     Public d_onetime As Double = 0
     Public u_onetime As Double = 0
     ''' <summary>
-    ''' Each sensor blocks inside warte for under a second, so the run time grows with the number of
+    ''' Each sensor blocks inside warte for one second, so the run time grows with the number of
     ''' sensors.
     ''' </summary>
     Sub Network_aktualisieren_aktiv()
@@ -105,9 +105,8 @@ Public Class CL_Network
     Sub warte(ByVal Sekunden As Double)
         Dim WARTEBIS As Double
         Dim WARTESTART As Double
-        ' ToOADate counts days. Dividing by 100000 turns 1 into 0.00001 days, which is 0.864
-        ' seconds.
-        Sekunden = Sekunden / 100000
+        ' ToOADate counts days, and a day has 86400 seconds.
+        Sekunden = Sekunden / 86400
         WARTESTART = DateTime.Now.ToOADate
         WARTEBIS = WARTESTART + Sekunden
         ' DoEvents lets timers and clicks run inside this loop, so other event handlers can

@@ -40,9 +40,9 @@ Public Class CL_Ping
                 If (Form1.dgv_sensor)(0, z).Value = ("ping" & db.sensor_ping(i, 0)) Then
                     alarm = False
                     If db.aktiv_status = True Then
-                        ' Only a positive time counts as reachable. A -100 from Pinger lands in
-                        ' the alarm branch, and so does a reply measured at 0 ms.
-                        If db.PING_Aktiv(2) > 0 Then
+                        ' Only the -100 that Pinger stores for a failure is an alarm; a fast reply
+                        ' measures 0 ms.
+                        If db.PING_Aktiv(2) <> -100 Then
                             Status = db.PING_Aktiv(2)
 
                             Form1.dgv_sensor.Rows(z).Cells(5).Style.ForeColor = Color.Green
@@ -99,10 +99,6 @@ Public Class CL_Ping
                                 MailSubject = Replace(MailSubject, "$pingtime", db.PING_Aktiv(3))
                                 MailSubject = Replace(MailSubject, "$pingstatus", "is unavailable")
                                 MailSubject = Replace(MailSubject, "$pingfor", db.sensor_ping(i, 1))
-                                ' This replaces the body built from the template, so the mail
-                                ' always carries this fixed text. The template only shapes the
-                                ' subject.
-                                MailBody = "Ping to: " & db.sensor_ping(i, 1) & " is unavailable TIME: " & db.PING_Aktiv(3)
 
                                 If db.Mail_aktiv(db.sensor_ping(i, 0)) = True Then
                                     ' Silent mode, so send errors show no message, and the return

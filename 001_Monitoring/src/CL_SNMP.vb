@@ -227,19 +227,18 @@ Public Class CL_SNMP
     End Sub
 
     ''' <summary>
-    ''' Keeps only digits, '-' and ',' after turning '.' into ','. The filtered string is then
-    ''' assigned to a Double, so the conversion follows the current culture. Example: "23.5 C"
-    ''' becomes "23,5", which is 23.5 where ',' is the decimal separator. Nothing, or text without
-    ''' any kept character, returns 0.
+    ''' Keeps only digits, '-' and '.' after turning ',' into '.'. The filtered string is read
+    ''' with Val, whatever the current culture. Example: "23.5 C" and "23,5 C" both give 23.5.
+    ''' Nothing, or text without any kept character, returns 0.
     ''' </summary>
     Public Function Text_entfernen(Text As String) As Double
 
         Text_entfernen = 0
 
-        Text = Replace(Text, ".", ",")
+        Text = Replace(Text, ",", ".")
 
 
-        Dim erlaubte_zeichen As String = "1234567890-,"
+        Dim erlaubte_zeichen As String = "1234567890-."
         Dim quelltext As String = Text
         Dim ziel_string_Builder As New System.Text.StringBuilder
 
@@ -253,7 +252,7 @@ Public Class CL_SNMP
                 End If
             Next
             If ziel_string_Builder.ToString <> "" Then
-                Text_entfernen = ziel_string_Builder.ToString
+                Text_entfernen = Val(ziel_string_Builder.ToString)
             End If
 
         End If
@@ -279,7 +278,7 @@ Public Class CL_SNMP
                 ' Column layout of SNMP: 0 ID, 1 IP, 2 port, 3 community, 4 version, 5 OID, 6
                 ' description, 7 compare rule, 8 alarm value, 9 user, 10 password, 11 privacy
                 ' passphrase, 12 auth type.
-                Value_String = Wert_aus_SNMPknotenV3(SNMP_DB.SNMP(Db_Counter, 5), SNMP_DB.SNMP(Db_Counter, 1), SNMP_DB.SNMP(Db_Counter, 9), SNMP_DB.SNMP(Db_Counter, 12), SNMP_DB.SNMP(Db_Counter, 10), SNMP_DB.SNMP(Db_Counter, 11), SNMP_DB.SNMP(Db_Counter, 2))
+                Value_String = Wert_aus_SNMPknotenV3(SNMP_DB.SNMP(Db_Counter, 5), SNMP_DB.SNMP(Db_Counter, 1), SNMP_DB.SNMP(Db_Counter, 9), LCase(SNMP_DB.SNMP(Db_Counter, 12)), SNMP_DB.SNMP(Db_Counter, 10), SNMP_DB.SNMP(Db_Counter, 11), SNMP_DB.SNMP(Db_Counter, 2))
             Else
                 ' Any version other than "Version 3" goes here. An unrecognised version string
                 ' yields "".
@@ -370,7 +369,7 @@ Public Class CL_SNMP
         Dim result As Dictionary(Of Oid, AsnType)
         Dim counter As Double = 0
 
-        Dim snmp = New SimpleSnmp(val_ipaddr, community)
+        Dim snmp = New SimpleSnmp(val_ipaddr, If(Port = "", 161, CInt(Port)), community)
         ' Exits before clearing, so an invalid target leaves the previous WALK_Value rows and
         ' Walk_Counter unchanged.
         If Not snmp.Valid Then

@@ -25,7 +25,7 @@ Public Class FR_Analyse_DHCP_IP
         End If
 
         'Alarm reset
-        If db.Get_Alarm_Status_Service(Me.DHCP_ID) = True Then
+        If db.Get_Alarm_Status_DHCP(Me.DHCP_ID) = True Then
             bt_reset_alarm.Visible = True
         Else
             bt_reset_alarm.Visible = False

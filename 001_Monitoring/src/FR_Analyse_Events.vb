@@ -69,7 +69,7 @@ Public Class FR_Analyse_Events
 
         db.Sensor_Events_auslesen()
 
-        dgv_data.Rows.Clear()
+        events_anzeigen()
         Name = "number"
 
         grap_erstellen(Tage, Name)
@@ -85,7 +85,7 @@ Public Class FR_Analyse_Events
 
         db.Sensor_Volume_auslesen()
 
-        dgv_data.Rows.Clear()
+        events_anzeigen()
         Name = "number"
 
         ' Round-tripping through the short date string drops the picker's time of day, so the
@@ -93,6 +93,15 @@ Public Class FR_Analyse_Events
         grap_erstellen_24h(CDate(datum.ToShortDateString()), Name)
 
 
+    End Sub
+
+    Private Sub events_anzeigen()
+        Dim db As CL_DB_Events = New CL_DB_Events
+        dgv_data.Rows.Clear()
+        db.Sensor_Analyse_Events_auslesen(CStr(Event_ID))
+        For i = 0 To db.Events_Analyse_Counter - 1
+            dgv_data.Rows.Add(db.Events_Analyse(i, 0), db.Events_Analyse(i, 5), db.Events_Analyse(i, 3), db.Events_Analyse(i, 4), db.Events_Analyse(i, 6), db.Events_Analyse(i, 7))
+        Next
     End Sub
 
     Private Sub grap_erstellen_24h(datum As Date, Einheit As String)

@@ -77,6 +77,7 @@ Partial Class FR_Analyse_Storage_Aavilable
         bt_refresh1 = New Guna.UI2.WinForms.Guna2Button()
         dtp_1day = New DateTimePicker()
         bt_reset_alarm = New Guna.UI2.WinForms.Guna2Button()
+        bt_treesize = New Guna.UI2.WinForms.Guna2Button()
         Panel1.SuspendLayout()
         Panel2.SuspendLayout()
         Panel3.SuspendLayout()
@@ -468,12 +469,25 @@ Partial Class FR_Analyse_Storage_Aavilable
         bt_reset_alarm.Text = "Reset the Alarm"
         bt_reset_alarm.Visible = False
         ' 
+        ' bt_treesize
+        ' 
+        bt_treesize.BorderRadius = 5
+        bt_treesize.FillColor = Color.FromArgb(CByte(3), CByte(169), CByte(243))
+        bt_treesize.Font = New Font("Segoe UI", 10.2F)
+        bt_treesize.ForeColor = Color.White
+        bt_treesize.Location = New Point(410, 4)
+        bt_treesize.Name = "bt_treesize"
+        bt_treesize.Size = New Size(160, 28)
+        bt_treesize.TabIndex = 13
+        bt_treesize.Text = "TreeSize"
+        ' 
         ' FR_Analyse_Storage_Aavilable
         ' 
         AutoScaleMode = AutoScaleMode.None
         BackColor = Color.White
         ClientSize = New Size(1378, 627)
         Controls.Add(bt_reset_alarm)
+        Controls.Add(bt_treesize)
         Controls.Add(dtp_1day)
         Controls.Add(bt_refresh1)
         Controls.Add(bt_settings)
@@ -516,4 +530,5 @@ Partial Class FR_Analyse_Storage_Aavilable
     Friend WithEvents dtp_1day As DateTimePicker
     Friend WithEvents bt_day100 As Button
     Friend WithEvents bt_reset_alarm As Guna.UI2.WinForms.Guna2Button
+    Friend WithEvents bt_treesize As Guna.UI2.WinForms.Guna2Button
 End Class

@@ -93,6 +93,9 @@ Public Class FR_Analyse_Storage_Aavilable
         If Einheit = "GB" Then
             e = 1 * 1073741824
         End If
+        If Einheit = "TB" Then
+            e = 1 * 1099511627776
+        End If
 
         Do While i < 24
             data.Sensor_graph_Volume_auslesen24(Storage_ID, datum, i)
@@ -187,6 +190,9 @@ Public Class FR_Analyse_Storage_Aavilable
         If Einheit = "GB" Then
             f = 1 * 1073741824
         End If
+        If Einheit = "TB" Then
+            f = 1 * 1099511627776
+        End If
 
         Do While i < tage
             ' This walks from tage days ago up to yesterday, and today is not included. For tage =
@@ -226,7 +232,7 @@ Public Class FR_Analyse_Storage_Aavilable
 
 
     End Sub
-    Private Sub bt_treesize_Click(sender As Object, e As EventArgs)
+    Private Sub bt_treesize_Click(sender As Object, e As EventArgs) Handles bt_treesize.Click
         Dim data As New CL_DB_HDD
         Dim LW As String
         LW = data.Volume_Letter_Auslesen(Storage_ID)

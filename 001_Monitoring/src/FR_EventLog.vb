@@ -65,10 +65,10 @@ Public Class FR_EventLog
         ' DataView is bound.
         Dim selectedRowIndex As Integer = dgv_events.CurrentRow.Index
 
-        FR_EventLog2.Eventlog = CStr(dgv_events.Item(0, selectedRowIndex).Value)
-        FR_EventLog2.lb_eventlog.Text = CStr(dgv_events.Item(0, selectedRowIndex).Value)
+        FR_Settings_Events.Eventlog = CStr(dgv_events.Item(0, selectedRowIndex).Value)
+        FR_Settings_Events.lb_eventlog.Text = CStr(dgv_events.Item(0, selectedRowIndex).Value)
 
-        FR_EventLog2.Show()
+        FR_Settings_Events.Show()
         Me.Close()
 
     End Sub

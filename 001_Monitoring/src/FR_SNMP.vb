@@ -135,8 +135,8 @@ Public Class FR_SNMP
             i = 0
             ' The grid is cleared first so that repeated walks don't append to the old rows.
             FR_SNMP_WALK.dgv_walk.Rows.Clear()
-            ' The bound is inclusive: a Walk_Counter of 2 adds rows 0, 1 and 2.
-            While i <= snmp.Walk_Counter
+            ' Rows 0 to Walk_Counter - 1 hold the walk.
+            While i < snmp.Walk_Counter
                 FR_SNMP_WALK.dgv_walk.Rows.Add(snmp.WALK_Value(CInt(i), 0), snmp.WALK_Value(CInt(i), 1), snmp.WALK_Value(CInt(i), 2))
                 i = i + 1
             End While

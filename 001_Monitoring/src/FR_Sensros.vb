@@ -57,7 +57,7 @@ Public Class FR_Sensros
     End Sub
 
     Private Sub bt_user_Click(sender As Object, e As EventArgs)
-        Call FR_User.Show()
+        Call FR_RDS.Show()
         Call Me.Close()
     End Sub
 

@@ -156,7 +156,7 @@ Public Class FR_Services
         dgv_markierungen()
     End Sub
 
-    Private Sub dgv_services_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgv_services.CellContentDoubleClick
+    Private Sub dgv_services_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs)
         ' Die Funktion wird aufgerufen, wenn in der Tabelle auf einen Service geklickt wird. Zunächst wird geprüft, ob
         ' der markierte Service bereits ausgewählt wurde. Wenn er bereits ausgewählt wurde, wird er abgewählt, 
         ' ansonsten wird er ausgewählt.

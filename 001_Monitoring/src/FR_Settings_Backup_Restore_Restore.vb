@@ -23,7 +23,7 @@ Public Class FR_Settings_Backup_Restore_Restore
             Dim zipFile As String
             zipFile = lb_save.Text
             Try
-                Using zip As ZipFile = ZipFile.Read(zipFile)
+                Using zip As ZipFile = Ionic.Zip.ZipFile.Read(zipFile)
                     Dim zpEntry As ZipEntry
                     Dim basePath As String = System.IO.Path.GetFullPath(Application.StartupPath)
                     ' The trailing separator stops a sibling folder sharing the prefix, such as

@@ -4,6 +4,10 @@ Public Class FR_Settings_Events
     ''' mail settings all use it.
     ''' </summary>
     Public event_id As Double
+    ''' <summary>
+    ''' Set by FR_EventLog when a new sensor is added for this log; event_id stays 0 then.
+    ''' </summary>
+    Public Eventlog As String
     Private Sub bt_back_Click(sender As Object, e As EventArgs) Handles bt_back.Click
         Close()
     End Sub
@@ -55,6 +59,7 @@ Public Class FR_Settings_Events
         'Überprüfen welche Checkboxen angehakt sind
         If cb_all.Checked = True Then
             show_all = 1
+            show_error = 1 : show_critical = 1 : show_warning = 1 : show_information = 1
         End If
         If cb_error.Checked = True Then
             show_error = 1
@@ -75,8 +80,7 @@ Public Class FR_Settings_Events
             show_events = 1
         End If
 
-        ' At least one of the four levels must be ticked. The "All" level box is not part of this
-        ' check.
+        ' At least one of the four levels must be ticked; the "All" level box ticks all four.
         If show_error = 0 And show_critical = 0 And show_warning = 0 And show_information = 0 Then
             MsgBox("Please choose an event level")
         Else
@@ -89,6 +93,12 @@ Public Class FR_Settings_Events
                     MsgBox("Please choose an event ID")
                 Else
                     'in die DB schreiben
+                    If event_id = 0 Then
+                        x.Sensor_Event_eintragen(Eventlog, show_error, show_critical, show_warning, show_information, source, show_source, eventid, show_events)
+                        Form1.DGV_einlesen()
+                        Close()
+                        Return
+                    End If
                     x.Sensor_Event_update(event_id, show_error, show_critical, show_warning, show_information, source, show_source, eventid, show_events)
 
                     'DGV refreshen

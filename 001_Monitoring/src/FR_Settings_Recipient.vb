@@ -85,7 +85,7 @@ Public Class FR_Settings_Recipient
         End If
 
         zaehler = 0
-        If sensorname = "services" Then
+        If sensorname = "service" Then
             db_service.Get_All_Mail_To(sensor_id)
 
             If db_service.MailTo_Counter = 0 Then
@@ -211,7 +211,22 @@ Public Class FR_Settings_Recipient
         End If
 
         zaehler = 0
-        If sensorname = "rds" Then
+        If sensorname = "dhcp_ip" Then
+            db_dhcp.Get_All_Mail_To_DHCP(sensor_id)
+            If db_dhcp.MailTo_Counter_DHCP = 0 Then
+                use_global = True
+            Else
+
+                For zaehler = zaehler To db_dhcp.MailTo_Counter_DHCP - 1
+
+                    DGV_Mail_Addresses.Rows.Add(db_dhcp.MailTo_DHCP(zaehler))
+
+                Next
+            End If
+        End If
+
+        zaehler = 0
+        If sensorname = "rds_service" Then
             db_user.Get_All_Mail_To(sensor_id)
             If db_user.MailTo_Counter = 0 Then
                 use_global = True
@@ -292,7 +307,7 @@ Public Class FR_Settings_Recipient
                 Case "hdd"
                     db_hdd.Mail_To_Delete(sensor_id, DGV_Mail_Addresses.Rows(row).Cells(0).Value.ToString)
 
-                Case "services"
+                Case "service"
                     db_service.Mail_To_Delete(sensor_id, DGV_Mail_Addresses.Rows(row).Cells(0).Value.ToString)
 
                 Case "backup"
@@ -315,10 +330,13 @@ Public Class FR_Settings_Recipient
                 Case "net"
                     db_net.Mail_To_Delete(sensor_id, DGV_Mail_Addresses.Rows(row).Cells(0).Value.ToString)
 
-                Case "dhcp"
+                Case "dhcp_service"
                     db_dhcp.Mail_To_Delete_Service(sensor_id, DGV_Mail_Addresses.Rows(row).Cells(0).Value.ToString)
 
-                Case "rds"
+                Case "dhcp_ip"
+                    db_dhcp.Mail_To_Delete_DHCP(sensor_id, DGV_Mail_Addresses.Rows(row).Cells(0).Value.ToString)
+
+                Case "rds_service"
                     db_user.Mail_To_Delete(sensor_id, DGV_Mail_Addresses.Rows(row).Cells(0).Value.ToString)
 
             End Select
@@ -359,7 +377,7 @@ Public Class FR_Settings_Recipient
                     Case "hdd"
                         db_hdd.Mail_To_Add(sensor_id, TXB_Mail.Text)
 
-                    Case "services"
+                    Case "service"
                         db_service.Mail_To_Add(sensor_id, TXB_Mail.Text)
 
                     Case "backup"
@@ -382,10 +400,13 @@ Public Class FR_Settings_Recipient
                     Case "net"
                         db_net.Mail_To_Add(sensor_id, TXB_Mail.Text)
 
-                    Case "dhcp"
+                    Case "dhcp_service"
                         db_dhcp.Mail_To_Add_Service(sensor_id, TXB_Mail.Text)
 
-                    Case "rds"
+                    Case "dhcp_ip"
+                        db_dhcp.Mail_To_Add_DHCP(sensor_id, TXB_Mail.Text)
+
+                    Case "rds_service"
                         db_user.Mail_To_Add(sensor_id, TXB_Mail.Text)
 
                 End Select

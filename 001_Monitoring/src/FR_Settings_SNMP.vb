@@ -41,7 +41,7 @@ Public Class FR_Settings_SNMP
 
     End Sub
 
-    Private Sub BT_check_Click(sender As Object, e As EventArgs)
+    Private Sub BT_check_Click(sender As Object, e As EventArgs) Handles BT_check.Click
         Dim SNMP As New CL_SNMP
         Dim IP As String
         Dim OID As String
@@ -70,7 +70,7 @@ Public Class FR_Settings_SNMP
         MsgBox(Value)
     End Sub
 
-    Private Sub bt_walk_Click(sender As Object, e As EventArgs)
+    Private Sub bt_walk_Click(sender As Object, e As EventArgs) Handles bt_walk.Click
         Dim SNMP As New CL_SNMP
         Dim IP As String
         Dim OID As String
@@ -92,12 +92,12 @@ Public Class FR_Settings_SNMP
                 End If
 
             End If
-            ' The loop bound is inclusive, so a Walk_Counter of 4 adds five rows, indexes 0 to 4.
+            ' Rows 0 to Walk_Counter - 1 hold the walk.
             index = 0
             ' Rows are cleared only inside the check, so a failed check still shows the walk
             ' window with its previous rows.
             FR_SNMP_WALK.dgv_walk.Rows.Clear()
-            While index <= SNMP.Walk_Counter
+            While index < SNMP.Walk_Counter
                 FR_SNMP_WALK.dgv_walk.Rows.Add(SNMP.WALK_Value(index, 0), SNMP.WALK_Value(index, 1), SNMP.WALK_Value(index, 2))
                 index += 1
             End While
@@ -105,7 +105,7 @@ Public Class FR_Settings_SNMP
         FR_SNMP_WALK.Show()
     End Sub
 
-    Private Sub cb_snmp_version_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cb_snmp_version_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cb_snmp_version.SelectedIndexChanged
         If cb_snmp_version.Text = "Version 3" Then
             tb_auth.Visible = True
             tb_privacy.Visible = True

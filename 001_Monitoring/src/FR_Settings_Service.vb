@@ -28,6 +28,15 @@ Public Class FR_Settings_Service
         Threading.Thread.Sleep(1000)
         Status_ausgabe()
     End Sub
+    Private Sub bt_sc_stop_Click(sender As Object, e As EventArgs) Handles bt_sc_stop.Click
+        Dim ServiceToStop As New ServiceController(Dienstname)
+        ' Only a running service is stopped.
+        If Dienst_pruefen(Dienstname) = True Then
+            ServiceToStop.Stop()
+        End If
+        Threading.Thread.Sleep(1000)
+        Status_ausgabe()
+    End Sub
     Private Sub Status_ausgabe()
 
         If Dienst_pruefen(Dienstname) Then

@@ -164,25 +164,25 @@ Public Class CL_DHCP
                         Settings_DB.Mail_subject_auslesen()
                         Settings_DB.Mail_body_auslesen()
 
-                        mail_subject_user = DHCP_DB.Get_Mail_Subject_DHCP(DHCP_DB.DHCP.GetValue(Services_Counter, 0))
-                        mail_body_user = DHCP_DB.Get_Mail_Body_DHCP(DHCP_DB.DHCP.GetValue(Services_Counter, 0))
+                        mail_subject_user = DHCP_DB.Get_Mail_Subject_Service(DHCP_DB.Services.GetValue(Services_Counter, 0))
+                        mail_body_user = DHCP_DB.Get_Mail_Body_Service(DHCP_DB.Services.GetValue(Services_Counter, 0))
 
                         If mail_subject_user = "" Then
-                            mail_subject_user = Settings_DB.mail_subject_backup
+                            mail_subject_user = Settings_DB.mail_subject_dhcp_service
                         End If
 
                         If mail_body_user = "" Then
-                            mail_body_user = Settings_DB.mail_body_backup
+                            mail_body_user = Settings_DB.mail_body_dhcp_service
                         End If
                         'Hashvalues austauschen
 
                         mail_body_user = Replace(mail_body_user, "$computername", My.Computer.Name)
-                        mail_body_user = Replace(mail_body_user, "$dhcptime", DHCP_DB.DHCP_aktiv.GetValue(3))
+                        mail_body_user = Replace(mail_body_user, "$dhcptime", DHCP_DB.Service_aktiv.GetValue(3))
                         mail_body_user = Replace(mail_body_user, "$dhcpstatus", start_status)
                         mail_body_user = Replace(mail_body_user, "$dhcpservice", "dhcpsc")
 
                         mail_subject_user = Replace(mail_subject_user, "$computername", My.Computer.Name)
-                        mail_subject_user = Replace(mail_subject_user, "$dhcptime", DHCP_DB.DHCP_aktiv.GetValue(3))
+                        mail_subject_user = Replace(mail_subject_user, "$dhcptime", DHCP_DB.Service_aktiv.GetValue(3))
                         mail_subject_user = Replace(mail_subject_user, "$dhcpstatus", start_status)
                         mail_subject_user = Replace(mail_subject_user, "$dhcpservice", "dhcpsc")
 

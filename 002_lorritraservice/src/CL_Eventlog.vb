@@ -217,11 +217,11 @@ Public Class CL_Eventlog
                         checkeventid = True
                     End If
 
-                    If Level_Error = True AndAlso current_event.Level = 1 Then
+                    If Level_Error = True AndAlso current_event.Level = 2 Then
                         writeeventlog = True
                     End If
 
-                    If Level_Critical = True AndAlso current_event.Level = 2 Then
+                    If Level_Critical = True AndAlso current_event.Level = 1 Then
                         writeeventlog = True
                     End If
 

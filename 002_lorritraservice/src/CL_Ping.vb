@@ -44,9 +44,9 @@ Public Class CL_Ping
             ping_alarm = False
 
             If DB_Ping.aktiv_status = True Then
-                ' Only values above zero count as reachable. The -100 from Pinger sets the alarm,
-                ' and so does a measured 0.
-                If DB_Ping.PING_Aktiv(2) > 0 Then
+                ' Only the -100 that Pinger stores for a failure sets the alarm; a fast reply
+                ' measures 0.
+                If DB_Ping.PING_Aktiv(2) <> -100 Then
                     smart_data = DB_Ping.PING_Aktiv(2)
                     ping_status = DB_Ping.sensor_ping(counter, 1) & " - " & DB_Ping.PING_Aktiv(2) & " ms"
                 Else
@@ -83,8 +83,6 @@ Public Class CL_Ping
                         mail_subject = Replace(mail_subject, "$pingtime", DB_Ping.PING_Aktiv(3))
                         mail_subject = Replace(mail_subject, "$pingstatus", "is unavailable")
                         mail_subject = Replace(mail_subject, "$pingfor", DB_Ping.sensor_ping(counter, 1))
-
-                        mail_body = "Ping to: " & DB_Ping.sensor_ping(counter, 1) & " is unavailable TIME: " & DB_Ping.PING_Aktiv(3)
 
                         ' The status above is already updated, so the alarm latches even when mail
                         ' is switched off for this sensor.

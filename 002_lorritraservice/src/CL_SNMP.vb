@@ -142,7 +142,7 @@ Public Class CL_SNMP
 
         Dim ergebnis As Double = 0
 
-        Text = Replace(Text, ".", ",")
+        Text = Replace(Text, ",", ".")
         Dim laenge As String = "1234567890-.,"
         Dim testworld = Text
         Dim sb As New StringBuilder
@@ -152,10 +152,9 @@ Public Class CL_SNMP
             End If
         Next
         If sb.ToString <> "" Then
-            ' The string-to-Double conversion follows the current culture. Dots become commas
-            ' first, so "23.5 °C" reads as 23,5 → 23.5 where the comma is the decimal separator.
-            ' Text with no digits gives 0.
-            ergebnis = sb.ToString
+            ' Commas become dots first and Val reads the dot whatever the current culture, so
+            ' "23.5 °C" and "23,5 °C" both give 23.5. Text with no digits gives 0.
+            ergebnis = Val(sb.ToString)
         End If
 
         Return ergebnis
@@ -174,7 +173,7 @@ Public Class CL_SNMP
         cl_db_snmp.SNMP_Senosr_Auslesen()
         Do While i < cl_db_snmp.SNMP_Counter
             If cl_db_snmp.SNMP(i, 4) = "Version 3" Then
-                SNMP_Value_alarm = Wert_aus_SNMPknotenV3(cl_db_snmp.SNMP(i, 5), cl_db_snmp.SNMP(i, 1), cl_db_snmp.SNMP(i, 9), cl_db_snmp.SNMP(i, 12), cl_db_snmp.SNMP(i, 10), cl_db_snmp.SNMP(i, 11), cl_db_snmp.SNMP(i, 2))
+                SNMP_Value_alarm = Wert_aus_SNMPknotenV3(cl_db_snmp.SNMP(i, 5), cl_db_snmp.SNMP(i, 1), cl_db_snmp.SNMP(i, 9), LCase(cl_db_snmp.SNMP(i, 12)), cl_db_snmp.SNMP(i, 10), cl_db_snmp.SNMP(i, 11), cl_db_snmp.SNMP(i, 2))
             Else
                 SNMP_Value_alarm = Wert_aus_SNMPknoten(cl_db_snmp.SNMP(i, 5), cl_db_snmp.SNMP(i, 1), cl_db_snmp.SNMP(i, 3), cl_db_snmp.SNMP(i, 4), cl_db_snmp.SNMP(i, 2))
             End If

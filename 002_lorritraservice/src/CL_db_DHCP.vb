@@ -44,7 +44,7 @@ Public Class CL_DB_DHCP
     ''' <summary>
     ''' Used exactly as written through FileInfo.FullName, so no file extension is added.
     ''' </summary>
-    Dim locPathAndName As String = "C:\ProgramData\lorritra_standalone\datadhcp"
+    Dim locPathAndName As String = "datadhcp"
 
     ''' <summary>
     ''' Builds the connection but does not open it; every caller opens and closes it itself. Engine
@@ -1029,7 +1029,7 @@ Public Class CL_DB_DHCP
 
         Dim objConsulta As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
 
-        statement += "WHERE [ID]= ? AND [To]= ?"
+        statement += "WHERE [SensorID]= ? AND [To]= ?"
 
         Dim objComando As OleDbCommand = New OleDbCommand(statement, objConsulta)
         objComando.Parameters.AddWithValue("@ID", SensorID)
@@ -1191,7 +1191,7 @@ Public Class CL_DB_DHCP
 
         Dim objConsulta As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
 
-        statement += "WHERE [ID]= ? AND [To]= ?"
+        statement += "WHERE [SensorID]= ? AND [To]= ?"
 
         Dim objComando As OleDbCommand = New OleDbCommand(statement, objConsulta)
         objComando.Parameters.AddWithValue("@ID", SensorID)

@@ -1,0 +1,2 @@
+' Tests run one at a time: they change the working directory and open forms.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>

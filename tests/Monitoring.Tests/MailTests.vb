@@ -1,0 +1,187 @@
+Imports System.Reflection
+
+Public Class MailTests
+
+    ' The default form instances of this thread, which the program's code uses (Form1.lb_demo,
+    ' FR_Settings.bt_mail); neu gives a fresh one.
+    Private Shared Function Standard(name As String, Optional neu As Boolean = False) As Form
+        Dim forms = GetType(Form1).Assembly.GetType("Monitoring.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        If neu Then forms.GetType().GetProperty(name).SetValue(forms, Nothing)
+        Return forms.GetType().GetProperty(name).GetValue(forms)
+    End Function
+
+    Private Shared Function Teil(form As Control, name As String) As Control
+        Return form.Controls.Find(name, True).Single()
+    End Function
+
+    Private Shared Sub Klick(form As Control, name As String)
+        CType(Teil(form, name), Button).PerformClick()
+    End Sub
+
+    Private Shared Function Adressen(grid As DataGridView) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Test_button_of_the_mail_server_form_sends_through_the_test_mail_form()
+        TestData.Fresh()
+        Using sink As New SmtpSink()
+            Dim form As New FR_Settings_Mail
+            form.Show()
+            Teil(form, "TXB_SMTPServer").Text = "127.0.0.1"
+            Teil(form, "TXB_FromMail").Text = "monitor@example.test"
+            Teil(form, "TXB_FromName").Text = "Monitoring"
+            Teil(form, "TXB_Port").Text = CStr(sink.Port)
+
+            ' FR_Testmail opens modally: a timer in its message loop types the address and sends.
+            Dim status As String = ""
+            Dim timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick,
+                Sub()
+                    Dim testmail = Application.OpenForms.OfType(Of FR_Testmail)().FirstOrDefault()
+                    If testmail Is Nothing Then Return
+                    timer.Stop()
+                    Teil(testmail, "tb_mail").Text = "admin@example.test"
+                    Klick(testmail, "bt_send")
+                    status = Teil(testmail, "lb_status").Text
+                    testmail.Close()
+                End Sub
+            timer.Start()
+            Klick(form, "bt_test")
+            form.Close()
+
+            Assert.Equal("Mail was sent successfully!", status)
+            Dim mail = sink.Messages.Single()
+            Assert.Equal({"admin@example.test"}, mail.To)
+            Assert.Equal("Test Mail", mail.Subject)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Alarm_mail_goes_to_the_sensors_recipients_else_to_the_global_ones()
+        TestData.Fresh()
+        Using sink As New SmtpSink()
+            Dim settings As New CL_DB_Settings
+            settings.SMTP_Daten_auslesen()
+            settings.SMTP_Daten_Update(settings.smtp_id, "127.0.0.1", "monitor@example.test", "Monitoring", "", "", 0, sink.Port, 0)
+            settings.To_Mail_Eintragen("global@example.test")
+            Dim rds As New CL_DB_User
+            rds.Mail_To_Add(1, "own@example.test")
+
+            ' As a sensor sends: one CL_Mail for the whole round, silent, with the recipients of
+            ' the sensor at hand (sensor 1 has its own, sensor 2 none).
+            Dim mail As New CL_Mail
+            rds.Get_All_Mail_To(1)
+            mail.SMTP_Mail_Send("RDS alarm", "termservice stopped", "", True, rds.MailTo, rds.MailTo_Counter)
+            rds.Get_All_Mail_To(2)
+            mail.SMTP_Mail_Send("RDS alarm", "termservice stopped", "", True, rds.MailTo, rds.MailTo_Counter)
+
+            Dim received = sink.Messages
+            Assert.Equal(2, received.Count)
+            Assert.Equal({"own@example.test"}, received(0).To)
+            Assert.Equal("RDS alarm", received(0).Subject)
+            Assert.Equal("termservice stopped", received(0).Body)
+            Assert.Equal({"global@example.test"}, received(1).To)
+        End Using
+    End Sub
+
+    ' One key per branch of the recipient form, as the settings forms pass them.
+    <Theory>
+    <InlineData("hdd")>
+    <InlineData("service")>
+    <InlineData("backup")>
+    <InlineData("snmp")>
+    <InlineData("event")>
+    <InlineData("cpu")>
+    <InlineData("smart")>
+    <InlineData("ping")>
+    <InlineData("net")>
+    <InlineData("dhcp_service")>
+    <InlineData("dhcp_ip")>
+    <InlineData("rds_service")>
+    Public Sub Recipient_is_added_to_and_removed_from_the_sensor_of_the_key(key As String)
+        TestData.Fresh()
+        Dim settings As New CL_DB_Settings
+        settings.To_Mail_Eintragen("global@example.test")
+        ' Sensor 7: its recipient row gets another ID than 7, so a delete by row ID misses.
+        Dim form As New FR_Settings_Recipient With {.sensorname = key, .sensor_id = 7}
+        form.Show()
+        Dim grid = CType(Teil(form, "DGV_Mail_Addresses"), DataGridView)
+        Assert.Equal({"global@example.test"}, Adressen(grid))
+
+        Teil(form, "TXB_Mail").Text = "own@example.test"
+        Klick(form, "BT_Add")
+        Assert.Equal({"own@example.test"}, Adressen(grid))
+
+        grid.CurrentCell = grid.Rows(0).Cells(0)
+        Klick(form, "BT_Delete")
+        Assert.Equal({"global@example.test"}, Adressen(grid))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Global_recipient_clears_the_NO_RECIPIENTS_warning_and_is_removed_again()
+        TestData.Fresh()
+        Dim banner = Teil(Standard("Form1", neu:=True), "lb_demo")
+        banner.Text = "Demo days left: 30  |  NO RECIPIENTS"
+        Dim form As New FR_Settings_Recipient With {.sensorname = "", .sensor_id = 0}
+        form.Show()
+        Dim grid = CType(Teil(form, "DGV_Mail_Addresses"), DataGridView)
+
+        Teil(form, "TXB_Mail").Text = "admin@example.test"
+        Klick(form, "BT_Add")
+        Assert.Equal({"admin@example.test"}, Adressen(grid))
+        Assert.Equal("Demo days left: 30", banner.Text)
+
+        grid.CurrentCell = grid.Rows(0).Cells(0)
+        Klick(form, "BT_Delete")
+        Assert.Empty(Adressen(grid))
+        Dim settings As New CL_DB_Settings
+        settings.To_Mails_auslesen()
+        Assert.Equal(0, settings.to_mail_counter)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Mail_server_form_saves_the_server_and_shows_it_again()
+        TestData.Fresh()
+        Dim main = CType(Standard("Form1", neu:=True), Form1)
+        main.Status_Mail_Server = False
+        Dim banner = Teil(main, "lb_demo")
+        banner.Text = "Demo days left: 30  |  CHECK MAIL SERVER SETTINGS"
+        Dim page = Standard("FR_Settings", neu:=True)
+        page.Show()
+
+        Klick(page, "bt_mail")
+        Dim form = Application.OpenForms.OfType(Of FR_Settings_Mail)().Single()
+        Assert.Equal("smtp.server.com", Teil(form, "TXB_SMTPServer").Text)
+        Assert.Equal("25", Teil(form, "TXB_Port").Text)
+        Teil(form, "TXB_SMTPServer").Text = "mail.example.test"
+        Teil(form, "TXB_FromMail").Text = "monitor@example.test"
+        Teil(form, "TXB_FromName").Text = "Monitoring"
+        Teil(form, "TXB_Username").Text = "monitor"
+        Teil(form, "TXB_Password").Text = "secret"
+        Teil(form, "TXB_Port").Text = "587"
+        CType(Teil(form, "CB_SSL"), CheckBox).Checked = True
+        CType(Teil(form, "CB_TLS"), ComboBox).SelectedIndex = 2
+        Klick(form, "bt_save")
+
+        Assert.True(form.IsDisposed)
+        Assert.True(main.Status_Mail_Server)
+        Assert.Equal("Demo days left: 30", banner.Text)
+        Dim db As New CL_DB_Settings
+        db.SMTP_Daten_auslesen()
+        Assert.Equal({"mail.example.test", "monitor@example.test", "Monitoring", "monitor", "secret"},
+                     {db.smtp_server, db.from_mail, db.from_name, db.smtp_user, db.smtp_password})
+        Assert.Equal({587, 1, 2}, {db.port, db.ssl, db.tls})
+
+        Klick(page, "bt_mail")
+        Dim again = Application.OpenForms.OfType(Of FR_Settings_Mail)().Single()
+        Assert.Equal("mail.example.test", Teil(again, "TXB_SMTPServer").Text)
+        Assert.Equal("587", Teil(again, "TXB_Port").Text)
+        Assert.True(CType(Teil(again, "CB_SSL"), CheckBox).Checked)
+        Assert.Equal(2, CType(Teil(again, "CB_TLS"), ComboBox).SelectedIndex)
+        again.Close()
+        page.Close()
+    End Sub
+End Class
