@@ -61,13 +61,14 @@ Namespace Global.updateSystemDotNet
             Return Environment.GetEnvironmentVariable("LORRITRA_UPDATE_URL")
         End Function
 
+        ' The stand-in is compiled into the program, so its own assembly is the program.
         Private Function Zielordner() As String
             If applicationLocation <> "" Then Return applicationLocation
-            Return System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetEntryAssembly().Location)
+            Return System.IO.Path.GetDirectoryName(GetType(updateController).Assembly.Location)
         End Function
 
         Private Function Programmversion() As Version
-            If retrieveHostVersion OrElse releaseInfo.Version = "" Then Return System.Reflection.Assembly.GetEntryAssembly().GetName().Version
+            If retrieveHostVersion OrElse releaseInfo.Version = "" Then Return GetType(updateController).Assembly.GetName().Version
             Return New Version(releaseInfo.Version)
         End Function
 

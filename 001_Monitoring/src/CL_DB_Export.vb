@@ -200,7 +200,7 @@ Public Class CL_DB_Export
             ' column 4 or 0 turns into an empty string, which CInt cannot convert, so the export
             ' stops at that row with the earlier rows already written. Interval round-trips
             ' through Integer, so a stored "007" arrives as 7 and is written back as "7".
-            Export_sensor_backup2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, CInt(Antwort.GetValue(4).ToString), Antwort.GetValue(5).ToString, Antwort.GetValue(6).ToString, CInt(Antwort.GetValue(0).ToString))
+            Export_sensor_backup2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Interval_Export(Antwort.GetValue(4)), Antwort.GetValue(5).ToString, Antwort.GetValue(6).ToString, CInt(Antwort.GetValue(0).ToString))
         End While
 
         Con.Close()
@@ -226,7 +226,7 @@ Public Class CL_DB_Export
         Antwort = Befehl.ExecuteReader()
 
         While Antwort.Read
-            Export_sensor_DHCPService2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, CInt(Antwort.GetValue(5).ToString), Antwort.GetValue(6).ToString, Antwort.GetValue(7).ToString, CInt(Antwort.GetValue(0).ToString))
+            Export_sensor_DHCPService2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Interval_Export(Antwort.GetValue(5)), Antwort.GetValue(6).ToString, Antwort.GetValue(7).ToString, CInt(Antwort.GetValue(0).ToString))
         End While
 
         Con.Close()
@@ -250,7 +250,7 @@ Public Class CL_DB_Export
         Antwort = Befehl.ExecuteReader()
 
         While Antwort.Read
-            Export_sensor_DHCP2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, CInt(Antwort.GetValue(5).ToString), Antwort.GetValue(6).ToString, Antwort.GetValue(7).ToString, CInt(Antwort.GetValue(0).ToString))
+            Export_sensor_DHCP2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Interval_Export(Antwort.GetValue(5)), Antwort.GetValue(6).ToString, Antwort.GetValue(7).ToString, CInt(Antwort.GetValue(0).ToString))
         End While
 
         Con.Close()
@@ -274,7 +274,7 @@ Public Class CL_DB_Export
         Antwort = Befehl.ExecuteReader()
 
         While Antwort.Read
-            Export_sensor_rds2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, CInt(Antwort.GetValue(4).ToString), Antwort.GetValue(5).ToString, Antwort.GetValue(6).ToString, CInt(Antwort.GetValue(0).ToString))
+            Export_sensor_rds2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Interval_Export(Antwort.GetValue(4)), Antwort.GetValue(5).ToString, Antwort.GetValue(6).ToString, CInt(Antwort.GetValue(0).ToString))
         End While
 
         Con.Close()
@@ -298,7 +298,7 @@ Public Class CL_DB_Export
         Antwort = Befehl.ExecuteReader()
 
         While Antwort.Read
-            Export_sensor_cpu2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, CInt(Antwort.GetValue(3).ToString), Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, CInt(Antwort.GetValue(0).ToString))
+            Export_sensor_cpu2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Interval_Export(Antwort.GetValue(3)), Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, CInt(Antwort.GetValue(0).ToString))
         End While
 
         Con.Close()
@@ -322,7 +322,7 @@ Public Class CL_DB_Export
         Antwort = Befehl.ExecuteReader()
 
         While Antwort.Read
-            Export_sensor_events2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, Antwort.GetValue(6).ToString, Antwort.GetValue(7).ToString, Antwort.GetValue(8).ToString, Antwort.GetValue(9).ToString, Antwort.GetValue(10).ToString, Antwort.GetValue(11).ToString, Antwort.GetValue(12).ToString, CInt(Antwort.GetValue(13).ToString), Antwort.GetValue(14).ToString, Antwort.GetValue(15).ToString, CInt(Antwort.GetValue(0).ToString))
+            Export_sensor_events2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, Antwort.GetValue(6).ToString, Antwort.GetValue(7).ToString, Antwort.GetValue(8).ToString, Antwort.GetValue(9).ToString, Antwort.GetValue(10).ToString, Antwort.GetValue(11).ToString, Antwort.GetValue(12).ToString, Interval_Export(Antwort.GetValue(13)), Antwort.GetValue(14).ToString, Antwort.GetValue(15).ToString, CInt(Antwort.GetValue(0).ToString))
         End While
 
         Con.Close()
@@ -344,7 +344,7 @@ Public Class CL_DB_Export
         Antwort = Befehl.ExecuteReader()
 
         While Antwort.Read
-            Export_sensor_hdd2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, Antwort.GetValue(6).ToString, Antwort.GetValue(7).ToString, Antwort.GetValue(8).ToString, CInt(Antwort.GetValue(9).ToString), Antwort.GetValue(10).ToString, Antwort.GetValue(11).ToString, CInt(Antwort.GetValue(0).ToString))
+            Export_sensor_hdd2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, Antwort.GetValue(6).ToString, Antwort.GetValue(7).ToString, Antwort.GetValue(8).ToString, Interval_Export(Antwort.GetValue(9)), Antwort.GetValue(10).ToString, Antwort.GetValue(11).ToString, CInt(Antwort.GetValue(0).ToString))
         End While
 
         Con.Close()
@@ -365,7 +365,7 @@ Public Class CL_DB_Export
         Antwort = Befehl.ExecuteReader()
 
         While Antwort.Read
-            Export_sensor_network2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, CInt(Antwort.GetValue(6).ToString), Antwort.GetValue(7).ToString, Antwort.GetValue(8).ToString, CInt(Antwort.GetValue(0).ToString))
+            Export_sensor_network2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, Interval_Export(Antwort.GetValue(6)), Antwort.GetValue(7).ToString, Antwort.GetValue(8).ToString, CInt(Antwort.GetValue(0).ToString))
         End While
 
         Con.Close()
@@ -387,7 +387,7 @@ Public Class CL_DB_Export
         Antwort = Befehl.ExecuteReader()
 
         While Antwort.Read
-            Export_sensor_ping2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, CInt(Antwort.GetValue(5).ToString), Antwort.GetValue(6).ToString, Antwort.GetValue(7).ToString, CInt(Antwort.GetValue(0).ToString))
+            Export_sensor_ping2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Interval_Export(Antwort.GetValue(5)), Antwort.GetValue(6).ToString, Antwort.GetValue(7).ToString, CInt(Antwort.GetValue(0).ToString))
         End While
 
         Con.Close()
@@ -408,7 +408,7 @@ Public Class CL_DB_Export
         Antwort = Befehl.ExecuteReader()
 
         While Antwort.Read
-            Export_sensor_services2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, CInt(Antwort.GetValue(6).ToString), Antwort.GetValue(7).ToString, Antwort.GetValue(8).ToString, CInt(Antwort.GetValue(0).ToString))
+            Export_sensor_services2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, Interval_Export(Antwort.GetValue(6)), Antwort.GetValue(7).ToString, Antwort.GetValue(8).ToString, CInt(Antwort.GetValue(0).ToString))
         End While
 
         Con.Close()
@@ -430,7 +430,7 @@ Public Class CL_DB_Export
         Antwort = Befehl.ExecuteReader()
 
         While Antwort.Read
-            Export_sensor_smart2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, CInt(Antwort.GetValue(6).ToString), Antwort.GetValue(7).ToString, Antwort.GetValue(8).ToString, CInt(Antwort.GetValue(0).ToString))
+            Export_sensor_smart2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, Interval_Export(Antwort.GetValue(6)), Antwort.GetValue(7).ToString, Antwort.GetValue(8).ToString, CInt(Antwort.GetValue(0).ToString))
         End While
 
         Con.Close()
@@ -452,7 +452,7 @@ Public Class CL_DB_Export
         Antwort = Befehl.ExecuteReader()
 
         While Antwort.Read
-            Export_sensor_snmp2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, Antwort.GetValue(6).ToString, Antwort.GetValue(7).ToString, Antwort.GetValue(8).ToString, Antwort.GetValue(9).ToString, Antwort.GetValue(10).ToString, Antwort.GetValue(11).ToString, Antwort.GetValue(12).ToString, Antwort.GetValue(13).ToString, Antwort.GetValue(14).ToString, Antwort.GetValue(15).ToString, CInt(Antwort.GetValue(16).ToString), Antwort.GetValue(17).ToString, Antwort.GetValue(18).ToString, CInt(Antwort.GetValue(0).ToString))
+            Export_sensor_snmp2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Antwort.GetValue(4).ToString, Antwort.GetValue(5).ToString, Antwort.GetValue(6).ToString, Antwort.GetValue(7).ToString, Antwort.GetValue(8).ToString, Antwort.GetValue(9).ToString, Antwort.GetValue(10).ToString, Antwort.GetValue(11).ToString, Antwort.GetValue(12).ToString, Antwort.GetValue(13).ToString, Antwort.GetValue(14).ToString, Antwort.GetValue(15).ToString, Interval_Export(Antwort.GetValue(16)), Antwort.GetValue(17).ToString, Antwort.GetValue(18).ToString, CInt(Antwort.GetValue(0).ToString))
         End While
 
         Con.Close()

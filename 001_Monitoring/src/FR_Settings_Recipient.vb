@@ -345,6 +345,11 @@ Public Class FR_Settings_Recipient
             ' is gone.
             Mailto_einlesen()
 
+            ' Removing the last global recipient brings the main window's warning back.
+            cl_mail.SMTP_Daten_Einlesen()
+            If cl_mail.to_mail_counter < 1 And Form1.Status_Mail_Server = True And Not Form1.lb_demo.Text.Contains("NO RECIPIENTS") Then
+                Form1.lb_demo.Text = If(Form1.lb_demo.Text = "", "NO RECIPIENTS", Form1.lb_demo.Text & "  |  NO RECIPIENTS")
+            End If
         End If
 
     End Sub
