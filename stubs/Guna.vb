@@ -117,9 +117,8 @@ Namespace Global.Guna.UI2.WinForms
         Public Property FocusedColor As Color
         Public Property FocusedState As New TextBoxState
         Public Property HoverState As New TextBoxState
-        Public Sub New()
-            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
-        End Sub
+        ' The colour around the box (Transparent in the designers), held: a ComboBox cannot take it.
+        Public Shadows Property BackColor As Color
         Public Property StartIndex As Integer
             Get
                 Return SelectedIndex

@@ -91,7 +91,7 @@ Namespace Global.System.ServiceProcess
                 Dim lockFile = WindowsHost.FullPath(f(2))
                 If Not File.Exists(lockFile) Then Return ServiceControllerStatus.Stopped
                 Try
-                    Process.GetProcessById(CInt(File.ReadAllText(lockFile).Trim))
+                    If Process.GetProcessById(CInt(File.ReadAllText(lockFile).Trim)).HasExited Then Return ServiceControllerStatus.Stopped
                     Return ServiceControllerStatus.Running
                 Catch ex As Exception
                     Return ServiceControllerStatus.Stopped

@@ -442,7 +442,7 @@ Public Class CL_Backup
                     Mailsubject = Replace(Mailsubject, "$backupstart", DBB.last_backup(2))
                     Mailsubject = Replace(Mailsubject, "$backupend", DBB.last_backup(6))
                     Mailsubject = Replace(Mailsubject, "$backupstatus", DBB.last_backup(7))
-                    If Geaendert And DGC_Value.Contains("ALARM") And DBB.Mail_aktiv(DBB.Backups(Counter, 0)) = True Then CMail.SMTP_Mail_Send(Mailsubject, Mailbody, "", True)
+                    If Geaendert And DGC_Value.Contains("ALARM") And DBB.Mail_aktiv(DBB.Backups(Counter, 0)) = True Then DBB.Get_All_Mail_To(DBB.Backups(Counter, 0)) : CMail.SMTP_Mail_Send(Mailsubject, Mailbody, "", True, DBB.MailTo, DBB.MailTo_Counter)
 
                     Monitoring.Form1.dgv_sensor.Item(8, i).Value = DGC_Value
                     Monitoring.Form1.dgv_sensor.Item(5, i).Value = Status

@@ -9,9 +9,9 @@ Imports System.IO
 Public Class CL_DB_Backup
 
     ''' <summary>
-    ''' Columns: 0 ID, 1 Aktiv.
+    ''' Columns: 0 ID, 1 Aktiv, 2 Alarm, 3 Mail.
     ''' </summary>
-    Public Backups(1000, 1) As String
+    Public Backups(1000, 3) As String
     Public Backup_Counter As Integer
 
     ''' <summary>
@@ -69,6 +69,8 @@ Public Class CL_DB_Backup
         Do While SQLQueryResult.Read()
             Backups(i, 0) = SQLQueryResult.GetValue(0).ToString
             Backups(i, 1) = SQLQueryResult.GetValue(1).ToString
+            Backups(i, 2) = SQLQueryResult.GetValue(2).ToString
+            Backups(i, 3) = SQLQueryResult.GetValue(3).ToString
             i = i + 1
         Loop
         mdbConnection.Close()

@@ -797,12 +797,11 @@ Public Class CL_DB_DHCP
 
     Public Sub Mail_To_Add_DHCP(SensorID As Integer, MailTo As String)
         Dim sql_qerry As String
-        sql_qerry = "INSERT INTO [MailTo] "
+        sql_qerry = "INSERT INTO [MailTo_DHCP] "
         Dim locDatabaseName As New FileInfo(locPathAndName)
         Dim connection As OleDb.OleDbConnection = GetConnection(locDatabaseName)
-        ' SensorID goes in as a double-quoted text literal. DHCP and service recipients share the
-        ' MailTo table and are told apart only by SensorID. A DHCP sensor and a service sensor
-        ' with the same ID therefore read the same recipient list.
+        ' SensorID goes in as a double-quoted text literal. DHCP recipients have their own table
+        ' MailTo_DHCP, service recipients MailTo_Service, as export and import use them.
         sql_qerry &= "([SensorID],[To]) VALUES (" & """" & SensorID & """" & ",?)"
         Dim Sql = New OleDb.OleDbCommand(sql_qerry, connection)
         Sql.Parameters.AddWithValue("@To", If(MailTo, ""))
@@ -813,7 +812,7 @@ Public Class CL_DB_DHCP
 
     Public Sub Mail_To_Delete_DHCP(SensorID As String, MailTo As String)
         Dim sql_qerry As String
-        sql_qerry = "Delete * From MailTo "
+        sql_qerry = "Delete * From MailTo_DHCP "
         Dim locDatabaseName As New FileInfo(locPathAndName)
         Dim connection As OleDb.OleDbConnection = GetConnection(locDatabaseName)
 
@@ -839,7 +838,7 @@ Public Class CL_DB_DHCP
         i = 0
         Dim locDatabaseName As New FileInfo(locPathAndName)
         Dim connection As OleDb.OleDbConnection = GetConnection(locDatabaseName)
-        Dim oda As New OleDb.OleDbCommand(("SELECT * FROM [MailTo] WHERE [SensorID]= " & sensor_id & ""), connection)
+        Dim oda As New OleDb.OleDbCommand(("SELECT * FROM [MailTo_DHCP] WHERE [SensorID]= " & sensor_id & ""), connection)
 
         connection.Open()
         Dim reader As OleDb.OleDbDataReader = oda.ExecuteReader()
@@ -929,7 +928,7 @@ Public Class CL_DB_DHCP
 
     Public Sub Mail_To_Add_Service(SensorID As Integer, MailTo As String)
         Dim sql_qerry As String
-        sql_qerry = "INSERT INTO [MailTo] "
+        sql_qerry = "INSERT INTO [MailTo_Service] "
         Dim locDatabaseName As New FileInfo(locPathAndName)
         Dim connection As OleDb.OleDbConnection = GetConnection(locDatabaseName)
         sql_qerry &= "([SensorID],[To]) VALUES (" & """" & SensorID & """" & ",?)"
@@ -942,7 +941,7 @@ Public Class CL_DB_DHCP
 
     Public Sub Mail_To_Delete_Service(SensorID As String, MailTo As String)
         Dim sql_qerry As String
-        sql_qerry = "Delete * From MailTo "
+        sql_qerry = "Delete * From MailTo_Service "
         Dim locDatabaseName As New FileInfo(locPathAndName)
         Dim connection As OleDb.OleDbConnection = GetConnection(locDatabaseName)
 
@@ -966,7 +965,7 @@ Public Class CL_DB_DHCP
         i = 0
         Dim locDatabaseName As New FileInfo(locPathAndName)
         Dim connection As OleDb.OleDbConnection = GetConnection(locDatabaseName)
-        Dim oda As New OleDb.OleDbCommand(("SELECT * FROM [MailTo] WHERE [SensorID]= " & sensor_id & ""), connection)
+        Dim oda As New OleDb.OleDbCommand(("SELECT * FROM [MailTo_Service] WHERE [SensorID]= " & sensor_id & ""), connection)
 
         connection.Open()
         Dim reader As OleDb.OleDbDataReader = oda.ExecuteReader()
@@ -1091,7 +1090,7 @@ Public Class CL_DB_DHCP
         While reader.Read = True
             If reader.GetValue(0).ToString <> "" Then
                 If reader.GetValue(0).ToString <> "" Then
-                    If reader.GetValue(0).ToString < ret And reader.GetValue(0).ToString > 0 Then
+                    If reader.GetValue(0).ToString > ret Then
                         ret = reader.GetValue(0).ToString
                     End If
                 End If

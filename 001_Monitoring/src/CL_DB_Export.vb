@@ -39,6 +39,13 @@ Public Class CL_DB_Export
         Return New OleDbConnection(conString)
     End Function
     ''' <summary>
+    ''' An empty Interval goes out as 300, the interval the stores' Get_Update_Interval give it.
+    ''' </summary>
+    Private Function Interval_Export(ByVal Interval As Object) As Integer
+        If Interval.ToString = "" Then Return 300
+        Return CInt(Interval.ToString)
+    End Function
+    ''' <summary>
     ''' Empties every export table with one DELETE per table, each with its own open and close and
     ''' no enclosing transaction. If one DELETE throws, the exception leaves the method: the tables
     ''' before it are already empty and the ones after it keep their rows. Run this before the
@@ -196,10 +203,8 @@ Public Class CL_DB_Export
 
         While Antwort.Read
             ' Fields are bound by position, not by name. Columns 1 to 6 map to Aktiv, Alarm, Mail,
-            ' Interval, Mailsubject and Mailbody, and column 0 is passed last as Import. A null in
-            ' column 4 or 0 turns into an empty string, which CInt cannot convert, so the export
-            ' stops at that row with the earlier rows already written. Interval round-trips
-            ' through Integer, so a stored "007" arrives as 7 and is written back as "7".
+            ' Interval, Mailsubject and Mailbody, and column 0 is passed last as Import. Interval
+            ' round-trips through Integer, so a stored "007" arrives as 7 and is written back as "7".
             Export_sensor_backup2(Antwort.GetValue(1).ToString, Antwort.GetValue(2).ToString, Antwort.GetValue(3).ToString, Interval_Export(Antwort.GetValue(4)), Antwort.GetValue(5).ToString, Antwort.GetValue(6).ToString, CInt(Antwort.GetValue(0).ToString))
         End While
 
@@ -329,7 +334,7 @@ Public Class CL_DB_Export
     End Sub
     'HDD Bereich
     Public Sub export_sensor_hdd()
-        ' Column 9 is the Interval and goes through CInt. Columns 1 to 8, 10 and 11 are copied as
+        ' Column 9 is the Interval and is converted to Integer. Columns 1 to 8, 10 and 11 are copied as
         ' text, and column 0 becomes Import.
         Dim db_datei As String = "datahdd"
         Dim Con As OleDbConnection
@@ -438,7 +443,7 @@ Public Class CL_DB_Export
     'SNMP Bereich
     Public Sub export_sensor_snmp()
         ' Nineteen fields. Column 16 is the Interval, and it is the only one besides column 0 that
-        ' goes through CInt.
+        ' is converted to Integer.
         Dim db_datei As String = "datasnmp"
         Dim Con As OleDbConnection
         Dim Befehl As OleDbCommand
@@ -939,16 +944,10 @@ Public Class CL_DB_Export
         cmd.ExecuteNonQuery()
         Con.Close()
     End Sub
-    ''' <summary>
-    ''' Writes to the datadhcp file, not to the export file, and into its [Sensor_DHCP] table with
-    ''' only the Sensor, SensorID and Mail columns. The connection is built from db_datei, so
-    ''' locPathAndName plays no part here.
-    ''' </summary>
     Public Sub Export_MailTo_Sensor2(ByVal Sensor As String, ByVal SensorID As String, ByVal Mail As String)
         Dim cmd As OleDbCommand
-        Dim db_datei As String = "datadhcp"
-        Dim strInsert As String = "INSERT INTO [Sensor_DHCP] "
-        Dim Con As OleDbConnection = GetConnection(New IO.FileInfo(db_datei))
+        Dim strInsert As String = "INSERT INTO [MailTo_Sensor] "
+        Dim Con As OleDbConnection = GetConnection(New IO.FileInfo(locPathAndName))
 
         strInsert = strInsert & "([Sensor],[SensorID],[Mail]) VALUES " &
             "(?,?,?)"

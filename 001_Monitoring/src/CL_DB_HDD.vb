@@ -8,9 +8,10 @@ Imports System.IO
 Public Class CL_DB_HDD
 
     ''' <summary>
-    ''' Columns: 0 ID, 1 Volume, 2 Description, 3 More_Less, 4 Value_Space, 5 Unit, 6 Aktiv.
+    ''' Columns: 0 ID, 1 Volume, 2 Description, 3 More_Less, 4 Value_Space, 5 Unit, 6 Aktiv,
+    ''' 7 Alarm, 8 Mail.
     ''' </summary>
-    Public Sensor_Volume(1000, 6) As String
+    Public Sensor_Volume(1000, 8) As String
     Public Sensor_Volume_Counter As Integer
 
     ''' <summary>
@@ -62,7 +63,7 @@ Public Class CL_DB_HDD
 
         Dim i As Integer = 0
         Do While SQLQueryResult.Read()
-            For col = 0 To 6
+            For col = 0 To 8
                 Sensor_Volume(i, col) = SQLQueryResult.GetValue(col).ToString
             Next
             i = i + 1

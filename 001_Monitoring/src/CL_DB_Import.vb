@@ -264,6 +264,14 @@ Public Class CL_DB_Import
         db_command.ExecuteNonQuery()
         db_connection.Close()
 
+        ' The recipients of the DHCP and DHCP service sensors go with them.
+        For Each clearstemm In {"DELETE * FROM [MailTo_DHCP] ", "DELETE * FROM [MailTo_Service] "}
+            db_command = New OleDbCommand(clearstemm, db_connection)
+            db_connection.Open()
+            db_command.ExecuteNonQuery()
+            db_connection.Close()
+        Next
+
         ' rds sensors are stored in the table named Sensor inside datards, which
         ' Export_sensor_rds2 fills.
         DB_datei = "datards"
@@ -300,6 +308,14 @@ Public Class CL_DB_Import
         db_command.ExecuteNonQuery()
         db_connection.Close()
 
+        ' The recipients of the sensors go with them.
+        For Each DB_datei In {"databackup", "datacpu", "dataevent", "datahdd", "datanetwork", "dataping", "datards", "dataservices", "datasmart", "datasnmp"}
+            db_connection = GetConnection(New FileInfo(DB_datei))
+            db_command = New OleDbCommand("DELETE * FROM [MailTo] ", db_connection)
+            db_connection.Open()
+            db_command.ExecuteNonQuery()
+            db_connection.Close()
+        Next
 
     End Sub
     Public Sub Import_MailTo_Sensor()
@@ -324,14 +340,14 @@ Public Class CL_DB_Import
             If db_datareader_update.GetValue(1).ToString = "dhcp" Then DB_datei = "datadhcp"
             If db_datareader_update.GetValue(1).ToString = "dhcp_service" Then DB_datei = "datadhcp"
             ' SensorID_for_Import returns -1 when the local sensor file has no row whose Import
-            ' equals the given ID. This lookup therefore finds rows only after the export_*
-            ' methods have filled the local sensor tables.
-            SensorID = SensorID_for_Import(DB_datei, db_datareader_update.GetValue(1).ToString, SensorID)
+            ' equals the exported SensorID (column 2). This lookup therefore finds rows only after
+            ' the export_* methods have filled the local sensor tables.
+            SensorID = SensorID_for_Import(DB_datei, db_datareader_update.GetValue(1).ToString, CInt(db_datareader_update.GetValue(2).ToString))
             If SensorID = -1 Then
                 'kein datensatz bei import da, Daten nicht importieren
             Else
                 ' Column 3 of MailTo_Sensor is written as the recipient address. The SensorID
-                ' stored with it is the Import value found in the local sensor table.
+                ' stored with it is the ID of the local sensor found.
                 Import_Sensor_MailTo2(DB_datei, db_datareader_update.GetValue(1).ToString, SensorID, db_datareader_update.GetValue(3).ToString)
             End If
         End While
@@ -339,9 +355,9 @@ Public Class CL_DB_Import
 
     End Sub
     ''' <summary>
-    ''' Looks up the sensor key in the file named by DB_datei. The WHERE clause compares Import for
-    ''' equality, so a match returns the number that was passed in: 7 returns 7, and no match
-    ''' returns -1. A key not listed below leaves the SQL text empty, and ExecuteReader then throws.
+    ''' Looks up the sensor key in the file named by DB_datei. A match returns the [ID] of the local
+    ''' sensor whose Import equals the number passed in, and no match returns -1. A key not listed
+    ''' below leaves the SQL text empty, and ExecuteReader then throws.
     ''' </summary>
     Public Function SensorID_for_Import(DB_datei As String, sensor As String, ImportSensorID As Integer) As Integer
         'Funktion prüft ob der Datensatz bereits in Sensor vorhanden ist, wenn ja wird die SensorID zurückgegeben und anschleißend bei tblMailTo als SensorID eingetragen
@@ -354,21 +370,21 @@ Public Class CL_DB_Import
         Dim SensorID As Integer = -1
         ' ImportSensorID is an Integer, so the text concatenated into the query is always a plain
         ' number.
-        If sensor = "backup" Then strKopfSATZ = "SELECT [Import]  FROM [Sensor_Backup]  WHERE [Import]= " & ImportSensorID & ""
-        If sensor = "cpu" Then strKopfSATZ = "SELECT [Import]  FROM [Sensor_CPU] WHERE [Import]= " & ImportSensorID & ""
-        If sensor = "event" Then strKopfSATZ = "SELECT [Import]  FROM [Sensor_Events] WHERE [Import]= " & ImportSensorID & ""
-        If sensor = "hdd" Then strKopfSATZ = "SELECT [Import]  FROM [Sensor_Free_Space] WHERE [Import]= " & ImportSensorID & ""
-        If sensor = "network" Then strKopfSATZ = "SELECT [Import]  FROM [Sensor_Network] WHERE [Import]= " & ImportSensorID & ""
-        If sensor = "ping" Then strKopfSATZ = "SELECT [Import]  FROM [Sensor_Ping] WHERE [Import]= " & ImportSensorID & ""
-        If sensor = "services" Then strKopfSATZ = "SELECT [Import]  FROM [Sensor_Services] WHERE [Import]= " & ImportSensorID & ""
-        If sensor = "smart" Then strKopfSATZ = "SELECT [Import]  FROM [Sensor_Smart] WHERE [Import]= " & ImportSensorID & ""
-        If sensor = "snmp" Then strKopfSATZ = "SELECT [Import]  FROM [Sensor_SNMP] WHERE [Import]= " & ImportSensorID & ""
-        If sensor = "dhcp" Then strKopfSATZ = "SELECT [Import]  FROM [Sensor_DHCP] WHERE [Import]= " & ImportSensorID & ""
+        If sensor = "backup" Then strKopfSATZ = "SELECT [ID]  FROM [Sensor_Backup]  WHERE [Import]= " & ImportSensorID & ""
+        If sensor = "cpu" Then strKopfSATZ = "SELECT [ID]  FROM [Sensor_CPU] WHERE [Import]= " & ImportSensorID & ""
+        If sensor = "event" Then strKopfSATZ = "SELECT [ID]  FROM [Sensor_Events] WHERE [Import]= " & ImportSensorID & ""
+        If sensor = "hdd" Then strKopfSATZ = "SELECT [ID]  FROM [Sensor_Free_Space] WHERE [Import]= " & ImportSensorID & ""
+        If sensor = "network" Then strKopfSATZ = "SELECT [ID]  FROM [Sensor_Network] WHERE [Import]= " & ImportSensorID & ""
+        If sensor = "ping" Then strKopfSATZ = "SELECT [ID]  FROM [Sensor_Ping] WHERE [Import]= " & ImportSensorID & ""
+        If sensor = "services" Then strKopfSATZ = "SELECT [ID]  FROM [Sensor_Services] WHERE [Import]= " & ImportSensorID & ""
+        If sensor = "smart" Then strKopfSATZ = "SELECT [ID]  FROM [Sensor_Smart] WHERE [Import]= " & ImportSensorID & ""
+        If sensor = "snmp" Then strKopfSATZ = "SELECT [ID]  FROM [Sensor_SNMP] WHERE [Import]= " & ImportSensorID & ""
+        If sensor = "dhcp" Then strKopfSATZ = "SELECT [ID]  FROM [Sensor_DHCP] WHERE [Import]= " & ImportSensorID & ""
         ' dhcp_service sensors are kept in the Sensor_Services table of datadhcp, not of
         ' dataservices. The caller supplies the file, so the same table name resolves to different
         ' files.
-        If sensor = "dhcp_service" Then strKopfSATZ = "SELECT [Import]  FROM [Sensor_Services] WHERE [Import]= " & ImportSensorID & ""
-        If sensor = "rds" Then strKopfSATZ = "SELECT [Import]  FROM [Sensor] WHERE [Import]= " & ImportSensorID & ""
+        If sensor = "dhcp_service" Then strKopfSATZ = "SELECT [ID]  FROM [Sensor_Services] WHERE [Import]= " & ImportSensorID & ""
+        If sensor = "rds" Then strKopfSATZ = "SELECT [ID]  FROM [Sensor] WHERE [Import]= " & ImportSensorID & ""
         db_connection1 = GetConnection(New FileInfo(DB_Tabelle))
         db_command1 = New OleDbCommand(strKopfSATZ, db_connection1)
         db_connection1.Open()
@@ -1147,9 +1163,7 @@ Public Class CL_DB_Import
             strINSERTINTO = "INSERT INTO [MailTo_Service] "
             SplitPos = SplitPos + 1
         End If
-        ' SplitPos counts the DHCP matches; zero means neither DHCP key matched. CLEAR_Import
-        ' empties MailTo only in data1, so rows added here to the sensor files are not removed by
-        ' it.
+        ' SplitPos counts the DHCP matches; zero means neither DHCP key matched.
         If SplitPos = 0 Then strINSERTINTO = "INSERT INTO [MailTo] "
         Dim db_connection As OleDbConnection = GetConnection(New FileInfo(DB_Tabelle))
         strINSERTINTO = strINSERTINTO & "([SensorID],[To]) VALUES ("

@@ -214,10 +214,10 @@ Public Class CL_DB_PING
     End Sub
 
     ''' <summary>
-    ''' True when the Alarm column holds any non-empty text.
+    ''' True while the stored status is the alarm text; it also holds the text of a good reading.
     ''' </summary>
     Public Function Get_Alarm_Status(ByVal sensor_id As Integer) As Boolean
-        Return PING_AlarmStatus_Auslesen(sensor_id) <> ""
+        Return PING_AlarmStatus_Auslesen(sensor_id).Contains("ALARM")
     End Function
 
     ''' <summary>

@@ -182,10 +182,10 @@ Public Class CL_DB_Services
     End Sub
 
     ''' <summary>
-    ''' True when the Alarm column holds any non-empty text.
+    ''' True while the stored status is the alarm text; it also holds the text of a good reading.
     ''' </summary>
     Public Function Get_Alarm_Status(ByVal sensor_id As Integer) As Boolean
-        Return Service_Status_Auslesen(sensor_id) <> ""
+        Return Service_Status_Auslesen(sensor_id).Contains("ALARM")
     End Function
 
     ''' <summary>

@@ -212,7 +212,8 @@ Public Class CL_DB_User
 
     End Sub
     ''' <summary>
-    ''' Returns "-" when the user has no row with status "1". The value is taken from column 4.
+    ''' Returns "-" when the user has no row with status "1". The value is taken from column 4 of
+    ''' the newest such row (rows come newest first).
     ''' </summary>
     Public Function LastLogonForUser(ByVal userID As Integer) As String
         Dim result As String = "-"
@@ -223,6 +224,7 @@ Public Class CL_DB_User
         Do While SQLQueryResult.Read()
             If SQLQueryResult.GetValue(3).ToString = "1" Then
                 result = SQLQueryResult.GetValue(4).ToString
+                Exit Do
             End If
         Loop
         mdbConnection.Close()
@@ -230,9 +232,9 @@ Public Class CL_DB_User
 
     End Function
     ''' <summary>
-    ''' Keeps a row only when column 2 differs from the column 2 of the row kept before it. Rows
-    ''' come newest first, so runs of equal values collapse. For example, A, A, B, B, A gives the
-    ''' entries A, B, A.
+    ''' Keeps a row only when the five service columns 2 to 6 differ from those of the row kept
+    ''' before it. Rows come newest first, so runs of equal values collapse. For example, A, A, B,
+    ''' B, A gives the entries A, B, A.
     ''' </summary>
     Public Sub Sensor_Analyse_Service_auslesen(ByVal sensorID As String)
         Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
@@ -258,7 +260,7 @@ Public Class CL_DB_User
         Do While SQLQueryResult.Read()
 
 
-            If Not status_pc = SQLQueryResult.GetValue(2).ToString Then
+            If Not status_pc = SQLQueryResult.GetValue(2).ToString & "|" & SQLQueryResult.GetValue(3).ToString & "|" & SQLQueryResult.GetValue(4).ToString & "|" & SQLQueryResult.GetValue(5).ToString & "|" & SQLQueryResult.GetValue(6).ToString Then
                 Service_Analyse(Service_Anaylse_Counter, 0) = SQLQueryResult.GetValue(0).ToString
                 Service_Analyse(Service_Anaylse_Counter, 1) = SQLQueryResult.GetValue(1).ToString
                 Service_Analyse(Service_Anaylse_Counter, 2) = SQLQueryResult.GetValue(2).ToString
@@ -269,7 +271,7 @@ Public Class CL_DB_User
                 Service_Analyse(Service_Anaylse_Counter, 7) = SQLQueryResult.GetValue(7).ToString
                 ' Remembering the kept value is what makes the collapse work. Without it every row
                 ' would be kept.
-                status_pc = SQLQueryResult.GetValue(2).ToString
+                status_pc = SQLQueryResult.GetValue(2).ToString & "|" & SQLQueryResult.GetValue(3).ToString & "|" & SQLQueryResult.GetValue(4).ToString & "|" & SQLQueryResult.GetValue(5).ToString & "|" & SQLQueryResult.GetValue(6).ToString
                 Service_Anaylse_Counter = Service_Anaylse_Counter + 1
 
 
@@ -1040,7 +1042,7 @@ Public Class CL_DB_User
         Do While SQLQueryResult.Read()
             If Not SQLQueryResult.GetValue(0).ToString = "" Then
                 If Not SQLQueryResult.GetValue(0).ToString = "" Then
-                    If CDbl(SQLQueryResult.GetValue(0).ToString) < result And CDbl(SQLQueryResult.GetValue(0).ToString) > 0 Then
+                    If CDbl(SQLQueryResult.GetValue(0).ToString) > result Then
                         result = CInt(SQLQueryResult.GetValue(0).ToString)
                     End If
                 End If

@@ -126,7 +126,8 @@ Public Class CL_DHCP
                                 ' The status is already stored as alarm, even when mail is
                                 ' disabled for this sensor.
                                 If db_dhcp.Mail_aktiv_DHCP(db_dhcp.DHCP(counter, 0)) = True Then
-                                    mailobj.SMTP_Mail_Send(mail_subject1, body, "", True)
+                                    db_dhcp.Get_All_Mail_To_DHCP(db_dhcp.DHCP(counter, 0))
+                                    mailobj.SMTP_Mail_Send(mail_subject1, body, "", True, db_dhcp.MailTo_DHCP, db_dhcp.MailTo_Counter_DHCP)
                                 End If
                             End If
                         End If
@@ -229,7 +230,8 @@ Public Class CL_DHCP
                                 mail_subject1 = Replace(mail_subject1, "$dhcpservice", "dhcpsc")
 
                                 If db_dhcp.Mail_aktiv_Service(db_dhcp.Services(counter, 0)) = True Then
-                                    mailobj.SMTP_Mail_Send(mail_subject1, body, "", True)
+                                    db_dhcp.Get_All_Mail_To_Service(db_dhcp.Services(counter, 0))
+                                    mailobj.SMTP_Mail_Send(mail_subject1, body, "", True, db_dhcp.MailTo_Service, db_dhcp.MailTo_Counter_Service)
 
                                 End If
 

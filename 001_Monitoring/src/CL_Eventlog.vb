@@ -143,7 +143,8 @@ Public Class CL_Eventlog
                         mail_subject = Replace(mail_subject, "$eventdetails", db_events_class.Events_aktiv(lauf_dgv_2, 6))
                         mail_subject = Replace(mail_subject, "$eventcategory", db_events_class.Events_aktiv(lauf_dgv_2, 8))
                         If db_events_class.Mail_aktiv(db_events_class.Events(lauf, 0)) = True Then
-                            Mail_send.SMTP_Mail_Send(mail_subject, Mail_body, "", True)
+                            db_events_class.Get_All_Mail_To(db_events_class.Events(lauf, 0))
+                            Mail_send.SMTP_Mail_Send(mail_subject, Mail_body, "", True, db_events_class.MailTo, db_events_class.MailTo_Counter)
                         End If
                         ' This runs for every active event, whether or not mail is enabled for the
                         ' sensor.

@@ -115,7 +115,8 @@ Public Class CL_HDD
                                 MailSubject = Replace(MailSubject, "$fscompare", db.Sensor_Volume(i, 3))
 
                                 If db.Mail_aktiv(db.Sensor_Volume(i, 0)) = True Then
-                                    Mail.SMTP_Mail_Send(MailSubject, MailBody, "", True)
+                                    db.Get_All_Mail_To(db.Sensor_Volume(i, 0))
+                                    Mail.SMTP_Mail_Send(MailSubject, MailBody, "", True, db.MailTo, db.MailTo_Counter)
                                 End If
                             End If
                         End If

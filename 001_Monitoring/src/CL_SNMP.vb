@@ -203,7 +203,8 @@ Public Class CL_SNMP
                                 ' The status has already been updated at this point, so an alarm
                                 ' is recorded even when mail is off for the sensor.
                                 If SNMP_DB.Mail_aktiv(SNMP_DB.SNMP(Db_Counter, 0)) Then
-                                    mail.SMTP_Mail_Send(subject, mail_text, "", True)
+                                    SNMP_DB.Get_All_Mail_To(SNMP_DB.SNMP(Db_Counter, 0))
+                                    mail.SMTP_Mail_Send(subject, mail_text, "", True, SNMP_DB.MailTo, SNMP_DB.MailTo_Counter)
                                 End If
 
                             End If

@@ -132,7 +132,8 @@ Public Class CL_Services
                                 MailSubject = Replace(MailSubject, "$service", db.Services(i, 1))
 
                                 If db.Mail_aktiv(db.Services(i, 0)) = True Then
-                                    Mail.SMTP_Mail_Send(MailSubject, MailBody, "", True)
+                                    db.Get_All_Mail_To(db.Services(i, 0))
+                                    Mail.SMTP_Mail_Send(MailSubject, MailBody, "", True, db.MailTo, db.MailTo_Counter)
                                 End If
                             End If
                         End If

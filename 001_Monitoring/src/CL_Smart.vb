@@ -101,7 +101,8 @@ Public Class CL_Smart
                                 mail_subject = Replace(mail_subject, "$smartstatus", smart_status)
 
                                 If db_smart.Mail_aktiv(db_smart.Smart(zeile, 0)) = True Then
-                                    mail.SMTP_Mail_Send(mail_subject, mailbody, "", True)
+                                    db_smart.Get_All_Mail_To(db_smart.Smart(zeile, 0))
+                                    mail.SMTP_Mail_Send(mail_subject, mailbody, "", True, db_smart.MailTo, db_smart.MailTo_Counter)
                                 End If
                             End If
                         End If

@@ -120,6 +120,8 @@ Public Class CL_User
                                 mail_body = Replace(mail_body, "$rdstime", db_user.Service_aktiv(7))
                                 mail_body = Replace(mail_body, "$pingstatus", "is unavailable")
                                 mail_body = Replace(mail_body, "$rdsservice", rdsservice)
+                                ' A subject holds one line: the services are joined with ", ".
+                                rdsservice = Replace(rdsservice, vbCrLf, ", ")
 
                                 mailsubject = Replace(mailsubject, "$computername", My.Computer.Name)
                                 mailsubject = Replace(mailsubject, "$rdstime", db_user.Service_aktiv(7))
@@ -127,7 +129,8 @@ Public Class CL_User
                                 mailsubject = Replace(mailsubject, "$rdsservice", rdsservice)
                                 ' The mail is sent only when mail is enabled for this sensor.
                                 If db_user.Mail_aktiv(db_user.Sensor(SensorAnzahl, 0)) Then
-                                    CL_Mail.SMTP_Mail_Send(mailsubject, mail_body, "", True)
+                                    db_user.Get_All_Mail_To(db_user.Sensor(SensorAnzahl, 0))
+                                    CL_Mail.SMTP_Mail_Send(mailsubject, mail_body, "", True, db_user.MailTo, db_user.MailTo_Counter)
                                 End If
                             End If
                         End If

@@ -22,7 +22,7 @@ Public Class FR_Settings_Backup_Restore_Backup
 
 
             Try
-                Using zip As Ionic.Zip.ZipFile = New Ionic.Zip.ZipFile(zipFileName)
+                Using zip As Ionic.Zip.ZipFile = New Ionic.Zip.ZipFile()
                     ' Relative names resolve against the current working directory; if one file is
                     ' missing, AddFile throws and Save is never reached.
                     zip.AddFile("data1")
@@ -40,7 +40,7 @@ Public Class FR_Settings_Backup_Restore_Backup
                     zip.AddFile("export")
 
 
-                    zip.Save()
+                    zip.Save(zipFileName)
                 End Using
                 MsgBox("Backup successful")
 

@@ -25,14 +25,14 @@ Public Class FR_Settings_Backup_Restore_Restore
             Try
                 Using zip As ZipFile = Ionic.Zip.ZipFile.Read(zipFile)
                     Dim zpEntry As ZipEntry
-                    Dim basePath As String = System.IO.Path.GetFullPath(Application.StartupPath)
+                    Dim basePath As String = System.IO.Path.GetFullPath(Environment.CurrentDirectory)
                     ' The trailing separator stops a sibling folder sharing the prefix, such as
                     ' "App" beside "AppOld", from passing the StartsWith check.
                     If Not basePath.EndsWith(System.IO.Path.DirectorySeparatorChar.ToString()) Then
                         basePath &= System.IO.Path.DirectorySeparatorChar
                     End If
                     ' Every entry is checked before any is extracted, so one entry resolving
-                    ' outside the program folder aborts the restore before a file is overwritten.
+                    ' outside the data folder aborts the restore before a file is overwritten.
                     For Each zpEntry In zip
                         Dim targetPath As String = System.IO.Path.GetFullPath(System.IO.Path.Combine(basePath, zpEntry.FileName))
                         If Not targetPath.StartsWith(basePath, StringComparison.OrdinalIgnoreCase) Then
@@ -40,7 +40,7 @@ Public Class FR_Settings_Backup_Restore_Restore
                         End If
                     Next
                     For Each zpEntry In zip
-                        zpEntry.Extract(Application.StartupPath, ExtractExistingFileAction.OverwriteSilently)
+                        zpEntry.Extract(Environment.CurrentDirectory, ExtractExistingFileAction.OverwriteSilently)
                     Next
                 End Using
                 Form1.DGV_einlesen()

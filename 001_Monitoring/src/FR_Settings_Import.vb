@@ -82,6 +82,8 @@ Public Class FR_Settings_Import
                     Call cl_database_import_.export_sensor_rds()
                     Call cl_database_import_.export_mailbody()
                     Call cl_database_import_.export_mailsubject()
+                    ' The recipients of the sensors, once all sensors are in.
+                    Call cl_database_import_.Import_MailTo_Sensor()
 
                     '----------------------------------------------------------------------
                     'ALLE SENSOR DATEN VON DB IN DIE DATAGRIDVIEWS EINLESEN!!!

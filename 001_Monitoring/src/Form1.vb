@@ -26,6 +26,7 @@ Public Class Form1
     Public Demo_Status As Boolean
     Public Version As String
     Public Timer_All As Timers.Timer
+    Private letzter_Lauf As New Dictionary(Of String, Date)
     ''' <summary>
     ''' Name of the background service that Status_ausgabe looks for; it must match the installed
     ''' service name.
@@ -72,7 +73,7 @@ Public Class Form1
         Dim d_settings As New CL_DB_Settings
         Dim d_hdd As New CL_DB_HDD
         Dim rest_days As Integer = 0
-        lb_demo.Visible = False
+        lb_demo.Text = ""
         ' A demo entry is created only when none exists, so restarting the program does not
         ' restart the trial. The remaining days are read in both cases.
         If d_lizenz.Demo_Eintrag_vorhanden() = False Then
@@ -215,7 +216,7 @@ Public Class Form1
             lst_check_value = -1 'sysdatetime
             lst_check = "-1"
             letzte_notification = "-1"
-            If d_volumes.Sensor_Volume(i, 6) = 1 Then
+            If d_volumes.Sensor_Volume(i, 8) = 1 Then
                 Sensoren = "enabled"
             Else
                 Sensoren = "disabled"
@@ -232,7 +233,7 @@ Public Class Form1
             s_lst_check_value = -1 'sysdatetime
             s_lst_check = "-1"
             s_letzte_notification = "-1"
-            If d_services.Services(i, 3) = 1 Then
+            If d_services.Services(i, 5) = 1 Then
                 Sensoren = "enabled"
             Else
                 Sensoren = "disabled"
@@ -248,7 +249,7 @@ Public Class Form1
             backup_lst_check_value = -1 'sysdatetime
             backup_lst_check = "-1"
             backup_letzte_notification = "-1"
-            If d_backup.Backups(i, 1) = 1 Then
+            If d_backup.Backups(i, 3) = 1 Then
                 Sensoren = "enabled"
             Else
                 Sensoren = "disabled"
@@ -300,7 +301,7 @@ Public Class Form1
             Else
                 event_id = d_events.Events(i, 8)
             End If
-            If d_events.Events(i, 10) = 1 Then
+            If d_events.Events(i, 12) = 1 Then
                 Sensoren = "enabled"
             Else
                 Sensoren = "disabled"
@@ -335,7 +336,7 @@ Public Class Form1
             smart_lst_check_value = -1 'sysdatetime
             smart_lst_check = "-1"
             smart_letzte_notification = "-1"
-            If d_smart.Smart(i, 3) = 1 Then
+            If d_smart.Smart(i, 5) = 1 Then
                 Sensoren = "enabled"
             Else
                 Sensoren = "disabled"
@@ -448,6 +449,7 @@ Public Class Form1
         dgv_sensor.Columns(7).MinimumWidth = 150
         dgv_sensor.Columns(8).MinimumWidth = 200
         dgv_sensor.Columns(9).Visible = False
+        dgv_sensor.AutoGenerateColumns = False
 
         dgv_sensor.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         dgv_sensor.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -472,26 +474,29 @@ Public Class Form1
 
         ' System.Timers.Timer raises Elapsed on a thread-pool thread unless SynchronizingObject is
         ' set, so code in its handler must not touch controls directly. An interval of 60000 ms is
-        ' one minute.
-        Timer_All = New Timers.Timer()
-        Timer_All.Interval = 60000
-        AddHandler Timer_All.Elapsed, AddressOf MyTickHandler_Timer_All
-        Timer_All.Enabled = True
-        ' The sensor reads run once right away, so the first reading does not wait for the
-        ' five-minute status timer.
-        d_HDD_refresh.Volumes_auslesen_aktiv()
-        d_services_refresh.services_auslesen_aktiv()
-        d_Backup_refresh.backups_auslesen_aktiv()
-        d_SNMP_refresh.snmp_auslesen_aktiv()
-        d_Eventlog_refresh.events_auslesen_aktiv()
-        d_cpu_refreh.cpu_auslesen_aktiv()
-        d_smart_refresh.smart_auslesen_aktiv()
-        d_PING_refresh.ping_auslesen_aktiv()
-        d_Network_refresh.Network_auslesen_aktiv()
-        d_dhcp_refresh.services_auslesen_aktiv()
-        d_dhcp_refresh.dhcp_auslesen_aktiv()
-        d_user_refresh.services_auslesen_aktiv()
-
+        ' one minute. It is created on the first call only.
+        If Timer_All Is Nothing Then
+            Timer_All = New Timers.Timer()
+            Timer_All.Interval = 60000
+            AddHandler Timer_All.Elapsed, AddressOf MyTickHandler_Timer_All
+            Timer_All.Enabled = True
+        End If
+        ' The sensor reads run once right away while Lizenz_check passes, so the first reading
+        ' does not wait for the five-minute status timer.
+        If New CL_Lizenz().Lizenz_check() = True Then
+            d_HDD_refresh.Volumes_auslesen_aktiv()
+            d_services_refresh.services_auslesen_aktiv()
+            d_Backup_refresh.backups_auslesen_aktiv()
+            d_SNMP_refresh.snmp_auslesen_aktiv()
+            d_Eventlog_refresh.events_auslesen_aktiv()
+            d_cpu_refreh.cpu_auslesen_aktiv()
+            d_smart_refresh.smart_auslesen_aktiv()
+            d_PING_refresh.ping_auslesen_aktiv()
+            d_Network_refresh.Network_auslesen_aktiv()
+            d_dhcp_refresh.services_auslesen_aktiv()
+            d_dhcp_refresh.dhcp_auslesen_aktiv()
+            d_user_refresh.services_auslesen_aktiv()
+        End If
 
 
         Dim aktiv_zeile As String = ""
@@ -534,8 +539,47 @@ Public Class Form1
         tb_inactive.Checked = False
 
     End Sub
+    ''' <summary>
+    ''' Stores new readings of the sensor types that the service does not collect: storage and
+    ''' backup once the longest interval of their sensors has passed since their last run, CPU/RAM
+    ''' and network (no interval) on every tick. The collectors write only to the stores.
+    ''' </summary>
     Private Sub MyTickHandler_Timer_All(ByVal obj As Object, ByVal e As EventArgs)
+        Dim d_hdd As New CL_DB_HDD
+        Dim d_backup As New CL_DB_Backup
+        Dim interval_hdd As Integer = 0
+        Dim interval_backup As Integer = 0
+        Dim i As Integer = 0
+        d_hdd.Sensor_Volume_auslesen()
+        While i < d_hdd.Sensor_Volume_Counter
+            interval_hdd = Math.Max(interval_hdd, d_hdd.Get_Update_Interval(d_hdd.Sensor_Volume(i, 0)))
+            i = i + 1
+        End While
+        i = 0
+        d_backup.Sensor_Backup_auslesen()
+        While i < d_backup.Backup_Counter
+            interval_backup = Math.Max(interval_backup, d_backup.Get_Update_Interval(d_backup.Backups(i, 0)))
+            i = i + 1
+        End While
+        If Faellig("storage", interval_hdd) = True Then
+            Call New CL_HDD().hdd_aktualisieren_aktiv()
+        End If
+        If Faellig("backup", interval_backup) = True Then
+            Call New CL_Backup().Ereignisse_auslesen(True)
+        End If
+        Call New CL_CPU().cpu_aktualisieren_aktiv()
+        Call New CL_Network().Network_aktualisieren_aktiv()
     End Sub
+
+    ''' <summary>
+    ''' True on the first call for a sensor type and once its interval in seconds has passed since
+    ''' the last True.
+    ''' </summary>
+    Private Function Faellig(ByVal sensor As String, ByVal interval As Integer) As Boolean
+        If letzter_Lauf.ContainsKey(sensor) AndAlso Now < letzter_Lauf(sensor).AddSeconds(interval) Then Return False
+        letzter_Lauf(sensor) = Now
+        Return True
+    End Function
     ''' <summary>
     ''' Paints cells 1 to 7 of each row with one background colour per sensor type, chosen by the ID
     ''' prefix.
@@ -1189,10 +1233,10 @@ Public Class Form1
     ''' <summary>
     ''' Appends the stopped-service warning to whatever lb_demo already shows, joined by "  |  ", so
     ''' earlier warnings stay visible. It runs at the end of Form1_Load and after every status timer
-    ''' tick.
+    ''' tick, so its own earlier warning is removed first.
     ''' </summary>
     Private Sub Status_ausgabe()
-
+        lb_demo.Text = Replace(Replace(lb_demo.Text, "  |  lorritra-standalone service stopped", ""), "lorritra-standalone service stopped", "")
         If Dienst_pruefen(Dienstname) = True Then
 
         Else

@@ -106,7 +106,8 @@ Public Class CL_DHCP
                         ' The ALARM status is already stored at this point, even if mail is
                         ' disabled for the sensor.
                         If DHCP_DB.Mail_aktiv_DHCP(DHCP_DB.DHCP.GetValue(Services_Counter, 0)) = True Then
-                            Mail_Module.SMTP_Mail_Send(mail_subject_user, mail_body_user, "", True)
+                            DHCP_DB.Get_All_Mail_To_DHCP(DHCP_DB.DHCP.GetValue(Services_Counter, 0))
+                            Mail_Module.SMTP_Mail_Send(mail_subject_user, mail_body_user, "", True, DHCP_DB.MailTo_DHCP, DHCP_DB.MailTo_Counter_DHCP)
                         End If
                     End If
 
@@ -187,7 +188,8 @@ Public Class CL_DHCP
                         mail_subject_user = Replace(mail_subject_user, "$dhcpservice", "dhcpsc")
 
                         If DHCP_DB.Mail_aktiv_Service(DHCP_DB.Services.GetValue(Services_Counter, 0)) = True Then
-                            Mail_Module.SMTP_Mail_Send(mail_subject_user, mail_body_user, "", True)
+                            DHCP_DB.Get_All_Mail_To_Service(DHCP_DB.Services.GetValue(Services_Counter, 0))
+                            Mail_Module.SMTP_Mail_Send(mail_subject_user, mail_body_user, "", True, DHCP_DB.MailTo_Service, DHCP_DB.MailTo_Counter_Service)
                         End If
                     End If
 

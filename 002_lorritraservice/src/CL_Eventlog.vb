@@ -104,7 +104,8 @@ Public Class CL_Eventlog
                 Mail_subject_user = Replace(Mail_subject_user, "$eventcategory", Event_DB_Module.Events_aktiv.GetValue(Counter2, 8))
 
                 If Event_DB_Module.Mail_aktiv(Event_DB_Module.Events.GetValue(Counter, 0)) = True Then
-                    Event_Mail_Module.SMTP_Mail_Send(Mail_subject_user, event_body, "", True)
+                    Event_DB_Module.Get_All_Mail_To(Event_DB_Module.Events.GetValue(Counter, 0))
+                    Event_Mail_Module.SMTP_Mail_Send(Mail_subject_user, event_body, "", True, Event_DB_Module.MailTo, Event_DB_Module.MailTo_Counter)
                 End If
 
                 ' This runs for every pending event, whether or not a mail was sent.

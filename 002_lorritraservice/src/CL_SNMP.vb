@@ -124,7 +124,8 @@ Public Class CL_SNMP
                         ' The status is already recorded above, so turning mail off for a sensor
                         ' still blocks later updates until it is reactivated.
                         If cl_db_snmp.Mail_aktiv(cl_db_snmp.SNMP(i, 0)) = True Then
-                            cl_mail.SMTP_Mail_Send(Mail_subject, mail_body, "", True)
+                            cl_db_snmp.Get_All_Mail_To(cl_db_snmp.SNMP(i, 0))
+                            cl_mail.SMTP_Mail_Send(Mail_subject, mail_body, "", True, cl_db_snmp.MailTo, cl_db_snmp.MailTo_Counter)
                         End If
 
                     End If

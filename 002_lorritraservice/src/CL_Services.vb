@@ -160,7 +160,8 @@ Public Class CL_Services
                         ' The status is already updated, so the alarm latches even when mail is
                         ' off for this sensor.
                         If DB_Diensteabfrage.Mail_aktiv(DB_Diensteabfrage.Services(counter, 0)) = True Then
-                            SMTP.SMTP_Mail_Send(mail_subject, mail_body, "", True)
+                            DB_Diensteabfrage.Get_All_Mail_To(DB_Diensteabfrage.Services(counter, 0))
+                            SMTP.SMTP_Mail_Send(mail_subject, mail_body, "", True, DB_Diensteabfrage.MailTo, DB_Diensteabfrage.MailTo_Counter)
                         End If
 
                     End If

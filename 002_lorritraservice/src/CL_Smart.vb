@@ -79,7 +79,8 @@ Public Class CL_Smart
                         mail_subject = Replace(mail_subject, "$smartstatus", status_Smart)
 
                         If DB_Smart.Mail_aktiv(DB_Smart.Smart(counter, 0)) = True Then
-                            SMTP.SMTP_Mail_Send(mail_subject, mail_body, "", True)
+                            DB_Smart.Get_All_Mail_To(DB_Smart.Smart(counter, 0))
+                            SMTP.SMTP_Mail_Send(mail_subject, mail_body, "", True, DB_Smart.MailTo, DB_Smart.MailTo_Counter)
                         End If
 
                     End If

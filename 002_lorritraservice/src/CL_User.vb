@@ -123,7 +123,8 @@ Public Class CL_User
                         ' The status was already updated above, so with mail disabled the alarm is
                         ' still recorded but nothing is sent.
                         If DB_User.Mail_aktiv(DB_User.Sensor(zaehler, 0)) = True Then
-                            Mail.SMTP_Mail_Send(mail_subject_rds, Mail_body, "", True)
+                            DB_User.Get_All_Mail_To(DB_User.Sensor(zaehler, 0))
+                            Mail.SMTP_Mail_Send(mail_subject_rds, Mail_body, "", True, DB_User.MailTo, DB_User.MailTo_Counter)
                         End If
                     End If
 

@@ -707,14 +707,14 @@ Public Class CL_DB_DHCP
     End Sub
 
     ''' <summary>
-    ''' Sets Status to an empty string. Service_Status_Auslesen then returns "" for this sensor.
+    ''' Sets Alarm to an empty string. Service_Status_Auslesen then returns "" for this sensor.
     ''' </summary>
     Sub Alarm_Service_Reset(ByVal SensorID As String)
 
         Dim statement As String = "UPDATE [Sensor_Services] SET "
         Dim objConsulta As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
 
-        statement += "[Status]= ''"
+        statement += "[Alarm]= ''"
 
         statement += " WHERE [ID]= ?"
 
@@ -732,7 +732,7 @@ Public Class CL_DB_DHCP
         Dim statement As String = "UPDATE [Sensor_DHCP] SET "
         Dim objConsulta As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
 
-        statement += "[Status]= ''"
+        statement += "[Alarm]= ''"
 
         statement += " WHERE [ID]= ?"
 
@@ -1001,13 +1001,12 @@ Public Class CL_DB_DHCP
     End Function
 
     ''' <summary>
-    ''' Adds one recipient row for a sensor ID. No sensor kind is stored, and both Get_All_Mail_To
-    ''' methods filter on [SensorID] alone. So a DHCP sensor and a service with the same ID share
-    ''' one recipient list.
+    ''' Adds one recipient row for a sensor ID to MailTo_DHCP; service recipients go to
+    ''' MailTo_Service, as export and import use them.
     ''' </summary>
     Sub Mail_To_Add_DHCP(ByVal SensorID As Integer, ByVal MailTo As String)
 
-        Dim statement As String = "INSERT INTO [MailTo] "
+        Dim statement As String = "INSERT INTO [MailTo_DHCP] "
 
         Dim objConsulta As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
 
@@ -1025,7 +1024,7 @@ Public Class CL_DB_DHCP
 
     Sub Mail_To_Delete_DHCP(ByVal SensorID As String, ByVal MailTo As String)
 
-        Dim statement As String = "Delete * From MailTo "
+        Dim statement As String = "Delete * From MailTo_DHCP "
 
         Dim objConsulta As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
 
@@ -1060,7 +1059,7 @@ Public Class CL_DB_DHCP
         Dim Counter As Integer = 0
         Dim objConsulta As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
 
-        Dim objComando As OleDbCommand = New OleDbCommand("SELECT * FROM [MailTo] " & "WHERE [SensorID]= " & sensor_id & "", objConsulta)
+        Dim objComando As OleDbCommand = New OleDbCommand("SELECT * FROM [MailTo_DHCP] " & "WHERE [SensorID]= " & sensor_id & "", objConsulta)
 
         Dim objReader As OleDbDataReader
         objConsulta.Open()
@@ -1169,7 +1168,7 @@ Public Class CL_DB_DHCP
 
     Sub Mail_To_Add_Service(ByVal SensorID As Integer, ByVal MailTo As String)
 
-        Dim statement As String = "INSERT INTO [MailTo] "
+        Dim statement As String = "INSERT INTO [MailTo_Service] "
 
         Dim objConsulta As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
 
@@ -1187,7 +1186,7 @@ Public Class CL_DB_DHCP
 
     Sub Mail_To_Delete_Service(ByVal SensorID As String, ByVal MailTo As String)
 
-        Dim statement As String = "Delete * From MailTo "
+        Dim statement As String = "Delete * From MailTo_Service "
 
         Dim objConsulta As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
 
@@ -1218,7 +1217,7 @@ Public Class CL_DB_DHCP
         Dim Counter As Integer = 0
         Dim objConsulta As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
 
-        Dim objComando As OleDbCommand = New OleDbCommand("SELECT * FROM [MailTo] " & "WHERE [SensorID]= " & sensor_id & "", objConsulta)
+        Dim objComando As OleDbCommand = New OleDbCommand("SELECT * FROM [MailTo_Service] " & "WHERE [SensorID]= " & sensor_id & "", objConsulta)
 
         Dim objReader As OleDbDataReader
         objConsulta.Open()
@@ -1370,7 +1369,7 @@ Public Class CL_DB_DHCP
         Do While (objReader.Read())
             If Not objReader.GetValue(0).ToString = "" Then
                 If Not objReader.GetValue(0).ToString = "" Then
-                    If CDbl(objReader.GetValue(0).ToString()) > 0 And (longest_Interval = 0 Or CDbl(objReader.GetValue(0).ToString()) < longest_Interval) Then
+                    If CDbl(objReader.GetValue(0).ToString()) > longest_Interval Then
                         longest_Interval = CInt(objReader.GetValue(0).ToString())
                     End If
                 End If

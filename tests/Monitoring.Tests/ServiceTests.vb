@@ -1,0 +1,61 @@
+Imports Mono.Data.Sqlite
+
+Public Class ServiceTests
+
+    Private Shared Function Datenzeilen(datei As String) As Long
+        Using con As New SqliteConnection("Data Source=" & datei), cmd As New SqliteCommand("SELECT COUNT(*) FROM Data", con)
+            con.Open()
+            Return CLng(cmd.ExecuteScalar())
+        End Using
+    End Function
+
+    ' The service's start, created by reflection: the test project has no reference to ServiceBase.
+    Private Shared Function Dienst() As Object
+        Return Activator.CreateInstance(GetType(lorritra_service.CL_DHCP).Assembly.GetType("lorritra_service.lorritra_standalone"))
+    End Function
+
+    ' The service's scheduling step as its timer runs it, without mono-service.
+    <Fact>
+    Public Sub Scheduling_step_collects_each_sensor_once_per_interval_and_mails_a_latched_alarm_once()
+        TestData.Fresh()
+        Using host As New TestHost("services", "Spooler|Print Spooler|Stopped"), sink As New SmtpSink()
+            Dim settings As New CL_DB_Settings
+            settings.SMTP_Daten_auslesen()
+            settings.SMTP_Daten_Update(settings.smtp_id, "127.0.0.1", "monitor@example.com", "", "", "", 0, sink.Port, 0)
+            settings.To_Mail_Eintragen("admin@example.com")
+            Call New CL_DB_PING().Sensor_PING_eintragen("127.0.0.1")
+            Call New CL_DB_Services().Sensor_Service_eintragen("Spooler", "Print Spooler")
+
+            Dim lauf = Dienst()
+            lauf.Zeitplan_ausfuehren()
+            lauf.Zeitplan_ausfuehren()
+            Assert.Equal({1L, 1L}, {Datenzeilen("dataping"), Datenzeilen("dataservices")})
+            ' Started again, every type is due at once.
+            Dienst().Zeitplan_ausfuehren()
+            sink.Stop()
+
+            Assert.Equal({2L, 2L}, {Datenzeilen("dataping"), Datenzeilen("dataservices")})
+            Assert.False(New CL_DB_PING().Get_Alarm_Status(1))
+            Assert.True(New CL_DB_Services().Get_Alarm_Status(1))
+            Assert.Contains("Spooler", Assert.Single(sink.Messages).Subject)
+        End Using
+    End Sub
+
+    ' The step runs the DHCP and RDS types at the longest interval of their sensors.
+    <Fact>
+    Public Sub Dhcp_and_rds_types_take_the_longest_interval_of_their_sensors()
+        TestData.Fresh()
+        Dim dhcp As New CL_DB_DHCP
+        Dim rds As New CL_DB_User
+        For Each id In {"1", "2"}
+            dhcp.Sensor_DHCP_eintragen("10")
+            dhcp.Interval_Update_DHCP(id, If(id = "1", 600, 60))
+            rds.Sensor_eintragen()
+            rds.Interval_Update(id, If(id = "1", 600, 60))
+        Next
+
+        Assert.Equal(600, New lorritra_service.CL_DB_DHCP().Get_Longest_Update_Interval_dhcp())
+        Assert.Equal(600, dhcp.Get_Longest_Update_Interval_dhcp())
+        Assert.Equal(600, rds.Get_Longest_Update_Interval())
+    End Sub
+End Class
