@@ -4,7 +4,6 @@ Imports System.Drawing.Drawing2D
 
 Namespace Global.Guna.UI2.WinForms.Enums
     Public Enum DataGridViewPresetThemes
-        [Default]
         White
         Light
         LightBlue
@@ -15,7 +14,6 @@ Namespace Global.Guna.UI2.WinForms.Enums
         Custom
     End Enum
     Public Enum ShadowMode
-        Dropped
         Circle
     End Enum
 End Namespace

@@ -145,7 +145,9 @@ Public Class Form1
             End If
         End If
         dgv_sensor.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
-        dgv_sensor.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
+        ' The rows keep their template height: Mono sizes rows to their text without the cells'
+        ' padding, which then leaves no room for the text.
+        dgv_sensor.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None
         dgv_sensor.DefaultCellStyle.WrapMode = DataGridViewTriState.True
         dgv_sensor.GridColor = Color.WhiteSmoke
         ' The status timer starts only after the grid is filled. Its designer interval is 300000
@@ -449,7 +451,6 @@ Public Class Form1
         dgv_sensor.Columns(7).MinimumWidth = 150
         dgv_sensor.Columns(8).MinimumWidth = 200
         dgv_sensor.Columns(9).Visible = False
-        dgv_sensor.AutoGenerateColumns = False
 
         dgv_sensor.Columns(1).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         dgv_sensor.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -1036,6 +1037,10 @@ Public Class Form1
     Private Sub markeirungen_alarm()
         Dim Dgv As Integer = 0
         Dim Aktiv_Sensor As String = ""
+        ' Mono's grid makes its columns anew for every new DataSource, so the ID and Active
+        ' columns are hidden again here.
+        dgv_sensor.Columns(0).Visible = False
+        dgv_sensor.Columns(9).Visible = False
 
         If dgv_sensor.Rows.Count > 0 Then
             While Dgv < dgv_sensor.Rows.Count
