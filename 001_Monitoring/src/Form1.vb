@@ -153,6 +153,13 @@ Public Class Form1
         ' The status timer starts only after the grid is filled. Its designer interval is 300000
         ' ms, so the first tick comes five minutes after load.
         Timer_Status_auslesen.Enabled = True
+        ' System.Timers.Timer raises Elapsed on a thread-pool thread unless SynchronizingObject is
+        ' set, so code in its handler must not touch controls directly. An interval of 60000 ms is
+        ' one minute.
+        Timer_All = New Timers.Timer()
+        Timer_All.Interval = 60000
+        AddHandler Timer_All.Elapsed, AddressOf MyTickHandler_Timer_All
+        Timer_All.Enabled = True
         Dim laufwerk_c As String = ""
         ' Runs last, so the service warning is appended after the demo and mail warnings.
         Status_ausgabe()
@@ -473,15 +480,6 @@ Public Class Form1
         Dim d_dhcp_refresh As New CL_DHCP
         Dim d_user_refresh As New CL_User
 
-        ' System.Timers.Timer raises Elapsed on a thread-pool thread unless SynchronizingObject is
-        ' set, so code in its handler must not touch controls directly. An interval of 60000 ms is
-        ' one minute. It is created on the first call only.
-        If Timer_All Is Nothing Then
-            Timer_All = New Timers.Timer()
-            Timer_All.Interval = 60000
-            AddHandler Timer_All.Elapsed, AddressOf MyTickHandler_Timer_All
-            Timer_All.Enabled = True
-        End If
         ' The sensor reads run once right away while Lizenz_check passes, so the first reading
         ' does not wait for the five-minute status timer.
         If New CL_Lizenz().Lizenz_check() = True Then
