@@ -143,12 +143,12 @@ Public Class CL_DB_Services
     End Sub
 
     ''' <summary>
-    ''' Keeps a reading only when its state differs from the reading kept before it, newest first,
-    ''' so the list holds the state changes.
+    ''' Reads oldest first and keeps a reading only when its state differs from the reading kept
+    ''' before it, so the list holds the start of each state.
     ''' </summary>
     Public Sub Sensor_Analyse_Service_auslesen(ByVal sensorID As String)
         Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT TOP 100000 *  FROM [Data] WHERE [Sensor_ID]= ? order by [ID] DESC", mdbConnection)
+        Dim commSQLQuery As New OleDbCommand("SELECT TOP 100000 *  FROM [Data] WHERE [Sensor_ID]= ? order by [ID]", mdbConnection)
         commSQLQuery.Parameters.AddWithValue("@Sensor_ID", CDbl(sensorID))
         mdbConnection.Open()
         Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()

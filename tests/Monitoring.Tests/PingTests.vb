@@ -5,15 +5,15 @@ Public Class PingTests
     <Fact>
     Public Sub Reachable_address_shows_its_time_and_an_unanswerable_one_raises_the_alarm_and_a_mail()
         TestData.Fresh()
-        Using sink As New SmtpSink()
+        Using host As New TestHost(), sink As New SmtpSink()
             Dim settings As New CL_DB_Settings
             settings.SMTP_Daten_auslesen()
             settings.SMTP_Daten_Update(settings.smtp_id, "127.0.0.1", "monitor@example.com", "", "", "", 0, sink.Port, 0)
             settings.To_Mail_Eintragen("admin@example.com")
+            ' The program's start: the main window, whose grid the add forms refresh.
             Dim main As Form1 = Standard("Form1", True)
-            For Each c In {"ID", " ", "Sensor", "Details", "Alarm", "Actually", "Notification", "Last-Check", "Status", "Active"}
-                main.ds_sensors.Columns.Add(c)
-            Next
+            main.Show()
+            main.Timer_All.Stop()
             ' The empty label makes the resolver refuse the name here, without asking a name server.
             For Each adresse In {"127.0.0.1", "no..such"}
                 Using eingabe As New FR_PING
@@ -44,6 +44,7 @@ Public Class PingTests
             Dim mail = Assert.Single(sink.Messages)
             Assert.Equal(Environment.MachineName & ": no..such is unavailable", mail.Subject)
             Assert.StartsWith("no..such is unavailable from " & Environment.MachineName & " (", mail.Body)
+            main.Close()
         End Using
     End Sub
 End Class

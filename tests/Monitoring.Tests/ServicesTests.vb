@@ -18,10 +18,10 @@ Public Class ServicesTests
             settings.SMTP_Daten_auslesen()
             settings.SMTP_Daten_Update(settings.smtp_id, "127.0.0.1", "monitor@example.com", "", "", "", 0, sink.Port, 0)
             settings.To_Mail_Eintragen("admin@example.com")
+            ' The program's start: the main window, whose grid the add forms refresh.
             Dim main As Form1 = Standard("Form1", True)
-            For Each c In {"ID", " ", "Sensor", "Details", "Alarm", "Actually", "Notification", "Last-Check", "Status", "Active"}
-                main.ds_sensors.Columns.Add(c)
-            Next
+            main.Show()
+            main.Timer_All.Stop()
             Using auswahl As New FR_Services
                 auswahl.Show()
                 Dim liste As DataGridView = Teil(auswahl, "dgv_services")
@@ -47,11 +47,12 @@ Public Class ServicesTests
             Dim mail = Assert.Single(sink.Messages)
             Assert.Equal(Environment.MachineName & ": service wuauserv stopped", mail.Subject)
             Assert.StartsWith("Service Windows Update (wuauserv) on " & Environment.MachineName & " is stopped (", mail.Body)
+            main.Close()
         End Using
     End Sub
 
     <Fact>
-    Public Sub History_shows_only_the_changes_of_state_newest_first()
+    Public Sub History_shows_when_each_state_began()
         TestData.Fresh()
         Dim db As New CL_DB_Services
         db.Sensor_Service_eintragen("Spooler", "Print Spooler")
@@ -61,9 +62,8 @@ Public Class ServicesTests
 
         Using verlauf As New FR_Analyse_Service With {.Service_ID = 1}
             verlauf.Show()
-            Dim zeilen = CType(Teil(verlauf, "dgv_data"), DataGridView).Rows.Cast(Of DataGridViewRow)
-            Assert.Equal({"5", "4", "2"}, zeilen.Select(Function(r) CStr(r.Cells(0).Value)))
-            Assert.Equal({"running", "stopped", "running"}, zeilen.Select(Function(r) CStr(r.Cells(1).Value)))
+            Dim zeilen = CType(Teil(verlauf, "dgv_data"), DataGridView).Rows.Cast(Of DataGridViewRow).OrderBy(Function(r) CStr(r.Cells(0).Value))
+            Assert.Equal({"1 running", "3 stopped", "5 running"}, zeilen.Select(Function(r) r.Cells(0).Value & " " & r.Cells(1).Value))
         End Using
     End Sub
 

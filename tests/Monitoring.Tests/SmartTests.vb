@@ -8,10 +8,10 @@ Public Class SmartTests
             settings.SMTP_Daten_auslesen()
             settings.SMTP_Daten_Update(settings.smtp_id, "127.0.0.1", "monitor@example.com", "", "", "", 0, sink.Port, 0)
             settings.To_Mail_Eintragen("admin@example.com")
+            ' The program's start: the main window, whose grid the add forms refresh.
             Dim main As Form1 = Standard("Form1", True)
-            For Each c In {"ID", " ", "Sensor", "Details", "Alarm", "Actually", "Notification", "Last-Check", "Status", "Active"}
-                main.ds_sensors.Columns.Add(c)
-            Next
+            main.Show()
+            main.Timer_All.Stop()
             Using auswahl As New FR_Smart
                 auswahl.Show()
                 Dim platten As DataGridView = Teil(auswahl, "dgv_disks")
@@ -35,6 +35,7 @@ Public Class SmartTests
             Dim mail = Assert.Single(sink.Messages)
             Assert.Equal(Environment.MachineName & ": SMART WDC WD10EZEX Pred Fail", mail.Subject)
             Assert.StartsWith("Disk WDC WD10EZEX (WD-WCC6Y3XK1234) on " & Environment.MachineName & ": Pred Fail (", mail.Body)
+            main.Close()
         End Using
     End Sub
 End Class
