@@ -7,6 +7,7 @@ Imports System.IO
 ''' counters, which callers read after the call.
 ''' </summary>
 Public Class CL_DB_Backup
+    Inherits CL_DB_Sensor
 
     ''' <summary>
     ''' Columns: 0 ID, 1 Aktiv, 2 Alarm, 3 Mail.
@@ -32,91 +33,26 @@ Public Class CL_DB_Backup
     Public Daten(100000, 6) As String
     Public Daten_counter As Integer
 
-    Public MailTo(1000) As String
-    Public MailTo_Counter As Integer
-
-    Private locPathAndName As String = "databackup"
-
-    Private Function GetConnection(ByVal AccessDatabaseName As FileInfo) As OleDbConnection
-        Dim locConnectionstring As String = "Jet OLEDB:Global Partial Bulk Ops=2;"
-        locConnectionstring &= "Jet OLEDB:Registry Path=;"
-        locConnectionstring &= "Jet OLEDB:Database Locking Mode=1;"
-        locConnectionstring &= "Jet OLEDB:Database Password=<db-password>;"
-        locConnectionstring &= "Data Source=" & AccessDatabaseName.FullName & ";Password=;"
-        locConnectionstring &= "Jet OLEDB:Engine Type=5;"
-        locConnectionstring &= "Jet OLEDB:Global Bulk Transactions=1;"
-        locConnectionstring &= "Provider=""Microsoft.Jet.OLEDB.4.0"";"
-        locConnectionstring &= "Jet OLEDB:System database=;"
-        locConnectionstring &= "Jet OLEDB:SFP=False;"
-        locConnectionstring &= "Extended Properties=;"
-        locConnectionstring &= "Mode=Share Deny None;"
-        locConnectionstring &= "Jet OLEDB:New Database Password=;"
-        locConnectionstring &= "Jet OLEDB:Create System Database=False;"
-        locConnectionstring &= "Jet OLEDB:Compact Without Replica Repair=False;"
-        locConnectionstring &= "User ID=Admin;"
-        locConnectionstring &= "Jet OLEDB:Encrypt Database=False"
-
-        Return New OleDbConnection(locConnectionstring)
-    End Function
+    Public Sub New()
+        MyBase.New("databackup", "Sensor_Backup")
+    End Sub
 
     Public Sub Sensor_Backup_auslesen()
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT *  FROM [Sensor_Backup] ", mdbConnection)
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
-
-        Dim i As Integer = 0
-        Do While SQLQueryResult.Read()
-            Backups(i, 0) = SQLQueryResult.GetValue(0).ToString
-            Backups(i, 1) = SQLQueryResult.GetValue(1).ToString
-            Backups(i, 2) = SQLQueryResult.GetValue(2).ToString
-            Backups(i, 3) = SQLQueryResult.GetValue(3).ToString
-            i = i + 1
-        Loop
-        mdbConnection.Close()
-        Backup_Counter = i
+        Backup_Counter = Tabelle_lesen(Backups, "SELECT *  FROM [Sensor_Backup] ")
     End Sub
 
     ''' <summary>
     ''' A new sensor starts active with mail enabled.
     ''' </summary>
     Public Sub Sensor_Backup_eintragen()
-        Dim sql As String
-
-        sql = "INSERT INTO [Sensor_Backup] "
-
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-
-        sql &= "([Aktiv],[Mail]) VALUES ("
-        sql += "?,?)"
-        Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
-        SQLInsert.Parameters.AddWithValue("@Aktiv", 1)
-        SQLInsert.Parameters.AddWithValue("@Mail", 1)
-        mdbConnection.Open()
-
-        SQLInsert.ExecuteNonQuery()
-
-        mdbConnection.Close()
+        Ausfuehren("INSERT INTO [Sensor_Backup] ([Aktiv],[Mail]) VALUES (?,?)", 1, 1)
     End Sub
 
     ''' <summary>
     ''' There is one backup log, so the newest event is the same for every sensor ID.
     ''' </summary>
     Public Sub Sensor_aktiv_Backup_auslesen(ByVal sensorID As String)
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT top 1 * FROM [Data] Order by [TimeCreated] DESC, [RecordID] DESC", mdbConnection)
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
-
-        For i = 0 To 6
-            Backup_aktiv(i) = ""
-        Next
-        Do While SQLQueryResult.Read()
-            For i = 0 To 6
-                Backup_aktiv(i) = SQLQueryResult.GetValue(i).ToString
-            Next
-        Loop
-        mdbConnection.Close()
+        Zeile_lesen(Backup_aktiv, "SELECT top 1 * FROM [Data] Order by [TimeCreated] DESC, [RecordID] DESC")
     End Sub
 
     ''' <summary>
@@ -127,9 +63,7 @@ Public Class CL_DB_Backup
     Public Sub Get_Last_Backup()
         Dim Bewertung As New CL_Backup
         Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT *  FROM [Data] Order by [TimeCreated], [RecordID]", mdbConnection)
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
+        Dim SQLQueryResult As OleDbDataReader = Reader(mdbConnection, "SELECT *  FROM [Data] Order by [TimeCreated], [RecordID]")
 
         For i = 0 To 7
             last_backup(i) = ""
@@ -165,40 +99,12 @@ Public Class CL_DB_Backup
     ''' True when an event with this record ID of the backup log is stored.
     ''' </summary>
     Public Function ID_vorhanden(ByVal RecordID As String) As Boolean
-        Dim result As Boolean = False
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT [ID]  FROM [Data] WHERE [RecordID]= ?", mdbConnection)
-        commSQLQuery.Parameters.AddWithValue("@RecordID", CDbl(RecordID))
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
-        Do While SQLQueryResult.Read()
-            result = True
-        Loop
-        mdbConnection.Close()
-        Return result
+        Return Wert("SELECT [ID]  FROM [Data] WHERE [RecordID]= ?", CDbl(RecordID)) <> ""
     End Function
 
     Public Sub Backupeintrag_erstellen(ByVal RecordID As String, ByVal TimeCreated As Date?, ByVal EventID As String, ByVal Message As String, ByVal Mail As Integer, ByVal Timestamp As Date)
-        Dim sql As String
-
-        sql = "INSERT INTO [Data] "
-
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-
-        sql &= "([RecordID],[TimeCreated],[EventID],[Message],[Mail],[Timestamp]) VALUES ("
-        sql += "?,?,?,?,?,?)"
-        Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
-        SQLInsert.Parameters.AddWithValue("@RecordID", CDbl(RecordID))
-        SQLInsert.Parameters.AddWithValue("@TimeCreated", TimeCreated)
-        SQLInsert.Parameters.AddWithValue("@EventID", CDbl(EventID))
-        SQLInsert.Parameters.AddWithValue("@Message", Message)
-        SQLInsert.Parameters.AddWithValue("@Mail", Mail)
-        SQLInsert.Parameters.AddWithValue("@Timestamp", Timestamp)
-        mdbConnection.Open()
-
-        SQLInsert.ExecuteNonQuery()
-
-        mdbConnection.Close()
+        Ausfuehren("INSERT INTO [Data] ([RecordID],[TimeCreated],[EventID],[Message],[Mail],[Timestamp]) VALUES (?,?,?,?,?,?)",
+                   CDbl(RecordID), TimeCreated, CDbl(EventID), Message, Mail, Timestamp)
     End Sub
 
     ''' <summary>
@@ -217,175 +123,7 @@ Public Class CL_DB_Backup
     ''' Events of the same second keep the order of the log by their record ID.
     ''' </summary>
     Public Sub Daten_laden()
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT TOP 100000 *  FROM [Data] Order by [TimeCreated], [RecordID]", mdbConnection)
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
-
-        Dim i As Integer = 0
-        Do While SQLQueryResult.Read()
-            For n = 0 To 6
-                Daten(i, n) = SQLQueryResult.GetValue(n).ToString
-            Next
-            i = i + 1
-        Loop
-        mdbConnection.Close()
-        Daten_counter = i
-    End Sub
-
-    ''' <summary>
-    ''' Deletes only the sensor row; the events and recipients stay.
-    ''' </summary>
-    Public Sub Sensor_Loeschen(ByVal SensorID As String)
-        Dim sql As String
-
-        sql = "Delete * From Sensor_Backup "
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        sql += "WHERE [ID]= ?"
-        Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
-        SQLInsert.Parameters.AddWithValue("@ID", CDbl(SensorID))
-        mdbConnection.Open()
-
-        SQLInsert.ExecuteNonQuery()
-
-        mdbConnection.Close()
-    End Sub
-
-    ''' <summary>
-    ''' True only when the Mail flag is 1.
-    ''' </summary>
-    Public Function Mail_aktiv(ByVal SensorID As String) As Boolean
-        Return Spalte_auslesen("Mail", SensorID) = "1"
-    End Function
-
-    Public Sub Mail_Aktiv_Update(ByVal SensorID As String, ByVal Status As Integer)
-        Spalte_Update("Mail", SensorID, Status)
-    End Sub
-
-    ''' <summary>
-    ''' True only when the Aktiv flag is 1.
-    ''' </summary>
-    Public Function Sensor_Status_aktiv(ByVal SensorID As String) As Boolean
-        Return Spalte_auslesen("Aktiv", SensorID) = "1"
-    End Function
-
-    Public Sub Sensor_Aktiv_Status_Update(ByVal SensorID As String, ByVal Status As Integer)
-        Spalte_Update("Aktiv", SensorID, Status)
-    End Sub
-
-    Public Sub Interval_Update(ByVal SensorID As String, ByVal Interval As Integer)
-        Spalte_Update("Interval", SensorID, Interval)
-    End Sub
-
-    ''' <summary>
-    ''' 300 when the sensor is missing or its Interval is empty.
-    ''' </summary>
-    Public Function Get_Update_Interval(ByVal sensor_id As Integer) As Integer
-        Dim result As String = Spalte_auslesen("Interval", sensor_id)
-        If result = "" Then
-            Return 300
-        End If
-        Return CInt(result)
-    End Function
-
-    Public Function Get_Mail_Subject(ByVal sensor_id As Integer) As String
-        Return Spalte_auslesen("Mailsubject", sensor_id)
-    End Function
-
-    Public Function Get_Mail_Body(ByVal sensor_id As Integer) As String
-        Return Spalte_auslesen("Mailbody", sensor_id)
-    End Function
-
-    Public Sub Update_Mail_Subject(ByVal SensorID As Integer, ByVal Mailsubject As String)
-        Spalte_Update("Mailsubject", SensorID, Mailsubject)
-    End Sub
-
-    Public Sub Update_Mail_Body(ByVal SensorID As Integer, ByVal Mailbody As String)
-        Spalte_Update("Mailbody", SensorID, Mailbody)
-    End Sub
-
-    ''' <summary>
-    ''' Reads one column of the sensor row; "" when the row is missing or the value empty.
-    ''' </summary>
-    Private Function Spalte_auslesen(ByVal Spalte As String, ByVal SensorID As String) As String
-        Dim result As String = ""
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT [" & Spalte & "]  FROM [Sensor_Backup] WHERE [ID]= ?", mdbConnection)
-        commSQLQuery.Parameters.AddWithValue("@ID", CDbl(SensorID))
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
-        Do While SQLQueryResult.Read()
-            result = SQLQueryResult.GetValue(0).ToString
-        Loop
-        mdbConnection.Close()
-        Return result
-    End Function
-
-    Private Sub Spalte_Update(ByVal Spalte As String, ByVal SensorID As String, ByVal Wert As Object)
-        Dim sql As String
-
-        sql = "UPDATE [Sensor_Backup] SET "
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        sql &= "[" & Spalte & "]= ?"
-        sql &= " WHERE [ID]= ?"
-        Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
-        SQLInsert.Parameters.AddWithValue("@" & Spalte, Wert)
-        SQLInsert.Parameters.AddWithValue("@ID", CDbl(SensorID))
-        mdbConnection.Open()
-
-        SQLInsert.ExecuteNonQuery()
-
-        mdbConnection.Close()
-    End Sub
-
-    Public Sub Mail_To_Add(ByVal SensorID As Integer, ByVal MailTo As String)
-        Dim sql As String
-
-        sql = "INSERT INTO [MailTo] "
-
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-
-        sql &= "([SensorID],[To]) VALUES ("
-        sql += "?,?)"
-        Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
-        SQLInsert.Parameters.AddWithValue("@SensorID", SensorID)
-        SQLInsert.Parameters.AddWithValue("@To", MailTo)
-        mdbConnection.Open()
-
-        SQLInsert.ExecuteNonQuery()
-
-        mdbConnection.Close()
-    End Sub
-
-    Public Sub Mail_To_Delete(ByVal SensorID As String, ByVal MailTo As String)
-        Dim sql As String
-
-        sql = "Delete * From MailTo "
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        sql &= "WHERE [SensorID]= ? AND [To]= ?"
-        Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
-        SQLInsert.Parameters.AddWithValue("@SensorID", CDbl(SensorID))
-        SQLInsert.Parameters.AddWithValue("@To", MailTo)
-        mdbConnection.Open()
-
-        SQLInsert.ExecuteNonQuery()
-
-        mdbConnection.Close()
-    End Sub
-
-    Public Sub Get_All_Mail_To(ByVal sensor_id As Integer)
-        Dim i As Integer = 0
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT [To] FROM [MailTo] WHERE [SensorID]= ?", mdbConnection)
-        commSQLQuery.Parameters.AddWithValue("@SensorID", sensor_id)
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
-        Do While SQLQueryResult.Read()
-            MailTo(i) = SQLQueryResult.GetValue(0).ToString
-            i = i + 1
-        Loop
-        mdbConnection.Close()
-        MailTo_Counter = i
+        Daten_counter = Tabelle_lesen(Daten, "SELECT TOP 100000 *  FROM [Data] Order by [TimeCreated], [RecordID]")
     End Sub
 
 End Class

@@ -10,6 +10,7 @@ Imports System.IO
 ''' 8 Level, 9 Mail (1 = mail sent).
 ''' </summary>
 Public Class CL_DB_Events
+    Inherits CL_DB_Sensor
 
     Public Events(1000, 16) As String
     Public Event_Counter As Integer
@@ -24,66 +25,12 @@ Public Class CL_DB_Events
 
     Public Events_numbers As Integer
 
-    Public MailTo(1000) As String
-    Public MailTo_Counter As Integer
-
-    Private locPathAndName As String = "dataevent"
-
-    Private Function GetConnection(ByVal AccessDatabaseName As FileInfo) As OleDbConnection
-        Dim locConnectionstring As String = "Jet OLEDB:Global Partial Bulk Ops=2;"
-        locConnectionstring &= "Jet OLEDB:Registry Path=;"
-        locConnectionstring &= "Jet OLEDB:Database Locking Mode=1;"
-        locConnectionstring &= "Data Source=" & AccessDatabaseName.FullName & ";Password=;"
-        locConnectionstring &= "Jet OLEDB:Engine Type=5;"
-        locConnectionstring &= "Provider=""Microsoft.Jet.OLEDB.4.0"";"
-        locConnectionstring &= "Mode=Share Deny None;"
-        locConnectionstring &= "User ID=Admin;"
-        Return New OleDbConnection(locConnectionstring)
-    End Function
-
-    Private Function Reader(ByVal mdbConnection As OleDbConnection, ByVal sql As String, ByVal ParamArray values() As Object) As OleDbDataReader
-        Dim commSQLQuery As New OleDbCommand(sql, mdbConnection)
-        For Each value As Object In values
-            commSQLQuery.Parameters.AddWithValue("@p", value)
-        Next
-        mdbConnection.Open()
-        Return commSQLQuery.ExecuteReader()
-    End Function
-
-    Private Sub Ausfuehren(ByVal sql As String, ByVal ParamArray values() As Object)
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
-        For Each value As Object In values
-            SQLInsert.Parameters.AddWithValue("@p", value)
-        Next
-        mdbConnection.Open()
-        SQLInsert.ExecuteNonQuery()
-        mdbConnection.Close()
+    Public Sub New()
+        MyBase.New("dataevent", "Sensor_Events")
     End Sub
 
-    Private Function Wert(ByVal sql As String, ByVal ParamArray values() As Object) As String
-        Dim result As String = ""
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim SQLQueryResult As OleDbDataReader = Reader(mdbConnection, sql, values)
-        Do While SQLQueryResult.Read()
-            result = SQLQueryResult.GetValue(0).ToString
-        Loop
-        mdbConnection.Close()
-        Return result
-    End Function
-
     Public Sub Sensor_Events_auslesen()
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim SQLQueryResult As OleDbDataReader = Reader(mdbConnection, "SELECT * FROM [Sensor_Events] ORDER BY [ID]")
-        Dim i As Integer = 0
-        Do While SQLQueryResult.Read()
-            For col = 0 To 16
-                Events(i, col) = SQLQueryResult.GetValue(col).ToString
-            Next
-            i = i + 1
-        Loop
-        mdbConnection.Close()
-        Event_Counter = i
+        Event_Counter = Tabelle_lesen(Events, "SELECT * FROM [Sensor_Events] ORDER BY [ID]")
     End Sub
 
     Public Sub Sensor_auslesen_one(ByVal sensorID As String)
@@ -111,51 +58,21 @@ Public Class CL_DB_Events
     ''' Fills Events_aktiv with the sensor's stored events whose mail has not been sent yet.
     ''' </summary>
     Public Sub Sensor_aktiv_Events_auslesen(ByVal sensorID As String)
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim SQLQueryResult As OleDbDataReader = Reader(mdbConnection, "SELECT * FROM [Data] WHERE [Sensor_ID]= ? AND ([Mail] IS NULL OR [Mail]= 0) ORDER BY [Timestamp]", CDbl(sensorID))
-        Dim i As Integer = 0
-        Do While SQLQueryResult.Read()
-            For col = 0 To 9
-                Events_aktiv(i, col) = SQLQueryResult.GetValue(col).ToString
-            Next
-            i = i + 1
-        Loop
-        mdbConnection.Close()
-        Event_Counter_Aktiv = i
+        Event_Counter_Aktiv = Tabelle_lesen(Events_aktiv, "SELECT * FROM [Data] WHERE [Sensor_ID]= ? AND ([Mail] IS NULL OR [Mail]= 0) ORDER BY [Timestamp]", CDbl(sensorID))
     End Sub
 
     ''' <summary>
     ''' Fills Events_Last with the sensor's newest stored event, or empty strings when it has none.
     ''' </summary>
     Public Sub Sensor_aktiv_Events_auslesen_Last(ByVal sensorID As String)
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim SQLQueryResult As OleDbDataReader = Reader(mdbConnection, "SELECT TOP 1 * FROM [Data] WHERE [Sensor_ID]= ? ORDER BY [Timestamp] DESC", CDbl(sensorID))
-        For col = 0 To 9
-            Events_Last(col) = ""
-        Next
-        Do While SQLQueryResult.Read()
-            For col = 0 To 9
-                Events_Last(col) = SQLQueryResult.GetValue(col).ToString
-            Next
-        Loop
-        mdbConnection.Close()
+        Zeile_lesen(Events_Last, "SELECT TOP 1 * FROM [Data] WHERE [Sensor_ID]= ? ORDER BY [Timestamp] DESC", CDbl(sensorID))
     End Sub
 
     ''' <summary>
     ''' Fills Events_Analyse with the sensor's stored events, newest first.
     ''' </summary>
     Public Sub Sensor_Analyse_Events_auslesen(ByVal sensorID As String)
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim SQLQueryResult As OleDbDataReader = Reader(mdbConnection, "SELECT TOP 1000 * FROM [Data] WHERE [Sensor_ID]= ? ORDER BY [Timestamp] DESC", CDbl(sensorID))
-        Dim i As Integer = 0
-        Do While SQLQueryResult.Read()
-            For col = 0 To 9
-                Events_Analyse(i, col) = SQLQueryResult.GetValue(col).ToString
-            Next
-            i = i + 1
-        Loop
-        mdbConnection.Close()
-        Events_Analyse_Counter = i
+        Events_Analyse_Counter = Tabelle_lesen(Events_Analyse, "SELECT TOP 1000 * FROM [Data] WHERE [Sensor_ID]= ? ORDER BY [Timestamp] DESC", CDbl(sensorID))
     End Sub
 
     Public Sub Mail_Send_Update(ByVal RecordID As String)
@@ -186,80 +103,20 @@ Public Class CL_DB_Events
         Events_numbers = CInt(Wert("SELECT COUNT(*) FROM [Data] WHERE [Sensor_ID]= ? AND [Timestamp]>= ? AND [Timestamp]< ?", CDbl(sensorID), start, start.AddHours(1)))
     End Sub
 
-    Public Function Sensor_Status_aktiv(ByVal SensorID As String) As Boolean
-        Return Wert("SELECT [Aktiv] FROM [Sensor_Events] WHERE [ID]= ?", CDbl(SensorID)) = "1"
-    End Function
-
-    Public Sub Sensor_Aktiv_Status_Update(ByVal SensorID As String, ByVal Status As Integer)
-        Ausfuehren("UPDATE [Sensor_Events] SET [Aktiv]= ? WHERE [ID]= ?", Status, CDbl(SensorID))
-    End Sub
-
-    Public Function Mail_aktiv(ByVal SensorID As String) As Boolean
-        Return Wert("SELECT [Mail] FROM [Sensor_Events] WHERE [ID]= ?", CDbl(SensorID)) = "1"
-    End Function
-
-    Public Sub Mail_Aktiv_Update(ByVal SensorID As String, ByVal Status As Integer)
-        Ausfuehren("UPDATE [Sensor_Events] SET [Mail]= ? WHERE [ID]= ?", Status, CDbl(SensorID))
-    End Sub
-
-    Public Sub Sensor_Loeschen(ByVal SensorID As String)
-        Ausfuehren("DELETE * FROM [Sensor_Events] WHERE [ID]= ?", CDbl(SensorID))
+    ''' <summary>
+    ''' Deletes the sensor row with its stored events and recipients.
+    ''' </summary>
+    Public Overrides Sub Sensor_Loeschen(ByVal SensorID As String)
+        MyBase.Sensor_Loeschen(SensorID)
         Ausfuehren("DELETE * FROM [Data] WHERE [Sensor_ID]= ?", CDbl(SensorID))
         Ausfuehren("DELETE * FROM [MailTo] WHERE [SensorID]= ?", CStr(SensorID))
     End Sub
 
-    Public Function Get_Alarm_Status(ByVal sensor_id As Integer) As Boolean
-        Return Wert("SELECT [Alarm] FROM [Sensor_Events] WHERE [ID]= ?", sensor_id) <> ""
+    ''' <summary>
+    ''' True while the Alarm column holds any text.
+    ''' </summary>
+    Public Overrides Function Get_Alarm_Status(ByVal sensor_id As Integer) As Boolean
+        Return Spalte_auslesen("Alarm", sensor_id) <> ""
     End Function
-
-    Public Sub Alarm_Reset(ByVal SensorID As String)
-        Ausfuehren("UPDATE [Sensor_Events] SET [Alarm]= '' WHERE [ID]= ?", CDbl(SensorID))
-    End Sub
-
-    Public Function Get_Update_Interval(ByVal sensor_id As Integer) As Integer
-        Dim result As String = Wert("SELECT [Interval] FROM [Sensor_Events] WHERE [ID]= ?", sensor_id)
-        If result = "" Then Return 300
-        Return CInt(result)
-    End Function
-
-    Public Sub Interval_Update(ByVal SensorID As String, ByVal Interval As Integer)
-        Ausfuehren("UPDATE [Sensor_Events] SET [Interval]= ? WHERE [ID]= ?", Interval, CDbl(SensorID))
-    End Sub
-
-    Public Function Get_Mail_Subject(ByVal sensor_id As Integer) As String
-        Return Wert("SELECT [Mailsubject] FROM [Sensor_Events] WHERE [ID]= ?", sensor_id)
-    End Function
-
-    Public Function Get_Mail_Body(ByVal sensor_id As Integer) As String
-        Return Wert("SELECT [Mailbody] FROM [Sensor_Events] WHERE [ID]= ?", sensor_id)
-    End Function
-
-    Public Sub Update_Mail_Subject(ByVal SensorID As Integer, ByVal Mailsubject As String)
-        Ausfuehren("UPDATE [Sensor_Events] SET [Mailsubject]= ? WHERE [ID]= ?", Mailsubject, SensorID)
-    End Sub
-
-    Public Sub Update_Mail_Body(ByVal SensorID As Integer, ByVal Mailbody As String)
-        Ausfuehren("UPDATE [Sensor_Events] SET [Mailbody]= ? WHERE [ID]= ?", Mailbody, SensorID)
-    End Sub
-
-    Public Sub Get_All_Mail_To(ByVal sensor_id As Integer)
-        Dim i As Integer = 0
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim SQLQueryResult As OleDbDataReader = Reader(mdbConnection, "SELECT * FROM [MailTo] WHERE [SensorID]= ?", CStr(sensor_id))
-        Do While SQLQueryResult.Read()
-            MailTo(i) = SQLQueryResult.GetValue(2).ToString
-            i = i + 1
-        Loop
-        mdbConnection.Close()
-        MailTo_Counter = i
-    End Sub
-
-    Public Sub Mail_To_Add(ByVal SensorID As Integer, ByVal MailTo As String)
-        Ausfuehren("INSERT INTO [MailTo] ([SensorID],[To]) VALUES (?,?)", CStr(SensorID), MailTo)
-    End Sub
-
-    Public Sub Mail_To_Delete(ByVal SensorID As String, ByVal MailTo As String)
-        Ausfuehren("DELETE * FROM [MailTo] WHERE [SensorID]= ? AND [To]= ?", CStr(SensorID), MailTo)
-    End Sub
 
 End Class

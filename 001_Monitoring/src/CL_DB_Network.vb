@@ -7,6 +7,7 @@ Imports System.IO
 ''' in one second.
 ''' </summary>
 Public Class CL_DB_Network
+    Inherits CL_DB_Sensor
 
     ''' <summary>
     ''' Columns: 0 ID, 1 MAC, 2 Networkadapter, 3 Aktiv, 4 Alarm, 5 Mail.
@@ -28,293 +29,39 @@ Public Class CL_DB_Network
     Public Download_Max As Double
     Public Upload_Max As Double
 
-    Public MailTo(1000) As String
-    Public MailTo_Counter As Integer
-
-    Private locPathAndName As String = "datanetwork"
-
-    Private Function GetConnection(ByVal AccessDatabaseName As FileInfo) As OleDbConnection
-        Dim locConnectionstring As String = "Jet OLEDB:Global Partial Bulk Ops=2;"
-        locConnectionstring &= "Jet OLEDB:Registry Path=;"
-        locConnectionstring &= "Jet OLEDB:Database Locking Mode=1;"
-        locConnectionstring &= "Jet OLEDB:Database Password=<db-password>;"
-        locConnectionstring &= "Data Source=" & AccessDatabaseName.FullName & ";Password=;"
-        locConnectionstring &= "Jet OLEDB:Engine Type=5;"
-        locConnectionstring &= "Jet OLEDB:Global Bulk Transactions=1;"
-        locConnectionstring &= "Provider=""Microsoft.Jet.OLEDB.4.0"";"
-        locConnectionstring &= "Jet OLEDB:System database=;"
-        locConnectionstring &= "Jet OLEDB:SFP=False;"
-        locConnectionstring &= "Extended Properties=;"
-        locConnectionstring &= "Mode=Share Deny None;"
-        locConnectionstring &= "Jet OLEDB:New Database Password=;"
-        locConnectionstring &= "Jet OLEDB:Create System Database=False;"
-        locConnectionstring &= "Jet OLEDB:Compact Without Replica Repair=False;"
-        locConnectionstring &= "User ID=Admin;"
-        locConnectionstring &= "Jet OLEDB:Encrypt Database=False"
-
-        Return New OleDbConnection(locConnectionstring)
-    End Function
+    Public Sub New()
+        MyBase.New("datanetwork", "Sensor_Network")
+    End Sub
 
     Public Sub Sensor_Network_auslesen()
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT *  FROM [Sensor_Network] ", mdbConnection)
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
-
-        Dim i As Integer = 0
-        Do While SQLQueryResult.Read()
-            For col = 0 To 5
-                Network(i, col) = SQLQueryResult.GetValue(col).ToString
-            Next
-            i = i + 1
-        Loop
-        mdbConnection.Close()
-        Network_Counter = i
+        Network_Counter = Tabelle_lesen(Network, "SELECT *  FROM [Sensor_Network] ")
     End Sub
 
     Public Function ID_vorhanden(ByVal MAC As String) As Boolean
-        Dim result As Boolean = False
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT [ID]  FROM [Sensor_Network] WHERE [MAC]= ?", mdbConnection)
-        commSQLQuery.Parameters.AddWithValue("@MAC", MAC)
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
-        Do While SQLQueryResult.Read()
-            result = True
-        Loop
-        mdbConnection.Close()
-        Return result
+        Return Wert("SELECT [ID]  FROM [Sensor_Network] WHERE [MAC]= ?", MAC) <> ""
     End Function
 
     ''' <summary>
     ''' A new sensor starts active with mail enabled.
     ''' </summary>
     Public Sub Sensor_Network_eintragen(ByVal MAC As String, ByVal Networkadapter As String)
-        Dim sql As String
-
-        sql = "INSERT INTO [Sensor_Network] "
-
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-
-        sql &= "([MAC],[Networkadapter],[Aktiv],[Mail]) VALUES ("
-        sql += "?,?,?,?)"
-        Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
-        SQLInsert.Parameters.AddWithValue("@MAC", MAC)
-        SQLInsert.Parameters.AddWithValue("@Networkadapter", Networkadapter)
-        SQLInsert.Parameters.AddWithValue("@Aktiv", 1)
-        SQLInsert.Parameters.AddWithValue("@Mail", 1)
-        mdbConnection.Open()
-
-        SQLInsert.ExecuteNonQuery()
-
-        mdbConnection.Close()
+        Ausfuehren("INSERT INTO [Sensor_Network] ([MAC],[Networkadapter],[Aktiv],[Mail]) VALUES (?,?,?,?)", MAC, Networkadapter, 1, 1)
     End Sub
 
     Public Sub Network_erstellen(ByVal SensorID As String, ByVal Download As Double, ByVal Upload As Double)
-        Dim sql As String
-
-        sql = "INSERT INTO [Data] "
-
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-
-        sql &= "([Sensor_ID],[Download],[Upload],[Timestamp]) VALUES ("
-        sql += "?,?,?,?)"
-        Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
-        SQLInsert.Parameters.AddWithValue("@Sensor_ID", SensorID)
-        SQLInsert.Parameters.AddWithValue("@Download", Download)
-        SQLInsert.Parameters.AddWithValue("@Upload", Upload)
-        SQLInsert.Parameters.AddWithValue("@Timestamp", CStr(Date.Now))
-        mdbConnection.Open()
-
-        SQLInsert.ExecuteNonQuery()
-
-        mdbConnection.Close()
+        Ausfuehren("INSERT INTO [Data] ([Sensor_ID],[Download],[Upload],[Timestamp]) VALUES (?,?,?,?)", SensorID, Download, Upload, CStr(Date.Now))
     End Sub
 
     Public Sub Sensor_aktiv_Network_auslesen(ByVal sensorID As String)
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        aktiv_status = False
-        Dim commSQLQuery As New OleDbCommand("SELECT top 1 * FROM [Data] WHERE [Sensor_ID]= ? Order by [ID] DESC", mdbConnection)
-        commSQLQuery.Parameters.AddWithValue("@Sensor_ID", CDbl(sensorID))
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
-
-        For col = 0 To 4
-            Network_Aktiv(col) = ""
-        Next
-
-        Do While SQLQueryResult.Read()
-            aktiv_status = True
-            For col = 0 To 4
-                Network_Aktiv(col) = SQLQueryResult.GetValue(col).ToString
-            Next
-        Loop
-        mdbConnection.Close()
-
+        aktiv_status = Zeile_lesen(Network_Aktiv, "SELECT top 1 * FROM [Data] WHERE [Sensor_ID]= ? Order by [ID] DESC", CDbl(sensorID))
     End Sub
 
     Public Sub Sensor_graph_Volume_auslesen(ByVal sensorID As String, ByVal Datum As Date)
-        Download_Max = 0
-        Upload_Max = 0
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT *  FROM [Data] WHERE [Sensor_ID]= ? ", mdbConnection)
-        commSQLQuery.Parameters.AddWithValue("@Sensor_ID", CDbl(sensorID))
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
-        Do While SQLQueryResult.Read()
-            If Datum.ToShortDateString = CDate(SQLQueryResult.GetValue(4).ToString()).ToShortDateString Then
-                Download_Max = Math.Max(Download_Max, CDbl(SQLQueryResult.GetValue(2).ToString()))
-                Upload_Max = Math.Max(Upload_Max, CDbl(SQLQueryResult.GetValue(3).ToString()))
-            End If
-        Loop
-        mdbConnection.Close()
-
+        Maxima_lesen(sensorID, Datum, Nothing, Download_Max, Upload_Max)
     End Sub
 
     Public Sub Sensor_graph_Volume_auslesen24(ByVal sensorID As String, ByVal Datum As Date, ByVal hour As Integer)
-        Download_Max = 0
-        Upload_Max = 0
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT *  FROM [Data] WHERE [Sensor_ID]= ? ", mdbConnection)
-        commSQLQuery.Parameters.AddWithValue("@Sensor_ID", CDbl(sensorID))
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
-        Do While SQLQueryResult.Read()
-            If Datum.ToShortDateString = CDate(SQLQueryResult.GetValue(4).ToString()).ToShortDateString Then
-                If hour = CDate(SQLQueryResult.GetValue(4).ToString()).Hour Then
-                    Download_Max = Math.Max(Download_Max, CDbl(SQLQueryResult.GetValue(2).ToString()))
-                    Upload_Max = Math.Max(Upload_Max, CDbl(SQLQueryResult.GetValue(3).ToString()))
-                End If
-            End If
-        Loop
-        mdbConnection.Close()
-
-    End Sub
-
-    ''' <summary>
-    ''' Deletes only the sensor row; its readings and recipients stay.
-    ''' </summary>
-    Public Sub Sensor_Loeschen(ByVal SensorID As String)
-        Dim sql As String
-
-        sql = "Delete * From Sensor_Network "
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        sql += "WHERE [ID]= ?"
-        Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
-        SQLInsert.Parameters.AddWithValue("@ID", CDbl(SensorID))
-        mdbConnection.Open()
-
-        SQLInsert.ExecuteNonQuery()
-
-        mdbConnection.Close()
-    End Sub
-
-    Public Function Sensor_Status_aktiv(ByVal SensorID As String) As Boolean
-        Return Spalte_auslesen("Aktiv", SensorID) = "1"
-    End Function
-
-    Public Sub Sensor_Aktiv_Status_Update(ByVal SensorID As String, ByVal Status As Integer)
-        Spalte_Update("Aktiv", SensorID, Status)
-    End Sub
-
-    Public Function Get_Mail_Subject(ByVal sensor_id As Integer) As String
-        Return Spalte_auslesen("Mailsubject", sensor_id)
-    End Function
-
-    Public Function Get_Mail_Body(ByVal sensor_id As Integer) As String
-        Return Spalte_auslesen("Mailbody", sensor_id)
-    End Function
-
-    Public Sub Update_Mail_Subject(ByVal SensorID As Integer, ByVal Mailsubject As String)
-        Spalte_Update("Mailsubject", SensorID, Mailsubject)
-    End Sub
-
-    Public Sub Update_Mail_Body(ByVal SensorID As Integer, ByVal Mailbody As String)
-        Spalte_Update("Mailbody", SensorID, Mailbody)
-    End Sub
-
-    ''' <summary>
-    ''' Reads one column of the sensor row; "" when the row is missing or the value empty.
-    ''' </summary>
-    Private Function Spalte_auslesen(ByVal Spalte As String, ByVal SensorID As String) As String
-        Dim result As String = ""
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT [" & Spalte & "]  FROM [Sensor_Network] WHERE [ID]= ?", mdbConnection)
-        commSQLQuery.Parameters.AddWithValue("@ID", CDbl(SensorID))
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
-        Do While SQLQueryResult.Read()
-            result = SQLQueryResult.GetValue(0).ToString
-        Loop
-        mdbConnection.Close()
-        Return result
-    End Function
-
-    Private Sub Spalte_Update(ByVal Spalte As String, ByVal SensorID As String, ByVal Wert As Object)
-        Dim sql As String
-
-        sql = "UPDATE [Sensor_Network] SET "
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        sql &= "[" & Spalte & "]= ?"
-        sql &= " WHERE [ID]= ?"
-        Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
-        SQLInsert.Parameters.AddWithValue("@" & Spalte, Wert)
-        SQLInsert.Parameters.AddWithValue("@ID", CDbl(SensorID))
-        mdbConnection.Open()
-
-        SQLInsert.ExecuteNonQuery()
-
-        mdbConnection.Close()
-    End Sub
-
-    Public Sub Mail_To_Add(ByVal SensorID As Integer, ByVal MailTo As String)
-        Dim sql As String
-
-        sql = "INSERT INTO [MailTo] "
-
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-
-        sql &= "([SensorID],[To]) VALUES ("
-        sql += "?,?)"
-        Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
-        SQLInsert.Parameters.AddWithValue("@SensorID", SensorID)
-        SQLInsert.Parameters.AddWithValue("@To", MailTo)
-        mdbConnection.Open()
-
-        SQLInsert.ExecuteNonQuery()
-
-        mdbConnection.Close()
-    End Sub
-
-    Public Sub Mail_To_Delete(ByVal SensorID As String, ByVal MailTo As String)
-        Dim sql As String
-
-        sql = "Delete * From MailTo "
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        sql &= "WHERE [SensorID]= ? AND [To]= ?"
-        Dim SQLInsert As New OleDbCommand(sql, mdbConnection)
-        SQLInsert.Parameters.AddWithValue("@SensorID", CDbl(SensorID))
-        SQLInsert.Parameters.AddWithValue("@To", MailTo)
-        mdbConnection.Open()
-
-        SQLInsert.ExecuteNonQuery()
-
-        mdbConnection.Close()
-    End Sub
-
-    Public Sub Get_All_Mail_To(ByVal sensor_id As Integer)
-        Dim i As Integer = 0
-        Dim mdbConnection As OleDbConnection = GetConnection(New FileInfo(locPathAndName))
-        Dim commSQLQuery As New OleDbCommand("SELECT [To] FROM [MailTo] WHERE [SensorID]= ?", mdbConnection)
-        commSQLQuery.Parameters.AddWithValue("@SensorID", sensor_id)
-        mdbConnection.Open()
-        Dim SQLQueryResult As OleDbDataReader = commSQLQuery.ExecuteReader()
-        Do While SQLQueryResult.Read()
-            MailTo(i) = SQLQueryResult.GetValue(0).ToString
-            i = i + 1
-        Loop
-        mdbConnection.Close()
-        MailTo_Counter = i
+        Maxima_lesen(sensorID, Datum, hour, Download_Max, Upload_Max)
     End Sub
 
 End Class

@@ -1,37 +1,24 @@
 Public Class DhcpTests
 
-    Private Shared Function Zelle(grid As DataGridView, id As String, spalte As Integer) As String
-        Return CStr(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = id).Cells(spalte).Value)
-    End Function
-
     <Fact>
     Public Sub Too_few_free_addresses_and_a_stopped_service_each_raise_their_alarm_and_mail()
         TestData.Fresh()
-        Using host As New TestHost("services", "DHCPServer|DHCP Server|Running", "dhcp", "5"), sink As New SmtpSink()
-            Dim settings As New CL_DB_Settings
-            settings.SMTP_Daten_auslesen()
-            settings.SMTP_Daten_Update(settings.smtp_id, "127.0.0.1", "monitor@example.com", "", "", "", 0, sink.Port, 0)
-            settings.To_Mail_Eintragen("admin@example.com")
-            Call New CL_Lizenz().Demo_Start()
-            Dim main = CType(Standard("Form1", neu:=True), Form1)
-            For Each c In {"ID", " ", "Sensor", "Details", "Alarm", "Actually", "Notification", "Last-Check", "Status", "Active"}
-                main.ds_sensors.Columns.Add(c)
-            Next
+        Using host As New TestHost("services", "DHCPServer|DHCP Server|Running", "dhcp", "5"), sink = Mailserver()
+            Hauptfenster()
 
             ' Add Sensor → Windows Server → DHCP: the service, and an alarm below 10 free addresses.
             Dim auswahl = Standard("FR_Sensors_WindowsServer", neu:=True)
             Dim dhcp = Standard("FR_DHCP", neu:=True)
             auswahl.Show()
-            CType(Teil(auswahl, "bt_dhcp"), Button).PerformClick()
+            Klick(auswahl, "bt_dhcp")
             Assert.Equal("Free IP Addresses: 5", Teil(dhcp, "lb_free").Text)
             CType(Teil(dhcp, "cb_service"), CheckBox).Checked = True
             CType(Teil(dhcp, "cb_ip"), CheckBox).Checked = True
             Teil(dhcp, "cb_anzhal").Text = "10"
-            CType(Teil(dhcp, "bt_add"), Button).PerformClick()
+            Klick(dhcp, "bt_add")
 
-            Dim grid = CType(Teil(main, "dgv_sensor"), DataGridView)
-            Assert.Equal("running", Zelle(grid, "dhcpsc1", 5))
-            Assert.StartsWith("ALARM", Zelle(grid, "dhcpip1", 8))
+            Assert.Equal("running", Sensorzeile("dhcpsc1").Cells(5).Value)
+            Assert.StartsWith("ALARM", CStr(Sensorzeile("dhcpip1").Cells(8).Value))
             Dim mail = Assert.Single(sink.Messages)
             Assert.Equal({"admin@example.com"}, mail.To)
             Assert.Equal(Environment.MachineName & ": DHCP alarm 5", mail.Subject)

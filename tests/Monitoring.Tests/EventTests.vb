@@ -1,46 +1,35 @@
-Imports System.Reflection
 Imports System.Diagnostics
 
 Public Class EventTests
 
-    ' A new default Form1 with its grid as Form1_Load builds it: the columns, then DGV_einlesen.
-    Private Shared Function Hauptfenster_mit_Sensoren() As DataGridView
-        Dim main As Form1 = Fenster.Standard("Form1", True)
-        For Each c In {"ID", " ", "Sensor", "Details", "Alarm", "Actually", "Notification", "Last-Check", "Status", "Active"}
-            main.ds_sensors.Columns.Add(c)
-        Next
-        main.DGV_einlesen()
-        Return Fenster.Teil(main, "dgv_sensor")
-    End Function
-
     <Fact>
     Public Sub Matching_new_event_is_stored_mailed_once_and_listed()
         TestData.Fresh()
-        Using host As New TestHost(), sink As New SmtpSink()
-            Dim settings As New CL_DB_Settings
-            settings.SMTP_Daten_auslesen()
-            settings.SMTP_Daten_Update(settings.smtp_id, "127.0.0.1", "monitor@example.com", "", "", "", 0, sink.Port, 0)
-            settings.To_Mail_Eintragen("admin@example.com")
+        Using host As New TestHost(), sink = Mailserver()
             EventLog.WriteEntry("Setup", "installed", EventLogEntryType.Information, 1)
-
-            Dim grid = Hauptfenster_mit_Sensoren()
+            Hauptfenster()
 
             ' Add Sensor → Event Log: pick the log, then the level, source and ID.
-            Dim auswahl As Form = Fenster.Standard("FR_EventLog", True)
+            Dim auswahl As Form = Standard("FR_EventLog", True)
             auswahl.Show()
-            Dim logs As DataGridView = Fenster.Teil(auswahl, "dgv_events")
-            Dim alle As CheckBox = Fenster.Teil(auswahl, "tb_inactive")
+            Dim logs As DataGridView = Teil(auswahl, "dgv_events")
+            Dim alle As CheckBox = Teil(auswahl, "tb_inactive")
             alle.Checked = True
-            Assert.Equal({"Application"}, logs.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+            Assert.Equal({"Application"}, Zeilen(logs, 0))
+            ' The main logs, read off the PowerShell table: a name with a space stays whole.
+            Using log As New EventLog("Windows PowerShell", ".", "PowerShell")
+                log.WriteEntry("Engine state is changed to Available.", EventLogEntryType.Information, 400)
+            End Using
             alle.Checked = False
-            logs.CurrentCell = logs.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "Application").Cells(0)
-            CType(Fenster.Teil(auswahl, "bt_next"), Button).PerformClick()
-            Dim filter As Form = Fenster.Standard("FR_Settings_Events")
-            Assert.Equal("Application", Fenster.Teil(filter, "lb_eventlog").Text)
-            CType(Fenster.Teil(filter, "cb_error"), CheckBox).Checked = True
-            Fenster.Teil(filter, "tb_source").Text = "Application Error"
-            Fenster.Teil(filter, "tb_id").Text = "1000"
-            CType(Fenster.Teil(filter, "bt_next"), Button).PerformClick()
+            Assert.Equal({"Application", "Windows PowerShell"}, Zeilen(logs, 0))
+            logs.CurrentCell = logs(0, 0)
+            Klick(auswahl, "bt_next")
+            Dim filter As Form = Standard("FR_Settings_Events")
+            Assert.Equal("Application", Teil(filter, "lb_eventlog").Text)
+            CType(Teil(filter, "cb_error"), CheckBox).Checked = True
+            Teil(filter, "tb_source").Text = "Application Error"
+            Teil(filter, "tb_id").Text = "1000"
+            Klick(filter, "bt_next")
 
             Dim db As New CL_DB_Events
             db.Sensor_Events_auslesen()
@@ -49,7 +38,7 @@ Public Class EventTests
 
             Dim sensor As New CL_Eventlog
             sensor.events_auslesen_aktiv()
-            Assert.Equal("-1", grid.Rows(0).Cells(8).Value)
+            Assert.Equal("-1", Sensorzeile("event1").Cells(8).Value)
 
             EventLog.WriteEntry("Application Error", "disk full", EventLogEntryType.Error, 1000)
             EventLog.WriteEntry("Application Error", "low space", EventLogEntryType.Warning, 1000)
@@ -61,14 +50,12 @@ Public Class EventTests
             Dim mail = Assert.Single(sink.Messages)
             Assert.Equal({"admin@example.com"}, mail.To)
             Assert.Contains("1000", mail.Body)
-            Assert.Equal("Last Event: 1000", grid.Rows(0).Cells(8).Value)
+            Assert.Equal("Last Event: 1000", Sensorzeile("event1").Cells(8).Value)
 
-            Dim analyse = Fenster.Standard("FR_Analyse_Events", True)
+            Dim analyse = Standard("FR_Analyse_Events", True)
             analyse.GetType().GetField("Event_ID").SetValue(analyse, 1)
             analyse.Show()
-            Dim liste As DataGridView = Fenster.Teil(analyse, "dgv_data")
-            Assert.Equal({"1000", "Application", "Application Error"}, Enumerable.Range(1, 3).Select(Function(c) CStr(liste.Rows(0).Cells(c).Value)))
-            Assert.Equal(1, liste.Rows.Count)
+            Assert.Equal({"1000 Application Application Error"}, Zeilen(Teil(analyse, "dgv_data"), 1, 2, 3))
             analyse.Close()
         End Using
     End Sub

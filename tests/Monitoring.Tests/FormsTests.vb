@@ -16,12 +16,10 @@ Public Class FormsTests
         Dim analyse As New FR_Analyse_CPU With {.CPU_ID = "1"}
         analyse.Show()
         Application.DoEvents()
-        Dim chart As Object = Fenster.Teil(analyse, "GunaChart1")
-        Dim sets As Object = chart.Datasets
-        Dim punkte = CType(sets(0).DataPoints, IEnumerable).Cast(Of Object).ToList
-        Assert.Equal(24, punkte.Count)
-        Assert.Equal(55.0, punkte.Max(Function(p) CDbl(p.Y)))
-        Using bild As New Bitmap(CInt(chart.Width), CInt(chart.Height))
+        Assert.Equal(24, Kurve(analyse).Count)
+        Assert.Equal(55.0, Kurve(analyse).Max(Function(p) p.Y))
+        Dim chart = Teil(analyse, "GunaChart1")
+        Using bild As New Bitmap(chart.Width, chart.Height)
             chart.DrawToBitmap(bild, New Rectangle(0, 0, bild.Width, bild.Height))
         End Using
         analyse.Close()

@@ -1,20 +1,7 @@
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Reflection
-Imports Mono.Data.Sqlite
 
 Public Class LicenceTests
-
-    ' Moves the first demo start in data1 by the given days (negative: into the past).
-    Private Shared Sub Demo_Start_verschieben(tage As Integer)
-        Using con As New SqliteConnection("Data Source=data1")
-            con.Open()
-            Using cmd As New SqliteCommand("UPDATE Demo SET Startdatum = datetime(Startdatum, @tage) WHERE ID = (SELECT MIN(ID) FROM Demo)", con)
-                cmd.Parameters.AddWithValue("@tage", tage & " days")
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
 
     <Fact>
     Public Sub Demo_counts_down_from_the_first_start_and_expires()
@@ -55,28 +42,14 @@ Public Class LicenceTests
         WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", port)
         Try
             TestData.Fresh()
-            Dim forms = GetType(Form1).Assembly.GetType("Monitoring.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-            forms.GetType().GetProperty("Form1").SetValue(forms, Nothing)
+            Standard("Form1", True)
             Dim form As New FR_Lizenz
             form.Show()
-            form.Controls.Find("tb_key", True).Single().Text = "AAAA-BBBB-CCCC-DDDD"
+            Teil(form, "tb_key").Text = "AAAA-BBBB-CCCC-DDDD"
 
-            ' The answer comes in a message box: a timer in its message loop reads and closes it.
-            Dim meldung As String = ""
-            Dim timer As New Timer With {.Interval = 100}
-            AddHandler timer.Tick,
-                Sub()
-                    Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
-                    If box Is Nothing Then Return
-                    timer.Stop()
-                    meldung = CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
-                    box.Close()
-                End Sub
-            timer.Start()
-            CType(form.Controls.Find("bt_activate", True).Single(), Button).PerformClick()
-
-            Assert.Equal("Activation server not reachable!", meldung)
-            Assert.True(form.Controls.Find("tb_key", True).Single().Visible)
+            ' The answer comes in a message box.
+            Assert.Equal({"Activation server not reachable!"}, Klick(form, "bt_activate"))
+            Assert.True(Teil(form, "tb_key").Visible)
             Dim lizenz As New CL_Lizenz
             Assert.Equal("", lizenz.Lizenz_auslesen_DB(lizenz.HardwareID()))
             form.Close()

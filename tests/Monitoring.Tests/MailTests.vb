@@ -1,26 +1,4 @@
-Imports System.Reflection
-
 Public Class MailTests
-
-    ' The default form instances of this thread, which the program's code uses (Form1.lb_demo,
-    ' FR_Settings.bt_mail); neu gives a fresh one.
-    Private Shared Function Standard(name As String, Optional neu As Boolean = False) As Form
-        Dim forms = GetType(Form1).Assembly.GetType("Monitoring.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-        If neu Then forms.GetType().GetProperty(name).SetValue(forms, Nothing)
-        Return forms.GetType().GetProperty(name).GetValue(forms)
-    End Function
-
-    Private Shared Function Teil(form As Control, name As String) As Control
-        Return form.Controls.Find(name, True).Single()
-    End Function
-
-    Private Shared Sub Klick(form As Control, name As String)
-        CType(Teil(form, name), Button).PerformClick()
-    End Sub
-
-    Private Shared Function Adressen(grid As DataGridView) As String()
-        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
-    End Function
 
     <Fact>
     Public Sub Test_button_of_the_mail_server_form_sends_through_the_test_mail_form()
@@ -60,11 +38,7 @@ Public Class MailTests
     <Fact>
     Public Sub Alarm_mail_goes_to_the_sensors_recipients_else_to_the_global_ones()
         TestData.Fresh()
-        Using sink As New SmtpSink()
-            Dim settings As New CL_DB_Settings
-            settings.SMTP_Daten_auslesen()
-            settings.SMTP_Daten_Update(settings.smtp_id, "127.0.0.1", "monitor@example.test", "Monitoring", "", "", 0, sink.Port, 0)
-            settings.To_Mail_Eintragen("global@example.test")
+        Using sink = Mailserver()
             Dim rds As New CL_DB_User
             rds.Mail_To_Add(1, "own@example.test")
 
@@ -81,7 +55,7 @@ Public Class MailTests
             Assert.Equal({"own@example.test"}, received(0).To)
             Assert.Equal("RDS alarm", received(0).Subject)
             Assert.Equal("termservice stopped", received(0).Body)
-            Assert.Equal({"global@example.test"}, received(1).To)
+            Assert.Equal({"admin@example.com"}, received(1).To)
         End Using
     End Sub
 
@@ -107,15 +81,15 @@ Public Class MailTests
         Dim form As New FR_Settings_Recipient With {.sensorname = key, .sensor_id = 7}
         form.Show()
         Dim grid = CType(Teil(form, "DGV_Mail_Addresses"), DataGridView)
-        Assert.Equal({"global@example.test"}, Adressen(grid))
+        Assert.Equal({"global@example.test"}, Zeilen(grid, 0))
 
         Teil(form, "TXB_Mail").Text = "own@example.test"
         Klick(form, "BT_Add")
-        Assert.Equal({"own@example.test"}, Adressen(grid))
+        Assert.Equal({"own@example.test"}, Zeilen(grid, 0))
 
         grid.CurrentCell = grid.Rows(0).Cells(0)
         Klick(form, "BT_Delete")
-        Assert.Equal({"global@example.test"}, Adressen(grid))
+        Assert.Equal({"global@example.test"}, Zeilen(grid, 0))
         form.Close()
     End Sub
 
@@ -130,12 +104,12 @@ Public Class MailTests
 
         Teil(form, "TXB_Mail").Text = "admin@example.test"
         Klick(form, "BT_Add")
-        Assert.Equal({"admin@example.test"}, Adressen(grid))
+        Assert.Equal({"admin@example.test"}, Zeilen(grid, 0))
         Assert.Equal("Demo days left: 30", banner.Text)
 
         grid.CurrentCell = grid.Rows(0).Cells(0)
         Klick(form, "BT_Delete")
-        Assert.Empty(Adressen(grid))
+        Assert.Empty(Zeilen(grid, 0))
         Dim settings As New CL_DB_Settings
         settings.To_Mails_auslesen()
         Assert.Equal(0, settings.to_mail_counter)

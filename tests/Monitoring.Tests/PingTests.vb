@@ -1,25 +1,16 @@
-Imports System.Text.RegularExpressions
-
 Public Class PingTests
 
     <Fact>
     Public Sub Reachable_address_shows_its_time_and_an_unanswerable_one_raises_the_alarm_and_a_mail()
         TestData.Fresh()
-        Using host As New TestHost(), sink As New SmtpSink()
-            Dim settings As New CL_DB_Settings
-            settings.SMTP_Daten_auslesen()
-            settings.SMTP_Daten_Update(settings.smtp_id, "127.0.0.1", "monitor@example.com", "", "", "", 0, sink.Port, 0)
-            settings.To_Mail_Eintragen("admin@example.com")
-            ' The program's start: the main window, whose grid the add forms refresh.
-            Dim main As Form1 = Standard("Form1", True)
-            main.Show()
-            main.Timer_All.Stop()
+        Using host As New TestHost(), sink = Mailserver()
+            Hauptfenster()
             ' The empty label makes the resolver refuse the name here, without asking a name server.
             For Each adresse In {"127.0.0.1", "no..such"}
                 Using eingabe As New FR_PING
                     eingabe.Show()
                     Teil(eingabe, "tb_ip").Text = adresse
-                    CType(Teil(eingabe, "bt_add"), Button).PerformClick()
+                    Klick(eingabe, "bt_add")
                 End Using
             Next
             Dim ping As New CL_Ping
@@ -27,11 +18,9 @@ Public Class PingTests
 
             ping.ping_auslesen_aktiv()
 
-            Dim grid As DataGridView = Teil(main, "dgv_sensor")
-            Dim zeile = Function(id As String) grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "ping" & id)
-            Assert.Matches("^127\.0\.0\.1 - \d+ ms$", CStr(zeile("1").Cells(8).Value))
+            Assert.Matches("^127\.0\.0\.1 - \d+ ms$", CStr(Sensorzeile("ping1").Cells(8).Value))
             Assert.False(db.Get_Alarm_Status(1))
-            Assert.StartsWith("ALARM", CStr(zeile("2").Cells(8).Value))
+            Assert.StartsWith("ALARM", CStr(Sensorzeile("ping2").Cells(8).Value))
             Assert.True(db.Get_Alarm_Status(2))
 
             ' A fast reply measures 0 ms: that is an answer, not a failure (-100).
@@ -39,12 +28,11 @@ Public Class PingTests
             ping.ping_auslesen_aktiv()
             sink.Stop()
 
-            Assert.Equal("127.0.0.1 - 0 ms", zeile("1").Cells(8).Value)
+            Assert.Equal("127.0.0.1 - 0 ms", Sensorzeile("ping1").Cells(8).Value)
             Assert.False(db.Get_Alarm_Status(1))
             Dim mail = Assert.Single(sink.Messages)
             Assert.Equal(Environment.MachineName & ": no..such is unavailable", mail.Subject)
             Assert.StartsWith("no..such is unavailable from " & Environment.MachineName & " (", mail.Body)
-            main.Close()
         End Using
     End Sub
 End Class

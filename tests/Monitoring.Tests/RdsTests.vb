@@ -1,24 +1,9 @@
-Imports System.Reflection
-
 Public Class RdsTests
 
     ' The five RDS services of the host, the licensing service in the given state.
     Private Const Dienste As String = "RDMS|Remote Desktop Management|Running" & vbLf & "TScPubRPC|RemoteApp and Desktop Connection Management|Running" & vbLf &
         "Tssdis|Remote Desktop Connection Broker|Running" & vbLf & "TermService|Remote Desktop Services|Running" & vbLf & "TermServLicensing|Remote Desktop Licensing|"
     Private Const Administrator As String = ">Administrator|rdp-tcp#0|2|Active|.|1/15/2024 9:12 AM"
-
-    Private Shared Function Hauptfenster() As Form1
-        Dim main = CType(Standard("Form1", neu:=True), Form1)
-        For Each c In {"ID", " ", "Sensor", "Details", "Alarm", "Actually", "Notification", "Last-Check", "Status", "Active"}
-            main.ds_sensors.Columns.Add(c)
-        Next
-        Return main
-    End Function
-
-    Private Shared Function Zeilen(form As Form, grid As String, ParamArray spalten As Integer()) As String()
-        Dim rows = CType(Teil(form, grid), DataGridView).Rows.Cast(Of DataGridViewRow)
-        Return rows.Select(Function(r) String.Join(" ", spalten.Select(Function(s) CStr(r.Cells(s).Value)))).OrderBy(Function(z) z).ToArray
-    End Function
 
     <Fact>
     Public Sub Users_logging_on_and_off_are_listed_with_their_logons_and_the_count()
@@ -29,10 +14,10 @@ Public Class RdsTests
             Dim auswahl = Standard("FR_Sensors_WindowsServer", neu:=True)
             Dim rds = Standard("FR_RDS", neu:=True)
             auswahl.Show()
-            CType(Teil(auswahl, "bt_rds"), Button).PerformClick()
+            Klick(auswahl, "bt_rds")
             Assert.Equal("2", Teil(rds, "lb_user").Text)
             Assert.Equal(5, CType(Teil(rds, "dgv_services"), DataGridView).Rows.Count)
-            CType(Teil(rds, "bt_add"), Button).PerformClick()
+            Klick(rds, "bt_add")
 
             ' anna.berg logs off; the next collection records it.
             File.WriteAllText(Path.Combine(host.Folder, "sessions"), Administrator)
@@ -41,18 +26,17 @@ Public Class RdsTests
             Dim analyse = CType(Standard("FR_Analyse_RDS", neu:=True), FR_Analyse_RDS)
             analyse.RDS_ID = "1"
             analyse.Show()
-            Assert.Equal({"administrator", "anna.berg"}, Zeilen(analyse, "dgv_user", 1))
-            Assert.Equal({"administrator logon", "anna.berg logon", "anna.berg logout"}, Zeilen(analyse, "dgv_logon", 1, 2))
+            Dim benutzer As DataGridView = Teil(analyse, "dgv_user")
+            Assert.Equal({"administrator", "anna.berg"}, Zeilen(benutzer, 1))
+            Assert.Equal({"administrator logon", "anna.berg logon", "anna.berg logout"}, Zeilen(Teil(analyse, "dgv_logon"), 1, 2).OrderBy(Function(z) z))
             Dim db As New CL_DB_User
             db.Sensor_graph_Volume_auslesen24("1", Date.Today, Date.Now.Hour)
             Assert.Equal({1, 2}, {db.User_Min, db.User_Max})
 
             ' A double-click on a user lists that user's logons and logoffs.
-            Dim benutzer = CType(Teil(analyse, "dgv_user"), DataGridView)
-            benutzer.CurrentCell = benutzer.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "anna.berg").Cells(1)
             Dim logons = Standard("FR_Analyse_User_Logons", neu:=True)
-            analyse.GetType().GetMethod("dgv_user_CellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(analyse, {benutzer, Nothing})
-            Assert.Equal({"anna.berg logon", "anna.berg logout"}, Zeilen(logons, "dgv_logons", 0, 1))
+            Doppelklick(benutzer(1, 1))
+            Assert.Equal({"anna.berg logon", "anna.berg logout"}, Zeilen(Teil(logons, "dgv_logons"), 0, 1).OrderBy(Function(z) z))
             logons.Close()
             analyse.Close()
         End Using
@@ -61,16 +45,12 @@ Public Class RdsTests
     <Fact>
     Public Sub A_stopped_service_raises_the_alarm_mails_once_and_shows_in_the_service_history()
         TestData.Fresh()
-        Using host As New TestHost("services", Dienste & "Running"), sink As New SmtpSink()
-            Dim settings As New CL_DB_Settings
-            settings.SMTP_Daten_auslesen()
-            settings.SMTP_Daten_Update(settings.smtp_id, "127.0.0.1", "monitor@example.com", "", "", "", 0, sink.Port, 0)
-            settings.To_Mail_Eintragen("admin@example.com")
+        Using host As New TestHost("services", Dienste & "Running"), sink = Mailserver()
             Dim db As New CL_DB_User
             db.Sensor_eintragen()
             Dim user As New CL_User
             user.aktualisieren_aktiv()
-            Hauptfenster().DGV_einlesen()
+            Hauptfenster()
 
             File.WriteAllText(Path.Combine(host.Folder, "services"), Dienste & "Stopped")
             For i = 1 To 2
@@ -89,9 +69,9 @@ Public Class RdsTests
             Dim verlauf = Standard("FR_Analyse_RDS_Services", neu:=True)
             analyse.RDS_ID = "1"
             analyse.Show()
-            CType(Teil(analyse, "bt_rds_services"), Button).PerformClick()
+            Klick(analyse, "bt_rds_services")
             Assert.Equal({"Remote Desktop Licensing running", "Remote Desktop Licensing stopped"},
-                         Zeilen(verlauf, "dgv_service", 0, 1).Where(Function(z) z.StartsWith("Remote Desktop Licensing")))
+                         Zeilen(Teil(verlauf, "dgv_service"), 0, 1).Where(Function(z) z.StartsWith("Remote Desktop Licensing")).OrderBy(Function(z) z))
             verlauf.Close()
             analyse.Close()
         End Using

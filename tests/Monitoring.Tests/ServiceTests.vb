@@ -1,13 +1,4 @@
-Imports Mono.Data.Sqlite
-
 Public Class ServiceTests
-
-    Private Shared Function Datenzeilen(datei As String) As Long
-        Using con As New SqliteConnection("Data Source=" & datei), cmd As New SqliteCommand("SELECT COUNT(*) FROM Data", con)
-            con.Open()
-            Return CLng(cmd.ExecuteScalar())
-        End Using
-    End Function
 
     ' The service's start, created by reflection: the test project has no reference to ServiceBase.
     Private Shared Function Dienst() As Object
@@ -18,11 +9,7 @@ Public Class ServiceTests
     <Fact>
     Public Sub Scheduling_step_collects_each_sensor_once_per_interval_and_mails_a_latched_alarm_once()
         TestData.Fresh()
-        Using host As New TestHost("services", "Spooler|Print Spooler|Stopped"), sink As New SmtpSink()
-            Dim settings As New CL_DB_Settings
-            settings.SMTP_Daten_auslesen()
-            settings.SMTP_Daten_Update(settings.smtp_id, "127.0.0.1", "monitor@example.com", "", "", "", 0, sink.Port, 0)
-            settings.To_Mail_Eintragen("admin@example.com")
+        Using host As New TestHost("services", "Spooler|Print Spooler|Stopped"), sink = Mailserver()
             Call New CL_DB_PING().Sensor_PING_eintragen("127.0.0.1")
             Call New CL_DB_Services().Sensor_Service_eintragen("Spooler", "Print Spooler")
 

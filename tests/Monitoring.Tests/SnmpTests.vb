@@ -1,5 +1,4 @@
 Imports System.Net
-Imports System.Reflection
 
 ''' <summary>
 ''' A snmpd on a free port of 127.0.0.1 with its own configuration in a temp folder: community
@@ -10,7 +9,7 @@ Public Class Snmpd
     Implements IDisposable
 
     Public ReadOnly Port As String
-    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "snmpd-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly folder As String = Neuer_Ordner("snmpd")
     Private ReadOnly agent As Process
 
     Public Sub New()
@@ -53,18 +52,6 @@ Public Class SnmpTests
         port = agent.Port
     End Sub
 
-    ' A new default Form1 with its grid as Form1_Load builds it: the columns, then DGV_einlesen.
-    Private Shared Function Hauptfenster_mit_Sensoren() As DataGridView
-        Dim forms = GetType(Form1).Assembly.GetType("Monitoring.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-        forms.GetType().GetProperty("Form1").SetValue(forms, Nothing)
-        Dim main As Form1 = forms.GetType().GetProperty("Form1").GetValue(forms)
-        For Each c In {"ID", " ", "Sensor", "Details", "Alarm", "Actually", "Notification", "Last-Check", "Status", "Active"}
-            main.ds_sensors.Columns.Add(c)
-        Next
-        main.DGV_einlesen()
-        Return main.GetType().GetProperty("dgv_sensor", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(main)
-    End Function
-
     <Fact>
     Public Sub Check_and_walk_in_v2c_and_v3()
         Dim snmp As New CL_SNMP
@@ -86,42 +73,39 @@ Public Class SnmpTests
     <Fact>
     Public Sub Added_sensors_are_polled_and_the_four_rules_raise_the_alarm_and_mail()
         TestData.Fresh()
-        Dim sink As New SmtpSink()
-        Dim settings As New CL_DB_Settings
-        settings.SMTP_Daten_auslesen()
-        settings.SMTP_Daten_Update(settings.smtp_id, "127.0.0.1", "monitor@example.com", "", "", "", 0, sink.Port, 0)
-        settings.To_Mail_Eintragen("admin@example.com")
-        ' Stored as FR_SNMP adds them (protocol "MD5" as its combo box gives it): a v3 sensor whose
-        ' rule holds, then v2c sensors, each rule broken and kept by the value "23.5 C".
-        Dim db As New CL_DB_SNMP
-        db.Sensor_Service_eintragen("127.0.0.1", port, "", "Version 3", SysLocation, "v3", "Is", "23.5 C", "mduser", "authpass123", "privpass123", "MD5")
-        Dim regeln = {("Is", "23.4 C", True), ("Is Not", "23.5 C", True), ("Is Not", "23.4 C", False), ("Lower Than", "24", True),
-                      ("Lower Than", "23,4", False), ("Higher Than", "23.4", True), ("Higher Than", "100", False)}
-        For Each r In regeln
-            db.Sensor_Service_eintragen("127.0.0.1", port, "pubtest", "Version 2", SysLocation, r.Item1, r.Item1, r.Item2, "", "", "", "SHA")
-        Next
-        db.Update_Mail_Body(5, "$snmpdesc: $snmpvalue $snmpcompare $snmpalarm")
-        Dim snmp As New CL_SNMP
-        snmp.snmp_aktualisieren_aktiv()
-        Dim grid = Hauptfenster_mit_Sensoren()
+        Using host As New TestHost(), sink = Mailserver()
+            ' Stored as FR_SNMP adds them (protocol "MD5" as its combo box gives it): a v3 sensor whose
+            ' rule holds, then v2c sensors, each rule broken and kept by the value "23.5 C".
+            Dim db As New CL_DB_SNMP
+            db.Sensor_Service_eintragen("127.0.0.1", port, "", "Version 3", SysLocation, "v3", "Is", "23.5 C", "mduser", "authpass123", "privpass123", "MD5")
+            Dim regeln = {("Is", "23.4 C", True), ("Is Not", "23.5 C", True), ("Is Not", "23.4 C", False), ("Lower Than", "24", True),
+                          ("Lower Than", "23,4", False), ("Higher Than", "23.4", True), ("Higher Than", "100", False)}
+            For Each r In regeln
+                db.Sensor_Service_eintragen("127.0.0.1", port, "pubtest", "Version 2", SysLocation, r.Item1, r.Item1, r.Item2, "", "", "", "SHA")
+            Next
+            db.Update_Mail_Body(5, "$snmpdesc: $snmpvalue $snmpcompare $snmpalarm")
+            Dim snmp As New CL_SNMP
+            snmp.snmp_aktualisieren_aktiv()
+            Hauptfenster()
 
-        snmp.snmp_auslesen_aktiv()
+            snmp.snmp_auslesen_aktiv()
 
-        Assert.Equal("23.5 C", CStr(grid.Rows.Cast(Of DataGridViewRow).Single(Function(z) CStr(z.Cells(0).Value) = "snmp1").Cells(5).Value))
-        Assert.False(db.Get_Alarm_Status(1))
-        For i = 0 To regeln.Length - 1
-            Assert.Equal(regeln(i).Item3, db.Get_Alarm_Status(i + 2))
-        Next
-        Assert.Equal(4, sink.Messages.Count)
-        Assert.Contains("Lower Than: 23.5 C Lower Than 24", sink.Messages.Select(Function(m) m.Body))
+            Assert.Equal("23.5 C", CStr(Sensorzeile("snmp1").Cells(5).Value))
+            Assert.False(db.Get_Alarm_Status(1))
+            For i = 0 To regeln.Length - 1
+                Assert.Equal(regeln(i).Item3, db.Get_Alarm_Status(i + 2))
+            Next
+            Assert.Equal(4, sink.Messages.Count)
+            Assert.Contains("Lower Than: 23.5 C Lower Than 24", sink.Messages.Select(Function(m) m.Body))
 
-        ' A reset clears the alarm text, not the threshold: the next evaluation raises it again.
-        db.Alarm_Reset("5")
-        Assert.False(db.Get_Alarm_Status(5))
-        snmp.snmp_auslesen_aktiv()
-        sink.Stop()
-        Assert.True(db.Get_Alarm_Status(5))
-        Assert.Equal(5, sink.Messages.Count)
+            ' A reset clears the alarm text, not the threshold: the next evaluation raises it again.
+            db.Alarm_Reset("5")
+            Assert.False(db.Get_Alarm_Status(5))
+            snmp.snmp_auslesen_aktiv()
+            sink.Stop()
+            Assert.True(db.Get_Alarm_Status(5))
+            Assert.Equal(5, sink.Messages.Count)
+        End Using
     End Sub
 
     <Fact>

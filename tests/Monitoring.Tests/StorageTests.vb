@@ -1,89 +1,65 @@
-Imports System.Reflection
-
 Public Class StorageTests
-
-    ' The forms' controls are Friend, and CL_HDD writes into the default Form1 of this thread.
-    Private Shared Function Teil(obj As Object, name As String) As Object
-        Return obj.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(obj)
-    End Function
-
-    ' A new default Form1 with its grid as Form1_Load builds it: the columns, then DGV_einlesen.
-    Private Shared Function Hauptfenster_mit_Sensoren() As DataGridView
-        Dim forms = GetType(Form1).Assembly.GetType("Monitoring.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-        forms.GetType().GetProperty("Form1").SetValue(forms, Nothing)
-        Dim main As Form1 = forms.GetType().GetProperty("Form1").GetValue(forms)
-        For Each c In {"ID", " ", "Sensor", "Details", "Alarm", "Actually", "Notification", "Last-Check", "Status", "Active"}
-            main.ds_sensors.Columns.Add(c)
-        Next
-        main.DGV_einlesen()
-        Return Teil(main, "dgv_sensor")
-    End Function
-
-    Private Shared Function Zeile(grid As DataGridView, id As String) As DataGridViewRow
-        Return grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "storage_free" & id)
-    End Function
 
     <Fact>
     Public Sub Added_sensor_is_evaluated_with_and_without_alarm()
         TestData.Fresh()
-        Dim sink As New SmtpSink()
-        Dim settings As New CL_DB_Settings
-        settings.SMTP_Daten_auslesen()
-        settings.SMTP_Daten_Update(settings.smtp_id, "127.0.0.1", "monitor@example.com", "", "", "", 0, sink.Port, 0)
-        settings.To_Mail_Eintragen("admin@example.com")
-        Dim db As New CL_DB_HDD
-        db.Sensor_Volume_eintragen("/", "root", "more than", 1, "KB")
-        db.Sensor_Volume_eintragen("/", "root", "less than", 1, "KB")
-        db.Update_Mail_Body(1, "$fsvolume ($fsdescription) $fscompare $fslimit $fsunit")
-        Dim hdd As New CL_HDD
-        hdd.hdd_aktualisieren_aktiv()
-        Dim grid = Hauptfenster_mit_Sensoren()
+        Using host As New TestHost(), sink = Mailserver()
+            Dim db As New CL_DB_HDD
+            db.Sensor_Volume_eintragen("/", "root", "more than", 1, "KB")
+            db.Sensor_Volume_eintragen("/", "root", "less than", 1, "KB")
+            db.Update_Mail_Body(1, "$fsvolume ($fsdescription) $fscompare $fslimit $fsunit")
+            Dim hdd As New CL_HDD
+            hdd.hdd_aktualisieren_aktiv()
+            Hauptfenster()
 
-        hdd.Volumes_auslesen_aktiv()
-        sink.Stop()
+            hdd.Volumes_auslesen_aktiv()
+            sink.Stop()
 
-        ' One mail, for the broken rule: the sensor's own body, the default subject.
-        Dim mail = Assert.Single(sink.Messages)
-        Assert.Equal({"admin@example.com"}, mail.To)
-        Assert.Equal(Environment.MachineName & ": low disk space", mail.Subject)
-        Assert.Equal("/ (root) more than 1 KB", mail.Body)
-        Assert.StartsWith("ALARM", CStr(Zeile(grid, "1").Cells(8).Value))
-        Assert.Equal(Color.Red, Zeile(grid, "1").Cells(5).Style.ForeColor)
-        Assert.True(db.Get_Alarm_Status(1))
-        Assert.EndsWith(" KB free", CStr(Zeile(grid, "2").Cells(8).Value))
-        Assert.Equal(Color.Green, Zeile(grid, "2").Cells(5).Style.ForeColor)
-        Assert.False(db.Get_Alarm_Status(2))
+            ' One mail, for the broken rule: the sensor's own body, the default subject.
+            Dim mail = Assert.Single(sink.Messages)
+            Assert.Equal({"admin@example.com"}, mail.To)
+            Assert.Equal(Environment.MachineName & ": low disk space", mail.Subject)
+            Assert.Equal("/ (root) more than 1 KB", mail.Body)
+            Assert.StartsWith("ALARM", CStr(Sensorzeile("storage_free1").Cells(8).Value))
+            Assert.Equal(Color.Red, Sensorzeile("storage_free1").Cells(5).Style.ForeColor)
+            Assert.True(db.Get_Alarm_Status(1))
+            Assert.EndsWith(" KB free", CStr(Sensorzeile("storage_free2").Cells(8).Value))
+            Assert.Equal(Color.Green, Sensorzeile("storage_free2").Cells(5).Style.ForeColor)
+            Assert.False(db.Get_Alarm_Status(2))
 
-        ' The alarm stays latched until it is reset.
-        db.Volume_Sensor_Update(1, "/", "root", "less than", "1", "KB")
-        hdd.Volumes_auslesen_aktiv()
-        Assert.True(db.Get_Alarm_Status(1))
-        db.Alarm_Reset("1")
-        hdd.Volumes_auslesen_aktiv()
-        Assert.False(db.Get_Alarm_Status(1))
+            ' The alarm stays latched until it is reset.
+            db.Volume_Sensor_Update(1, "/", "root", "less than", "1", "KB")
+            hdd.Volumes_auslesen_aktiv()
+            Assert.True(db.Get_Alarm_Status(1))
+            db.Alarm_Reset("1")
+            hdd.Volumes_auslesen_aktiv()
+            Assert.False(db.Get_Alarm_Status(1))
+        End Using
     End Sub
 
     <Fact>
     Public Sub Rule_compares_the_free_space_in_the_sensors_unit()
         TestData.Fresh()
-        Dim volume As New Sensor_HDD
-        Dim frei As Double = volume.available_space("/")
-        Dim db As New CL_DB_HDD
-        Dim einheiten = New Dictionary(Of String, Double) From {
-            {"KB", frei / 1024}, {"MB", frei / 1024 ^ 2}, {"GB", frei / 1024 ^ 3}, {"TB", frei / 1024 ^ 4}, {"%", frei / volume.space("/") * 100}}
-        For Each e In einheiten
-            db.Sensor_Volume_eintragen("/", "", "less than", e.Value * 1.05, e.Key)
-            db.Sensor_Volume_eintragen("/", "", "less than", e.Value * 0.95, e.Key)
-        Next
-        Dim hdd As New CL_HDD
-        hdd.hdd_aktualisieren_aktiv()
-        Hauptfenster_mit_Sensoren()
+        Using New TestHost()
+            Dim volume As New Sensor_HDD
+            Dim frei As Double = volume.available_space("/")
+            Dim db As New CL_DB_HDD
+            Dim einheiten = New Dictionary(Of String, Double) From {
+                {"KB", frei / 1024}, {"MB", frei / 1024 ^ 2}, {"GB", frei / 1024 ^ 3}, {"TB", frei / 1024 ^ 4}, {"%", frei / volume.space("/") * 100}}
+            For Each e In einheiten
+                db.Sensor_Volume_eintragen("/", "", "less than", e.Value * 1.05, e.Key)
+                db.Sensor_Volume_eintragen("/", "", "less than", e.Value * 0.95, e.Key)
+            Next
+            Dim hdd As New CL_HDD
+            hdd.hdd_aktualisieren_aktiv()
+            Hauptfenster()
 
-        hdd.Volumes_auslesen_aktiv()
+            hdd.Volumes_auslesen_aktiv()
 
-        For id = 1 To 10
-            Assert.Equal(id Mod 2 = 1, db.Get_Alarm_Status(id))
-        Next
+            For id = 1 To 10
+                Assert.Equal(id Mod 2 = 1, db.Get_Alarm_Status(id))
+            Next
+        End Using
     End Sub
 
     <Fact>
@@ -103,14 +79,13 @@ Public Class StorageTests
         Using chart As New FR_Analyse_Storage_Aavilable
             chart.Storage_ID = "1"
             chart.graphen24(Date.Today)
-            Dim punkte As Guna.Charts.WinForms.LPointCollection = Teil(Teil(chart, "GunaSplineDataset1"), "DataPoints")
-            Assert.Equal(2.0, punkte(Date.Now.Hour).Y)
+            Assert.Equal(2.0, Kurve(chart)(Date.Now.Hour).Y)
         End Using
     End Sub
 
     <Fact>
     Public Sub Treesize_lists_folders_then_files_largest_first()
-        Dim root = Path.Combine(Path.GetTempPath(), "treesize-" & Guid.NewGuid().ToString("N"))
+        Dim root = Neuer_Ordner("treesize")
         Directory.CreateDirectory(Path.Combine(root, "big", "sub"))
         Directory.CreateDirectory(Path.Combine(root, "small"))
         File.WriteAllBytes(Path.Combine(root, "big", "sub", "a.bin"), New Byte(2 * 1048576 - 1) {})
