@@ -103,7 +103,8 @@ Public Class CL_Ping
                                 If db.Mail_aktiv(db.sensor_ping(i, 0)) = True Then
                                     ' Silent mode, so send errors show no message, and the return
                                     ' value is not used.
-                                    Mail.SMTP_Mail_Send(MailSubject, MailBody, "", True)
+                                    db.Get_All_Mail_To(db.sensor_ping(i, 0))
+                                    Mail.SMTP_Mail_Send(MailSubject, MailBody, "", True, db.MailTo, db.MailTo_Counter)
                                 End If
 
 

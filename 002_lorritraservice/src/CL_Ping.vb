@@ -87,7 +87,8 @@ Public Class CL_Ping
                         ' The status above is already updated, so the alarm latches even when mail
                         ' is switched off for this sensor.
                         If DB_Ping.Mail_aktiv(DB_Ping.sensor_ping(counter, 0)) = True Then
-                            SMTP.SMTP_Mail_Send(mail_subject, mail_body, "", True)
+                            DB_Ping.Get_All_Mail_To(DB_Ping.sensor_ping(counter, 0))
+                            SMTP.SMTP_Mail_Send(mail_subject, mail_body, "", True, DB_Ping.MailTo, DB_Ping.MailTo_Counter)
                         End If
 
 

@@ -38,23 +38,22 @@ Public Class MailTests
     <Fact>
     Public Sub Alarm_mail_goes_to_the_sensors_recipients_else_to_the_global_ones()
         TestData.Fresh()
-        Using sink = Mailserver()
-            Dim rds As New CL_DB_User
-            rds.Mail_To_Add(1, "own@example.test")
-
-            ' As a sensor sends: one CL_Mail for the whole round, silent, with the recipients of
-            ' the sensor at hand (sensor 1 has its own, sensor 2 none).
-            Dim mail As New CL_Mail
-            rds.Get_All_Mail_To(1)
-            mail.SMTP_Mail_Send("RDS alarm", "termservice stopped", "", True, rds.MailTo, rds.MailTo_Counter)
-            rds.Get_All_Mail_To(2)
-            mail.SMTP_Mail_Send("RDS alarm", "termservice stopped", "", True, rds.MailTo, rds.MailTo_Counter)
+        Using host As New TestHost(), sink = Mailserver()
+            ' Two ping sensors that cannot answer (the resolver refuses the empty label); sensor 1
+            ' has its own recipient, sensor 2 none.
+            Dim db As New CL_DB_PING
+            db.Sensor_PING_eintragen("no..such")
+            db.Sensor_PING_eintragen("no..other")
+            db.Mail_To_Add(1, "own@example.test")
+            Hauptfenster()
+            Dim ping As New CL_Ping
+            ping.PING_aktualisieren_aktiv()
+            ping.ping_auslesen_aktiv()
 
             Dim received = sink.Messages
             Assert.Equal(2, received.Count)
             Assert.Equal({"own@example.test"}, received(0).To)
-            Assert.Equal("RDS alarm", received(0).Subject)
-            Assert.Equal("termservice stopped", received(0).Body)
+            Assert.Equal(Environment.MachineName & ": no..such is unavailable", received(0).Subject)
             Assert.Equal({"admin@example.com"}, received(1).To)
         End Using
     End Sub
