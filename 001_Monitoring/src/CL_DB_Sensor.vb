@@ -225,6 +225,18 @@ Public MustInherit Class CL_DB_Sensor
         Return CInt(result)
     End Function
 
+    ''' <summary>
+    ''' The longest Interval of the sensors in seconds, skipping empty ones; 120 when none is set,
+    ''' as CL_DB_User's and CL_DB_DHCP's Get_Longest_Update_Interval.
+    ''' </summary>
+    Public Function Get_Longest_Update_Interval() As Integer
+        Dim result As String = Wert("SELECT MAX([Interval]) FROM [" & Sensor_Tabelle & "] WHERE [Interval] > 0")
+        If result = "" Then
+            Return 120
+        End If
+        Return CInt(result)
+    End Function
+
     Public Sub Interval_Update(ByVal SensorID As String, ByVal Interval As Integer)
         Spalte_Update("Interval", SensorID, Interval)
     End Sub

@@ -544,26 +544,10 @@ Public Class Form1
     ''' and network (no interval) on every tick. The collectors write only to the stores.
     ''' </summary>
     Private Sub MyTickHandler_Timer_All(ByVal obj As Object, ByVal e As EventArgs)
-        Dim d_hdd As New CL_DB_HDD
-        Dim d_backup As New CL_DB_Backup
-        Dim interval_hdd As Integer = 0
-        Dim interval_backup As Integer = 0
-        Dim i As Integer = 0
-        d_hdd.Sensor_Volume_auslesen()
-        While i < d_hdd.Sensor_Volume_Counter
-            interval_hdd = Math.Max(interval_hdd, d_hdd.Get_Update_Interval(d_hdd.Sensor_Volume(i, 0)))
-            i = i + 1
-        End While
-        i = 0
-        d_backup.Sensor_Backup_auslesen()
-        While i < d_backup.Backup_Counter
-            interval_backup = Math.Max(interval_backup, d_backup.Get_Update_Interval(d_backup.Backups(i, 0)))
-            i = i + 1
-        End While
-        If Faellig("storage", interval_hdd) = True Then
+        If Faellig("storage", New CL_DB_HDD().Get_Longest_Update_Interval()) = True Then
             Call New CL_HDD().hdd_aktualisieren_aktiv()
         End If
-        If Faellig("backup", interval_backup) = True Then
+        If Faellig("backup", New CL_DB_Backup().Get_Longest_Update_Interval()) = True Then
             Call New CL_Backup().Ereignisse_auslesen(True)
         End If
         Call New CL_CPU().cpu_aktualisieren_aktiv()

@@ -51,6 +51,8 @@ Public Class RdsTests
             Dim user As New CL_User
             user.aktualisieren_aktiv()
             Hauptfenster()
+            ' Readings are stored to the second: the stopped ones must come after the running one.
+            Threading.Thread.Sleep(1100)
 
             File.WriteAllText(Path.Combine(host.Folder, "services"), Dienste & "Stopped")
             For i = 1 To 2
