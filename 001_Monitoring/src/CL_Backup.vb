@@ -503,7 +503,7 @@ Public Class CL_Backup
                     If Mail_aktiv = True Then
                         If BackuID_Pruefen_Relevant(aEventdetail.Id.ToString) = True Then
                             EreignisRelevant = Backup_Pruefen(aEventdetail.Id.ToString)
-                            Worker = ""
+                            Worker = Message_aus_Log(aEventdetail.Id.ToString, aEventdetail.TimeCreated.Value.ToShortDateString, aEventdetail.TimeCreated.Value.ToLongTimeString)
 
 
                         Else

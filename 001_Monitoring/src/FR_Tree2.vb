@@ -41,9 +41,9 @@ Public Class FR_Tree2
 
         fs = New Scripting.FileSystemObject
 
-        ' Adds a trailing backslash so a bare drive such as "C:" becomes the root "C:\" rather
+        ' Adds a trailing path separator so a bare drive such as "C:" becomes the root "C:\" rather
         ' than that drive's current directory.
-        If strFolder.Substring(strFolder.Length - 1, 1) <> "\" Then strFolder &= "\"
+        If strFolder.Substring(strFolder.Length - 1, 1) <> IO.Path.DirectorySeparatorChar Then strFolder &= IO.Path.DirectorySeparatorChar
 
         f = fs.GetFolder(strFolder)
 
@@ -62,9 +62,9 @@ Public Class FR_Tree2
         ' When the node text is the scanned folder itself, the folder opens rather than
         ' Scan_Folder\Scan_Folder.
         If sender.selectednode.text <> Scan_Folder Then
-            SourcePath += ("""" & Scan_Folder & "\") & sender.selectednode.text & """"
+            SourcePath += """" & IO.Path.Combine(Scan_Folder, sender.selectednode.text) & """"
         Else
-            SourcePath += """" & Scan_Folder & "\"""
+            SourcePath += """" & Scan_Folder & IO.Path.DirectorySeparatorChar & """"
         End If
         Shell(SourcePath, AppWinStyle.NormalFocus, False)
 
@@ -544,12 +544,12 @@ Public Class FR_Tree2
         ' Folders are recognised by the literal "Directory" in the Type column.
         If dgv_tree.Item(2, selected_row).Value = "Directory" Then
             ' Descends by appending the row's name to the current path, then rebuilds the grid.
-            Scan_Folder = Scan_Folder & "\" & dgv_tree.Item(0, selected_row).Value
+            Scan_Folder = IO.Path.Combine(Scan_Folder, dgv_tree.Item(0, selected_row).Value)
             Listview_fuellen(Scan_Folder)
         Else
             ' Passes the file path to the shell, so the program associated with its extension
             ' opens it.
-            Process.Start(Scan_Folder & "\" & dgv_tree.Item(0, selected_row).Value)
+            Process.Start(IO.Path.Combine(Scan_Folder, dgv_tree.Item(0, selected_row).Value))
         End If
 
         If (analyse_storage.Contains("storage_free")) Then

@@ -92,16 +92,16 @@ Public Class FR_Treesize
         'Object erzeugen
         objFSO = New Scripting.FileSystemObject
 
-        'Pfad ggf. um Backslash erweitern.
-        If strFolder.Substring(strFolder.Length - 1, 1) <> "\" Then
-            ' Adds a trailing backslash so GetFolder receives a folder path.
-            strFolder += "\"
+        'Pfad ggf. um Trennzeichen erweitern.
+        If strFolder.Substring(strFolder.Length - 1, 1) <> IO.Path.DirectorySeparatorChar Then
+            ' Adds a trailing path separator so GetFolder receives a folder path.
+            strFolder += IO.Path.DirectorySeparatorChar
         End If
 
         'Falls Ordner nicht existiert oder nicht zugegriffen werden kann: FEHLER!
         Try
             objFolder = objFSO.GetFolder(strFolder)
-            strFolder += "\"
+            strFolder += IO.Path.DirectorySeparatorChar
             'Größe des Ordners ermitteln.
             FolderSize = objFolder.Size
         Catch ex As Exception
@@ -115,9 +115,9 @@ Public Class FR_Treesize
         If sender.selectednode.text <> Scan_Folder Then
             ' Quotes keep a path containing spaces as one explorer argument. A node whose text
             ' equals Scan_Folder opens the scan folder itself.
-            folder += """" & Scan_Folder & "\" & sender.selectednode.text & """"
+            folder += """" & IO.Path.Combine(Scan_Folder, sender.selectednode.text) & """"
         Else
-            folder += """" & Scan_Folder & "\"""
+            folder += """" & Scan_Folder & IO.Path.DirectorySeparatorChar & """"
         End If
 
         Shell(folder, AppWinStyle.NormalFocus)
@@ -518,11 +518,11 @@ Public Class FR_Treesize
     Private Sub ListView1_ItemActivate(sender As Object, e As EventArgs) Handles ListView1.ItemActivate
         ' A name that exists as a directory under Scan_Folder navigates into it. Anything else is
         ' started through its file association.
-        If IO.Directory.Exists(Scan_Folder & "\" & ListView1.Items(ListView1.FocusedItem.Index).SubItems(0).Text) Then
-            Scan_Folder = Scan_Folder & "\" & ListView1.Items(ListView1.FocusedItem.Index).SubItems(0).Text
+        If IO.Directory.Exists(IO.Path.Combine(Scan_Folder, ListView1.Items(ListView1.FocusedItem.Index).SubItems(0).Text)) Then
+            Scan_Folder = IO.Path.Combine(Scan_Folder, ListView1.Items(ListView1.FocusedItem.Index).SubItems(0).Text)
             Listview_fuellen(Scan_Folder)
         Else
-            Diagnostics.Process.Start(Scan_Folder & "\" & ListView1.Items(ListView1.FocusedItem.Index).SubItems(0).Text)
+            Diagnostics.Process.Start(IO.Path.Combine(Scan_Folder, ListView1.Items(ListView1.FocusedItem.Index).SubItems(0).Text))
         End If
     End Sub
 

@@ -541,9 +541,11 @@ Public Class Form1
     ''' <summary>
     ''' Stores new readings of the sensor types that the service does not collect: storage and
     ''' backup once the longest interval of their sensors has passed since their last run, CPU/RAM
-    ''' and network (no interval) on every tick. The collectors write only to the stores.
+    ''' and network (no interval) on every tick. The collectors write only to the stores, and only
+    ''' while Lizenz_check passes, as the status timer and the refresh.
     ''' </summary>
     Private Sub MyTickHandler_Timer_All(ByVal obj As Object, ByVal e As EventArgs)
+        If New CL_Lizenz().Lizenz_check() = False Then Exit Sub
         If Faellig("storage", New CL_DB_HDD().Get_Longest_Update_Interval()) = True Then
             Call New CL_HDD().hdd_aktualisieren_aktiv()
         End If

@@ -4,7 +4,9 @@ Imports System.Timers
 ''' <summary>
 ''' The service "lorritra-standalone" that the program looks for (Form1.Dienstname). A one-minute
 ''' timer runs each sensor type's collect and evaluate steps once that type's interval (the
-''' longest of its sensors, Get_Longest_Update_Interval) has passed since its last run.
+''' longest of its sensors, Get_Longest_Update_Interval) has passed since its last run. Event logs
+''' are read on every tick, because CL_Eventlog takes the events of the last two minutes.
+''' While the licence check fails (the demo has expired) nothing is collected or mailed.
 ''' </summary>
 Public Class lorritra_standalone
     Inherits ServiceBase
@@ -38,6 +40,7 @@ Public Class lorritra_standalone
     ''' One scheduling step: every sensor type whose interval has passed collects and evaluates.
     ''' </summary>
     Public Sub Zeitplan_ausfuehren()
+        If New CL_Lizenz().Lizenz_check() = False Then Exit Sub
         Faellig("ping", New CL_DB_PING().Get_Longest_Update_Interval(),
                 Sub()
                     Dim sensor As New CL_Ping
@@ -62,7 +65,7 @@ Public Class lorritra_standalone
                     sensor.snmp_aktualisieren_aktiv()
                     sensor.snmp_auslesen_aktiv()
                 End Sub)
-        Faellig("event", New CL_DB_Events().Get_Longest_Update_Interval(),
+        Faellig("event", 0,
                 Sub()
                     Dim sensor As New CL_Eventlog
                     sensor.events_aktualisieren_aktiv()

@@ -1,10 +1,10 @@
 Public Class BackupTests
 
     ' One backup run in the host's backup log, as Windows Server Backup writes it: ID 1 at the start.
-    Private Shared Sub Sicherung(ende As Integer)
+    Private Shared Sub Sicherung(ende As Integer, meldung As String)
         Using log As New Diagnostics.EventLog("Microsoft-Windows-Backup", ".", "Microsoft-Windows-Backup")
             log.WriteEntry("The backup operation has started.", Diagnostics.EventLogEntryType.Information, 1)
-            log.WriteEntry("The backup operation has ended.", If(ende = 4, Diagnostics.EventLogEntryType.Information, Diagnostics.EventLogEntryType.Error), ende)
+            log.WriteEntry(meldung, If(ende = 4, Diagnostics.EventLogEntryType.Information, Diagnostics.EventLogEntryType.Error), ende)
         End Using
     End Sub
 
@@ -16,13 +16,15 @@ Public Class BackupTests
             db.Sensor_Backup_eintragen()
             Hauptfenster()
 
-            Sicherung(4)
+            Sicherung(4, "The backup operation has completed.")
             Call New CL_Backup().Ereignisse_auslesen(True)
             Call New CL_Backup().backups_auslesen_aktiv()
             Assert.Equal("Backup Successful", db.Backup_Status_Auslesen("1"))
             Assert.Empty(sink.Messages)
 
-            Sicherung(5)
+            ' Timestamps are stored to the second: the second run starts in a later one.
+            Threading.Thread.Sleep(1100)
+            Sicherung(5, "Backup to /mnt/backup failed: disk full")
             Call New CL_Backup().Ereignisse_auslesen(True)
             Call New CL_Backup().backups_auslesen_aktiv()
             Assert.StartsWith("ALARM", db.Backup_Status_Auslesen("1"))
@@ -30,6 +32,12 @@ Public Class BackupTests
             Dim mail = Assert.Single(sink.Messages)
             Assert.Equal(Environment.MachineName & ": backup Backup failed", mail.Subject)
             Assert.Equal({"admin@example.com"}, mail.To)
+
+            ' The analysis window lists each run with its own message, the newest first.
+            Dim analyse = Standard("FR_Analyse_Backup", True)
+            analyse.Show()
+            Assert.Equal({"Backup failed Backup to /mnt/backup failed: disk full", "Backup Successful The backup operation has completed."}, Zeilen(Teil(analyse, "dgv_data"), 2, 5))
+            analyse.Close()
         End Using
     End Sub
 End Class

@@ -30,6 +30,26 @@ Public Class LicenceTests
         Assert.False(lizenz.Lizenz_check())
     End Sub
 
+    ' With the demo expired, neither the main window's one-minute timer nor the service collects or mails.
+    <Fact>
+    Public Sub Expired_demo_stops_the_collectors_of_the_program_and_the_service()
+        TestData.Fresh()
+        Using host As New TestHost("services", "Spooler|Print Spooler|Stopped"), sink = Mailserver()
+            Call New CL_DB_CPU().Sensor_CPU_eintragen()
+            Call New CL_DB_Services().Sensor_Service_eintragen("Spooler", "Print Spooler")
+            Dim dienst = ServiceTests.Dienst()
+            Demo_Start_verschieben(-31)
+
+            Dim main As Form = Standard("Form1", True)
+            main.GetType().GetMethod("MyTickHandler_Timer_All", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main, {Nothing, EventArgs.Empty})
+            dienst.Zeitplan_ausfuehren()
+            sink.Stop()
+
+            Assert.Equal({0L, 0L}, {Datenzeilen("datacpu"), Datenzeilen("dataservices")})
+            Assert.Empty(sink.Messages)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Key_is_refused_when_the_activation_server_cannot_be_reached()
         ' The activation goes through a proxy on a closed port of 127.0.0.1, so nothing leaves

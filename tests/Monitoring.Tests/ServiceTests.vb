@@ -1,7 +1,9 @@
 Public Class ServiceTests
 
     ' The service's start, created by reflection: the test project has no reference to ServiceBase.
-    Private Shared Function Dienst() As Object
+    ' The program's first start has begun the demo (Form1_Load), which the service checks.
+    Friend Shared Function Dienst() As Object
+        Call New CL_Lizenz().Demo_Start()
         Return Activator.CreateInstance(GetType(lorritra_service.CL_DHCP).Assembly.GetType("lorritra_service.lorritra_standalone"))
     End Function
 
@@ -25,6 +27,27 @@ Public Class ServiceTests
             Assert.False(New CL_DB_PING().Get_Alarm_Status(1))
             Assert.True(New CL_DB_Services().Get_Alarm_Status(1))
             Assert.Contains("Spooler", Assert.Single(sink.Messages).Subject)
+        End Using
+    End Sub
+
+    ' Event logs are read on every tick, whatever the sensor's interval: CL_Eventlog takes only the
+    ' events of the last two minutes.
+    <Fact>
+    Public Sub Scheduling_step_reads_event_logs_on_every_tick()
+        TestData.Fresh()
+        Using host As New TestHost(), sink = Mailserver()
+            Dim db As New CL_DB_Events
+            db.Sensor_Event_eintragen("Application", 1, 0, 0, 0, "Application Error", 0, "1000", 0)
+            db.Interval_Update("1", 300)
+            Dim lauf = Dienst()
+            lauf.Zeitplan_ausfuehren()
+            Diagnostics.EventLog.WriteEntry("Application Error", "disk full", Diagnostics.EventLogEntryType.Error, 1000)
+            lauf.Zeitplan_ausfuehren()
+            sink.Stop()
+
+            db.Sensor_Analyse_Events_auslesen("1")
+            Assert.Equal(1, db.Events_Analyse_Counter)
+            Assert.Contains("1000", Assert.Single(sink.Messages).Body)
         End Using
     End Sub
 

@@ -97,11 +97,23 @@ Public Class StorageTests
                 tree.Scan_Folder = root
                 tree.Show()
                 Dim liste As ListView = Teil(tree, "ListView1")
-                Dim zeilen = liste.Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Take(3).Select(Function(s) s.Text))).ToArray()
-                Assert.Equal({"big|3 MB|Directory", "small|1 MB|Directory", "d.txt|2 MB|File"}, zeilen)
+                Assert.Equal({"big|3 MB|Directory", "small|1 MB|Directory", "d.txt|2 MB|File"}, Eintraege(liste))
+
+                ' Return on a folder opens it; the up button goes back.
+                liste.FocusedItem = liste.Items(0)
+                GetType(ListView).GetMethod("OnItemActivate", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(liste, {EventArgs.Empty})
+                Assert.Equal({"sub|2 MB|Directory", "b.bin|1 MB|File"}, Eintraege(liste))
+                Assert.Equal("Folder: " & Path.Combine(root, "big"), Teil(tree, "lb_folder").Text)
+                CType(Teil(tree, "bt_dir_up"), Button).PerformClick()
+                Assert.Equal("big|3 MB|Directory", Eintraege(liste)(0))
             End Using
         Finally
             Directory.Delete(root, True)
         End Try
     End Sub
+
+    ' Name, size and type of each row of TreeSize's list.
+    Private Shared Function Eintraege(liste As ListView) As String()
+        Return liste.Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Take(3).Select(Function(s) s.Text))).ToArray()
+    End Function
 End Class
