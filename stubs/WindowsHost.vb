@@ -143,7 +143,7 @@ Namespace Global.System.Diagnostics.Eventing.Reader
         End Sub
     End Class
 
-    Public Class EventLogReader
+    Public Class EventLogReader : Implements IDisposable
         Private ReadOnly Records As List(Of EventRecord)
         Private Position As Integer
 
@@ -161,10 +161,14 @@ Namespace Global.System.Diagnostics.Eventing.Reader
             Position += 1
             Return Records(Position - 1)
         End Function
+
+        ''' <summary>The records are read into memory at the start, so nothing is held open.</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 
     ''' <summary>An entry of the local event log store, as Windows reports a classic event.</summary>
-    Public Class EventRecord
+    Public Class EventRecord : Implements IDisposable
         Public ReadOnly Property RecordId As Long?
         Public ReadOnly Property ProviderName As String
         Public ReadOnly Property Id As Integer
@@ -197,6 +201,9 @@ Namespace Global.System.Diagnostics.Eventing.Reader
             Return String.Format("<Event><System><Provider Name=""{0}""/><EventID>{1}</EventID><Level>{2}</Level><TimeCreated SystemTime=""{3:o}""/><EventRecordID>{4}</EventRecordID><Channel>{5}</Channel><Computer>{6}</Computer></System><EventData><Data>{7}</Data></EventData></Event>",
                                  Security.SecurityElement.Escape(ProviderName), Id, Level, TimeCreated.Value.ToUniversalTime, RecordId, Security.SecurityElement.Escape(LogName), Environment.MachineName, Security.SecurityElement.Escape(Message))
         End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 
     Public Class EventRecordWrittenEventArgs

@@ -74,12 +74,12 @@ Public Class CL_Backup
                     ' F_Backup(0) = 1 marks that at least one instance was found.
                     F_Backup(0) = 1 'flag auf 1 gesetzt weils eine Backupdetail gefunden wurde
                     F_Backup(1) = backupProperty("BackupType")
-                    F_Backup(1) = backupProperty("LogFile")
-                    F_Backup(1) = backupProperty("CatalogFile")
-                    F_Backup(1) = backupProperty("TargetName")
-                    F_Backup(1) = backupProperty("StartTime")
-                    F_Backup(1) = backupProperty("EndTime")
-                    F_Backup(1) = backupProperty("ResultCode")
+                    F_Backup(2) = backupProperty("LogFile")
+                    F_Backup(3) = backupProperty("CatalogFile")
+                    F_Backup(4) = backupProperty("TargetName")
+                    F_Backup(5) = backupProperty("StartTime")
+                    F_Backup(6) = backupProperty("EndTime")
+                    F_Backup(7) = backupProperty("ResultCode")
 
                 Next
             Else
@@ -110,6 +110,7 @@ Public Class CL_Backup
     Public Sub Daten_aktualisieren(Spalte As Integer, Richtung As Integer)
         Dim DB_backup As CL_DB_Backup = New CL_DB_Backup
         DGV_Daten_clear()
+        DGV_Counter = 0
         DB_backup.Daten_loeschen()
         DB_backup.Daten_laden()
 
@@ -517,9 +518,12 @@ Public Class CL_Backup
                 End If
             End If
             A = A + 1
+            aEventdetail.Dispose()
             aEventdetail = eventsSession.ReadEvent()
 
         End While
+        If aEventdetail IsNot Nothing Then aEventdetail.Dispose()
+        eventsSession.Dispose()
 
     End Sub
 
@@ -571,7 +575,7 @@ Public Class CL_Backup
 
                 ' A line starting with "Event[" begins a new record and resets the line count and
                 ' both match flags.
-                If part.Substring(0, 6) = "Event[" Then
+                If part.StartsWith("Event[", StringComparison.Ordinal) Then
                     Counter2 = 0
                     Counter = Counter + 1
                     Eventlog(Counter - 1, Counter2) = part
@@ -614,7 +618,7 @@ Public Class CL_Backup
                         If b_orDate = True And b_orEvent = True Then Message_aus_Log = part
 
                     End If
-                    Eventlog(Counter - 1, Counter2) = part
+                    If Counter2 <= Eventlog.GetUpperBound(1) Then Eventlog(Counter - 1, Counter2) = part
                 End If
 
             End If
