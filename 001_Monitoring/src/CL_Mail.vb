@@ -92,9 +92,10 @@ Public Class CL_Mail
             MyMailMessage.IsBodyHtml = False
             Dim SmtpMail As New SmtpClient
             ' SecurityProtocol is a process-wide static, so tls values 0 to 2 change the protocol
-            ' for every later TLS connection in the program. EnableSsl is turned on only for tls =
-            ' 3.
+            ' for every later TLS connection in the program. EnableSsl is turned on whenever
+            ' ssl = 1.
             If ssl = 1 Then
+                SmtpMail.EnableSsl = True
                 If tls = 0 Then System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls
                 If tls = 1 Then System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls11
                 If tls = 2 Then System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
@@ -164,11 +165,8 @@ Public Class CL_Mail
                         MyMailMessage.Body = Mailbody
 
                         SmtpMail.Send(MyMailMessage)
-                        ' Success is reported only for non-silent calls. With Silent True the
-                        ' result is always False, whether or not the mail went out.
-                        If Silent = False Then
-                            ret = True
-                        End If
+                        ' Success is reported for silent and non-silent calls alike.
+                        ret = True
 
                     Catch ex As Exception
                         ' Any failure while building or sending ends here and returns False,
@@ -179,6 +177,9 @@ Public Class CL_Mail
 
                         Return ret
 
+                    Finally
+                        MyMailMessage.Dispose()
+                        SmtpMail.Dispose()
                     End Try
                 Else
                     Return ret
