@@ -55,7 +55,7 @@ Namespace Global.WindowsHost
 End Namespace
 
 Namespace Global.System.ServiceProcess
-    Public Class ServiceController
+    Public Class ServiceController : Inherits ComponentModel.Component
         Public ReadOnly Property ServiceName As String
 
         Public Sub New(name As String)

@@ -7,12 +7,13 @@ Public Class CL_Services
     Public Services(1000, 2) As String
     Public Services_Counter As Integer
     ''' <summary>
-    ''' Clears rows 0 to 999. Services_Counter is not reset, so every call appends after the entries
-    ''' of earlier calls.
+    ''' Clears rows 0 to 999. Services_Counter is reset, so every call fills the table from the
+    ''' first row.
     ''' </summary>
     Sub Services_auslesen()
         Dim COMPUTER As String = My.Computer.Name
         Dim c As Integer = 0
+        Services_Counter = 0
         While c < 1000
             Services(c, 0) = ""
             Services(c, 1) = ""
@@ -170,7 +171,9 @@ Public Class CL_Services
                     dienstvorhanden = True
                 End If
             End If
+            service.Dispose()
         Next
+        dienst.Dispose()
         Return dienstvorhanden
     End Function
 
@@ -187,7 +190,7 @@ Public Class CL_Services
 
             winServices = ServiceController.GetServices(ComputerName)
             For i = 0 To winServices.Length - 1
-                ' More than 1001 entries in total, counting earlier calls, throw here and end in
+                ' More than 1001 entries throw here and end in
                 ' the message box.
                 Services(Services_Counter, 0) = winServices(i).DisplayName
                 Services(Services_Counter, 1) = winServices(i).ServiceName
