@@ -103,7 +103,8 @@ Public Class CL_TreeSize
 
     ''' <summary>
     ''' The UNICODE_STRING is copied into unmanaged memory that this function does not free. The
-    ''' caller must release attrib.ObjectName with FreeHGlobal once the native call has used it.
+    ''' caller must release attrib.ObjectName with DestroyStructure and FreeHGlobal once the native
+    ''' call has used it.
     ''' </summary>
     Private Function InitializeObjectAttributes(ByVal objectName As UNICODE_STRING, ByVal Attributes As UInt32) As OBJECT_ATTRIBUTES
         Dim attrib As New OBJECT_ATTRIBUTES()
@@ -202,7 +203,7 @@ Public Class CL_TreeSize
     ''' </summary>
     Private Sub ScanDirectory(ByVal sDirectory As String)
         Dim ntpath As UNICODE_STRING = Nothing
-        Dim SysDrivePath As String = sDirectory
+        Dim SysDrivePath As String = sDirectory.TrimEnd("\"c)
         ' The \??\ prefix puts the path in the NT object namespace that NtOpenFile expects. For
         ' example, C:\Data becomes \??\C:\Data\.
         Dim path As String = String.Format("\??\{0}\", SysDrivePath)
@@ -219,6 +220,7 @@ Public Class CL_TreeSize
                             FILE_DIRECTORY_FILE Or FILE_SYNCHRONOUS_IO_NONALERT Or FILE_OPEN_FOR_BACKUP_INTENT)
         ' Only NtOpenFile reads these two buffers, so both are freed straight after the open,
         ' whether it succeeded or not.
+        Marshal.DestroyStructure(attr.ObjectName, GetType(UNICODE_STRING))
         Marshal.FreeHGlobal(attr.ObjectName)
         Marshal.FreeHGlobal(pPath)
         If ret = 0 Then
