@@ -120,6 +120,7 @@ Public Class FR_Analyse_Backup
 
     Private Sub dgv_data_SelectionChanged(sender As Object, e As EventArgs) Handles dgv_data.SelectionChanged
         ' This repeats the colour copy for each newly selected row.
+        If dgv_data.CurrentRow Is Nothing Then Exit Sub
         Dim aktuellecell As Integer = dgv_data.CurrentRow.Index
         dgv_data.Rows(aktuellecell).Cells(1).Style.SelectionForeColor = dgv_data.Rows(aktuellecell).Cells(1).Style.ForeColor
         dgv_data.Rows(aktuellecell).Cells(2).Style.SelectionForeColor = dgv_data.Rows(aktuellecell).Cells(2).Style.ForeColor
