@@ -120,6 +120,8 @@ Public Class FR_Analyse_Events
             db.Sensor_graph_Volume_auslesen24(CStr(Event_ID), datum, i)
             GunaSplineDataset1.DataPoints.Add(CStr(i), CDbl(db.Events_numbers))
         Next
+
+        GunaChart1.Refresh()
     End Sub
 
     Private Sub grap_erstellen(tage As Integer, Einheit As String)
