@@ -96,6 +96,7 @@ Public Class FR_Analyse_Network
             i = i + 1
 
         End While
+        Me.GunaChart1.Refresh()
     End Sub
     Private Sub bt_close_Click(sender As Object, e As EventArgs) Handles bt_close.Click
         ' The main grid is reloaded only when the active status was changed in this window.
