@@ -17,6 +17,7 @@ Public Class FR_SETTINGS_Export_Save
 
     Private Sub Guna2Button1_Click(sender As Object, e As EventArgs) Handles Guna2Button1.Click
         sfd.Filter = "EXPORT Files (*.export*)|*.export"
+        sfd.RestoreDirectory = True
 
         If sfd.ShowDialog() = DialogResult.OK Then
             lb_save.Text = sfd.FileName

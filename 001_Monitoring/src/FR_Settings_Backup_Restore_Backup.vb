@@ -8,6 +8,7 @@ Public Class FR_Settings_Backup_Restore_Backup
 
     Private Sub Guna2Button2_Click(sender As Object, e As EventArgs) Handles Guna2Button2.Click
         sfd.Filter = "BACKUP Files (*.backup*)|*.backup"
+        sfd.RestoreDirectory = True
         If (sfd.ShowDialog() = DialogResult.OK) Then
             lb_save.Text = sfd.FileName
         End If

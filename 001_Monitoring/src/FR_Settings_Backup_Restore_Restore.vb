@@ -10,6 +10,7 @@ Public Class FR_Settings_Backup_Restore_Restore
     End Sub
     Private Sub Guna2Button2_Click(sender As Object, e As EventArgs) Handles Guna2Button2.Click
         Dim create As DialogResult
+        odf.RestoreDirectory = True
         create = odf.ShowDialog()
         If create = DialogResult.Cancel Then
 

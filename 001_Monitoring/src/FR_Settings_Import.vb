@@ -11,6 +11,7 @@ Public Class FR_Settings_Import
 
     Private Sub Guna2Button2_Click(sender As Object, e As EventArgs) Handles Guna2Button2.Click
         ' Only a confirmed file choice replaces the path; cancelling keeps the earlier selection.
+        odf.RestoreDirectory = True
         If odf.ShowDialog() <> DialogResult.Cancel Then
             lb_save.Text = odf.FileName
         End If
