@@ -173,7 +173,7 @@ Public Class FR_SNMP
         If snmp.IP_Check(ip) And snmp.OID_Check(oid) Then
             ' The values must be in the same order as the grid columns, which the save loop reads
             ' by index.
-            dgv_snmp.Rows.Add(tb_ip.Text, tb_port.Text, tb_community.Text, Me.cb_snmp_version.Text, tb_oid.Text, tb_description.Text, cb_comparison.Text, tb_alarm.Text, tb_user.Text, tb_auth.Text, tb_privacy.Text, cb_protocoll.Text)
+            dgv_snmp.Rows.Add(tb_ip.Text, tb_port.Text, tb_community.Text, Me.cb_snmp_version.Text, oid, tb_description.Text, cb_comparison.Text, tb_alarm.Text, tb_user.Text, tb_auth.Text, tb_privacy.Text, cb_protocoll.Text)
 
         End If
     End Sub
