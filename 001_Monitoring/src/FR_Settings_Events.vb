@@ -83,14 +83,17 @@ Public Class FR_Settings_Events
         ' At least one of the four levels must be ticked; the "All" level box ticks all four.
         If show_error = 0 And show_critical = 0 And show_warning = 0 And show_information = 0 Then
             MsgBox("Please choose an event level")
+            Return
         Else
             ' A source is required unless its "All" box is ticked. The event ID check below
             ' follows the same rule.
             If show_source = 0 And source = "" Then
                 MsgBox("Please choose a source")
+                Return
             Else
                 If show_events = 0 And eventid = "" Then
                     MsgBox("Please choose an event ID")
+                    Return
                 Else
                     'in die DB schreiben
                     If event_id = 0 Then
@@ -119,7 +122,7 @@ Public Class FR_Settings_Events
             End If
         End If
 
-        ' This is checked apart from the settings above. A non-numeric entry is skipped without a
+        ' This is checked only after the settings above were saved. A non-numeric entry is skipped without a
         ' message.
         If tb_interval.Text <> "" Then 'Interval updaten
 
