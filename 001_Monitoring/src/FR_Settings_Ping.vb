@@ -55,6 +55,7 @@ Public Class FR_Settings_Ping
             Me.Close()
         Else
             MsgBox("Please insert a valid domain name or IP address")
+            Exit Sub
         End If
 
         ' Me.Close above does not end this handler, so the interval is still saved after an
