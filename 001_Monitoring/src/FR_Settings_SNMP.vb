@@ -146,11 +146,14 @@ Public Class FR_Settings_SNMP
         OID = tb_oid.Text
         Community = tb_community.Text
         Value = ""
-        ' The sensor fields are saved only when IP and OID pass the checks. The interval below is
-        ' saved on its own.
+        ' The sensor fields are saved only when IP and OID pass the checks. Otherwise nothing is
+        ' saved and the form stays open.
         If (SNMP.IP_Check(IP) = True And SNMP.OID_Check(OID) = True) Then
             ' The arguments follow the same 1 to 12 order that Load reads from SNMP_One.
             DB_ID.Sensor_Service_update(SNMP_ID, tb_ip.Text, tb_port.Text, tb_community.Text, cb_snmp_version.Text, tb_oid.Text, tb_description.Text, cb_comparison.Text, tb_alarm.Text, tb_user.Text, tb_auth.Text, tb_privacy.Text, cb_protocoll.Text)
+        Else
+            MsgBox("Invalid IP or OID. Nothing was saved.")
+            Exit Sub
         End If
 
         ' An empty or non-numeric interval is skipped without a message, and the form still closes
