@@ -20,7 +20,13 @@ Public Class FR_Settings_Service
         Else
 
             If Dienst_existiert(Dienstname) = True Then
-                ServiceToStart.Start()
+                Try
+                    ServiceToStart.Start()
+                Catch ex As InvalidOperationException
+                    MessageBox.Show(ex.Message)
+                Catch ex As System.ComponentModel.Win32Exception
+                    MessageBox.Show(ex.Message)
+                End Try
             End If
         End If
         ' Start does not wait for the service to reach Running, so this blocks the window for one
@@ -32,7 +38,13 @@ Public Class FR_Settings_Service
         Dim ServiceToStop As New ServiceController(Dienstname)
         ' Only a running service is stopped.
         If Dienst_pruefen(Dienstname) = True Then
-            ServiceToStop.Stop()
+            Try
+                ServiceToStop.Stop()
+            Catch ex As InvalidOperationException
+                MessageBox.Show(ex.Message)
+            Catch ex As System.ComponentModel.Win32Exception
+                MessageBox.Show(ex.Message)
+            End Try
         End If
         Threading.Thread.Sleep(1000)
         Status_ausgabe()
@@ -61,7 +73,9 @@ Public Class FR_Settings_Service
                     Dienst_ex = True
                 End If
             End If
+            service.Dispose()
         Next
+        ServiceToStart.Dispose()
         Return Dienst_ex
     End Function
 
