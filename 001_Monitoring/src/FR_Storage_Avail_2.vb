@@ -78,11 +78,12 @@ Public Class FR_Storage_Avail_2
         Else
 
             MsgBox("Not all fields were filled out!")
+            Exit Sub
 
         End If
 
-        ' These steps run whether or not a rule was saved, so after the missing-fields message the
-        ' dialog still refreshes and closes.
+        ' These steps run only after a rule was saved; after the missing-fields message the
+        ' dialog stays open for correction.
         cl_new.hdd_aktualisieren_aktiv()
         sql_new.Sensor_Volume_auslesen()
         Form1.DGV_einlesen()
