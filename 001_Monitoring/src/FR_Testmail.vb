@@ -49,20 +49,21 @@ Public Class FR_Testmail
                 ' as does the placeholder host.
                 If smtp_server = "" Or smtp_server = "smtp.server.com" Then
                     intern_mail.SMTP_Daten_Einlesen()
+                Else
+                    intern_mail.smtp_server = smtp_server
+                    intern_mail.smtp_user = smtp_user
+                    intern_mail.smtp_password = smtp_password
+                    intern_mail.from_name = from_name
+                    intern_mail.from_mail = from_mail
+                    ' port must hold a whole number; CInt throws on empty or non-numeric text.
+                    intern_mail.port = CInt(port)
+                    intern_mail.ssl = ssl
+                    intern_mail.tls = tls
                 End If
 
                 ' Exactly one recipient, held in slot 0.
                 intern_mail.to_mail_counter = 1
                 intern_mail.to_mail(0) = tb_mail.Text
-                intern_mail.smtp_server = smtp_server
-                intern_mail.smtp_user = smtp_user
-                intern_mail.smtp_password = smtp_password
-                intern_mail.from_name = from_name
-                intern_mail.from_mail = from_mail
-                ' port must hold a whole number; CInt throws on empty or non-numeric text.
-                intern_mail.port = CInt(port)
-                intern_mail.ssl = ssl
-                intern_mail.tls = tls
 
                 If intern_mail.SMTP_Mail_Send(Subject, Body, "", False) Then
                     lb_status.BackColor = Color.LightGreen
