@@ -15,7 +15,7 @@ Public Class FR_Tree2
     Public Scan_Folder As String
 
     ''' <summary>
-    ''' Each row holds the full path, name, size in bytes as text, and last access date. The sorts
+    ''' Each row holds the full path, name, size in bytes as text, and last write date. The sorts
     ''' stop at the first row whose name is empty, so that empty name marks the end of the list.
     ''' </summary>
     Dim dira(10000, 3) As String
@@ -205,9 +205,9 @@ Public Class FR_Tree2
 
 
         Dim folder_size As Double = 0
-        ' Blanks the leading rows so the sorts, which stop at the first empty name, do not pick up
+        ' Blanks every row so the sorts, which stop at the first empty name, do not pick up
         ' rows left from the previously shown folder.
-        For h As Integer = 0 To 998
+        For h As Integer = 0 To dira.GetUpperBound(0)
             dira(h, 0) = ""
             dira(h, 1) = ""
             dira(h, 2) = ""
@@ -234,7 +234,7 @@ Public Class FR_Tree2
                     ' Folder size in bytes, stored as text and converted back for sorting and
                     ' display.
                     dira(i, 2) = FolderSize(directory.FullName)
-                    dira(i, 3) = directory.LastAccessTime.ToShortDateString
+                    dira(i, 3) = directory.LastWriteTime.ToShortDateString
                     i = i + 1
                 End If
             Next
@@ -463,7 +463,7 @@ Public Class FR_Tree2
                     filea(i, 1) = dateiname.Name
                     ' File length in bytes, stored as text like the folder sizes.
                     filea(i, 2) = dateiname.Length
-                    filea(i, 3) = dateiname.LastAccessTime.ToShortDateString
+                    filea(i, 3) = dateiname.LastWriteTime.ToShortDateString
                     i = i + 1
 
                 End If
@@ -492,7 +492,7 @@ Public Class FR_Tree2
         Catch ex As Exception
             ' Any exception, such as access denied on a subfolder, ends the listing there. Rows
             ' already added stay, and the rows are still coloured and the label updated.
-            ex = Nothing
+            MessageBox.Show(ex.Message)
         End Try
 
         DGV_markierungen()
