@@ -2,7 +2,7 @@ Imports System.IO
 
 Public Class FR_Treesize
     ''' <summary>
-    ''' Rows hold the full path, name, size in bytes as text, and last access date. An empty name
+    ''' Rows hold the full path, name, size in bytes as text, and last write date. An empty name
     ''' marks the end of the filled rows.
     ''' </summary>
     Dim dira(10000, 3) As String
@@ -232,9 +232,9 @@ Public Class FR_Treesize
         Dim subitems As ListViewItem.ListViewSubItem()
         Dim Size As Double = 0
         Dim ij As Integer = 0
-        ' Clears rows 0 to 998. The sort stops at the first empty name, so the row after the last
+        ' Clears every row. The sort stops at the first empty name, so the row after the last
         ' entry must be blank.
-        While ij < 999
+        While ij <= dira.GetUpperBound(0)
             dira(ij, 0) = ""
             dira(ij, 1) = ""
             dira(ij, 2) = ""
@@ -263,8 +263,8 @@ Public Class FR_Treesize
                     ' FolderSize gives 0 when the folder cannot be read, so such a folder lists as
                     ' 0 MB.
                     dira(i, 2) = FolderSize(file.FullName)
-                    ' The last access date goes into the column headed "Last Modified".
-                    dira(i, 3) = file.LastAccessTime.ToShortDateString
+                    ' The last write date goes into the column headed "Last Modified".
+                    dira(i, 3) = file.LastWriteTime.ToShortDateString
                     i = i + 1
                 End If
 
@@ -477,7 +477,7 @@ Public Class FR_Treesize
                     filea(i, 0) = file.FullName
                     filea(i, 1) = file.Name
                     filea(i, 2) = file.Length
-                    filea(i, 3) = file.LastAccessTime.ToShortDateString
+                    filea(i, 3) = file.LastWriteTime.ToShortDateString
                     i = i + 1
 
                 End If
@@ -501,7 +501,7 @@ Public Class FR_Treesize
 
 
         Catch ex As Exception
-            ex = Nothing
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
         color_dir()
