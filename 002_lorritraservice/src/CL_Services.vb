@@ -64,7 +64,9 @@ Public Class CL_Services
                     dienststatus = True
                 End If
             End If
+            dienst.Dispose()
         Next
+        srv.Dispose()
         Return dienststatus
     End Function
 
