@@ -203,7 +203,7 @@ Public Class CL_TreeSize
 
     Private Sub ScanDirectory(sDirectory As String)
         Dim uniStr As New UNICODE_STRING
-        Dim sMyDir As String = sDirectory
+        Dim sMyDir As String = sDirectory.TrimEnd("\"c)
         ' The \??\ prefix turns a Win32 path into an NT object name, e.g. "C:\Data" becomes
         ' "\??\C:\Data\".
         Dim pMyDir As IntPtr = Marshal.StringToHGlobalUni(String.Format("\??\{0}\", sMyDir))
@@ -221,6 +221,7 @@ Public Class CL_TreeSize
 
         ' Both blocks are freed right after the open; the name is not needed once the handle
         ' exists.
+        Marshal.DestroyStructure(objAtt.ObjectName, GetType(UNICODE_STRING))
         Marshal.FreeHGlobal(objAtt.ObjectName)
         Marshal.FreeHGlobal(pMyDir)
 
