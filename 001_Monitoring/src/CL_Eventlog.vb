@@ -257,8 +257,11 @@ Public Class CL_Eventlog
             End If
             CountWrite += 1
 
+            record.Dispose()
             record = elogReader.ReadEvent
         End While
+        If record IsNot Nothing Then record.Dispose()
+        elogReader.Dispose()
     End Sub
     Public Sub watcher_EventRecordWritten(ByVal sender As Object, ByVal e As System.Diagnostics.Eventing.Reader.EventRecordWrittenEventArgs)
         MsgBox(e.EventRecord.ToXml)

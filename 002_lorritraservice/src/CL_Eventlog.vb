@@ -252,8 +252,11 @@ Public Class CL_Eventlog
 
             ereignis_anzahl = ereignis_anzahl + 1
 
+            current_event.Dispose()
             current_event = logreader_objekt.ReadEvent
         End While
+        If current_event IsNot Nothing Then current_event.Dispose()
+        logreader_objekt.Dispose()
     End Sub
 
     Sub watcher_EventRecordWritten(ByVal sender As Object, ByVal e As System.Diagnostics.Eventing.Reader.EventRecordWrittenEventArgs)
