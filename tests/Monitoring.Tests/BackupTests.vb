@@ -22,9 +22,10 @@ Public Class BackupTests
             Assert.Equal("Backup Successful", db.Backup_Status_Auslesen("1"))
             Assert.Empty(sink.Messages)
 
-            ' Timestamps are stored to the second: the second run starts in a later one.
+            ' Timestamps are stored to the second: the second run starts in a later one. Its message
+            ' goes on over lines, some of five characters, and the analysis shows the first one.
             Threading.Thread.Sleep(1100)
-            Sicherung(5, "Backup to /mnt/backup failed: disk full")
+            Sicherung(5, String.Join(vbLf, {"Backup to /mnt/backup failed: disk full", "Volumes not copied:"}.Concat(Enumerable.Range(1, 8).Select(Function(i) "/srv" & i))))
             Call New CL_Backup().Ereignisse_auslesen(True)
             Call New CL_Backup().backups_auslesen_aktiv()
             Assert.StartsWith("ALARM", db.Backup_Status_Auslesen("1"))

@@ -26,6 +26,9 @@ Public Class EventTests
             Klick(auswahl, "bt_next")
             Dim filter As Form = Standard("FR_Settings_Events")
             Assert.Equal("Application", Teil(filter, "lb_eventlog").Text)
+            ' Without a level the form says so and stays open for the choice.
+            Assert.Equal({"Please choose an event level"}, Klick(filter, "bt_next"))
+            Assert.False(filter.IsDisposed)
             CType(Teil(filter, "cb_error"), CheckBox).Checked = True
             Teil(filter, "tb_source").Text = "Application Error"
             Teil(filter, "tb_id").Text = "1000"

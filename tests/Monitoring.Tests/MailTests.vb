@@ -1,7 +1,11 @@
 Public Class MailTests
 
-    <Fact>
-    Public Sub Test_button_of_the_mail_server_form_sends_through_the_test_mail_form()
+    ' With SSL ticked (TLS 1.2 chosen) the mail must not go in plain text to a server that offers
+    ' no encryption, as the sink does.
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub Test_button_of_the_mail_server_form_sends_through_the_test_mail_form(ssl As Boolean)
         TestData.Fresh()
         Using sink As New SmtpSink()
             Dim form As New FR_Settings_Mail
@@ -10,6 +14,8 @@ Public Class MailTests
             Teil(form, "TXB_FromMail").Text = "monitor@example.test"
             Teil(form, "TXB_FromName").Text = "Monitoring"
             Teil(form, "TXB_Port").Text = CStr(sink.Port)
+            CType(Teil(form, "CB_SSL"), CheckBox).Checked = ssl
+            CType(Teil(form, "CB_TLS"), ComboBox).SelectedIndex = 2
 
             ' FR_Testmail opens modally: a timer in its message loop types the address and sends.
             Dim status As String = ""
@@ -28,6 +34,11 @@ Public Class MailTests
             Klick(form, "bt_test")
             form.Close()
 
+            If ssl Then
+                Assert.Equal("Error while sending!", status)
+                Assert.Empty(sink.Messages)
+                Return
+            End If
             Assert.Equal("Mail was sent successfully!", status)
             Dim mail = sink.Messages.Single()
             Assert.Equal({"admin@example.test"}, mail.To)

@@ -109,6 +109,30 @@ Public Class SnmpTests
     End Sub
 
     <Fact>
+    Public Sub Sensor_added_in_the_form_drops_the_OIDs_trailing_dot_and_is_polled()
+        TestData.Fresh()
+        Using host As New TestHost()
+            Hauptfenster()
+            Dim form = Standard("FR_SNMP", True)
+            form.Show()
+            Teil(form, "tb_ip").Text = "127.0.0.1"
+            Teil(form, "tb_port").Text = port
+            Teil(form, "tb_community").Text = "pubtest"
+            CType(Teil(form, "cb_snmp_version"), ComboBox).SelectedIndex = 1
+            Teil(form, "tb_oid").Text = SysLocation & "."
+            Teil(form, "tb_alarm").Text = "23.5 C"
+            Klick(form, "bt_add")
+            Klick(form, "bt_add_sensor")
+
+            Dim db As New CL_DB_SNMP
+            db.Sensor_Status_auslesen_one(1)
+            Assert.Equal(SysLocation, db.SNMP_One(5))
+            Call New CL_SNMP().snmp_auslesen_aktiv()
+            Assert.Equal("23.5 C", CStr(Sensorzeile("snmp1").Cells(5).Value))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Service_polls_a_v3_sensor_and_compares_its_decimal_value()
         TestData.Fresh()
         Dim db As New CL_DB_SNMP

@@ -92,12 +92,15 @@ Public Class StorageTests
         File.WriteAllBytes(Path.Combine(root, "big", "b.bin"), New Byte(1048576 - 1) {})
         File.WriteAllBytes(Path.Combine(root, "small", "c.bin"), New Byte(1048576 - 1) {})
         File.WriteAllBytes(Path.Combine(root, "d.txt"), New Byte(2 * 1048576 - 1) {})
+        File.SetLastWriteTime(Path.Combine(root, "d.txt"), New Date(2020, 1, 2))
+        File.SetLastAccessTime(Path.Combine(root, "d.txt"), New Date(2021, 3, 4))
         Try
             Using tree As New FR_Treesize
                 tree.Scan_Folder = root
                 tree.Show()
                 Dim liste As ListView = Teil(tree, "ListView1")
                 Assert.Equal({"big|3 MB|Directory", "small|1 MB|Directory", "d.txt|2 MB|File"}, Eintraege(liste))
+                Assert.Equal(New Date(2020, 1, 2).ToShortDateString, liste.Items(2).SubItems(3).Text)
 
                 ' Return on a folder opens it; the up button goes back.
                 liste.FocusedItem = liste.Items(0)
