@@ -116,7 +116,6 @@ Public Class CL_Backup
 
         Dim dt(DB_backup.Daten_counter, 6) As String
         Dim Filtered_Counter As Integer
-        Dim ZaehlerA As Integer
         Dim ZaehlerB As Integer
         Dim Color As Integer
 
@@ -487,7 +486,6 @@ Public Class CL_Backup
         Dim lastID As Integer
         lastID = 0
         Dim aEventdetail As EventRecord
-        Dim EventData As String
         aEventdetail = eventsSession.ReadEvent()
 
         ' Only the newest 100 records are read on each call, because the reader runs in reverse.

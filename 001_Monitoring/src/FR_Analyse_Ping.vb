@@ -12,10 +12,7 @@ Public Class FR_Analyse_Ping
 
     Private Sub FR_Analyse_Ping_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim Db_ping As New CL_DB_PING
-        Dim i, Zeilencount As Integer
-        Dim x_max, Y_max As Double
         Dim einheit As String = ""
-        Dim tag As Date
 
         change = False
 
@@ -57,10 +54,8 @@ Public Class FR_Analyse_Ping
 
     Private Sub graphen(Tage As Integer)
         Dim Db_ping As New CL_DB_PING
-        Dim i, Zeilencount As Integer
-        Dim x_max, Y_max As Double
+        Dim i As Integer
         Dim einheit As String = ""
-        Dim tag As Date
 
         Db_ping.Sensor_PING_auslesen()
 
@@ -77,10 +72,8 @@ Public Class FR_Analyse_Ping
     End Sub
     Public Sub graphen24(datum As Date)
         Dim Db_ping As New CL_DB_PING
-        Dim i, Zeilencount As Integer
-        Dim x_max, Y_max As Double
+        Dim i As Integer
         Dim einheit As String = ""
-        Dim tag As Date
 
         Db_ping.Sensor_PING_auslesen()
 
@@ -98,12 +91,8 @@ Public Class FR_Analyse_Ping
     Private Sub grap_erstellen(tage As Integer, Einheit As String)
         Dim Db_ping As New CL_DB_PING
         Dim i As Integer
-        Dim x_max, Y_max As Double
         Dim tag As Date
-        Dim volume_0 As Double
-        Dim volume_1 As Double
         Dim j As Double
-        Dim schwellwert As Double
         Dim zaehler As Double
         Dim wert As Double
 
@@ -134,12 +123,6 @@ Public Class FR_Analyse_Ping
     Private Sub grap_erstellen_24h(datum As Date, Einheit As String)
         Dim Db_ping As New CL_DB_PING
         Dim i As Integer
-        Dim x_max, Y_max As Double
-        Dim tag As Date
-        Dim volume_0 As Double
-        Dim volume_1 As Double
-        Dim j As Double
-        Dim schwellwert As Double
         Dim zaehler As Double
         Dim wert As Double
 

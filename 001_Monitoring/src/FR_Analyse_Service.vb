@@ -4,7 +4,6 @@ Public Class FR_Analyse_Service
 
     Private Sub FR_Analyse_Service_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim CL_Service As CL_Services = New CL_Services
-        Dim anzahl_service As Integer
         Dim i As Integer
         Dim DB_Service As CL_DB_Services = New CL_DB_Services
 

@@ -58,9 +58,8 @@ Public Class FR_SNMP
     End Sub
 
     Private Sub BT_check_Click_1(sender As Object, e As EventArgs) Handles BT_check.Click
-        Dim Check As Boolean
         Dim snmp As New CL_SNMP
-        Dim ip, oid, community, wert, version, protocoll As String
+        Dim ip, oid, community, wert As String
 
         ip = tb_ip.Text
         oid = tb_oid.Text
@@ -105,9 +104,8 @@ Public Class FR_SNMP
     End Sub
 
     Private Sub bt_walk_Click_1(sender As Object, e As EventArgs) Handles bt_walk.Click
-        Dim Check As Boolean
         Dim snmp As New CL_SNMP
-        Dim ip, oid, community, wert, version, protokoll As String
+        Dim ip, oid, community As String
         Dim i As Double
 
         ip = Me.tb_ip.Text
@@ -155,7 +153,7 @@ Public Class FR_SNMP
 
     Private Sub bt_add_Click_1(sender As Object, e As EventArgs) Handles bt_add.Click
         Dim snmp As New CL_SNMP
-        Dim ip, oid, community, wert, version, protocoll As String
+        Dim ip, oid, community, wert As String
 
         ip = tb_ip.Text
         oid = tb_oid.Text
