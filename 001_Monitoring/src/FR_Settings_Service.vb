@@ -61,28 +61,27 @@ Public Class FR_Settings_Service
 
     End Sub
     Function Dienst_pruefen(Dienstname As String) As Boolean
-        Dim Dienst_ex As Boolean = False
-        Dim ServiceToStart As New ServiceController(Dienstname)
+        Dim Dienst_laeuft As Boolean = False
+        Dim Dienst As New ServiceController(Dienstname)
         Dim allServices As ServiceController() = ServiceController.GetServices()
         Dim service As ServiceController
         For Each service In allServices
             If service.ServiceName = Dienstname Then
                 ' Status is read only after the name was found in GetServices, so a service that
                 ' is not installed gives False instead of an error from the status query.
-                If ServiceToStart.Status = ServiceProcess.ServiceControllerStatus.Running Then
-                    Dienst_ex = True
+                If Dienst.Status = ServiceProcess.ServiceControllerStatus.Running Then
+                    Dienst_laeuft = True
                 End If
             End If
             service.Dispose()
         Next
-        ServiceToStart.Dispose()
-        Return Dienst_ex
+        Dienst.Dispose()
+        Return Dienst_laeuft
     End Function
 
 
     Function Dienst_existiert(Dienstname As String) As Boolean
         Dim Dienst_ex As Boolean = False
-        Dim ServiceToStart As New ServiceController(Dienstname)
         Dim allServices As ServiceController() = ServiceController.GetServices()
         Dim service As ServiceController
         For Each service In allServices
