@@ -456,12 +456,9 @@ Public Class CL_Backup
     End Sub
 
     Public Sub Ereignisse_auslesen(Mail_aktiv As Boolean)
-        Dim LogName As String
-        LogName = "Application"
         Dim DBB As CL_DB_Backup = New CL_DB_Backup
         Dim eventquery As EventLogQuery = New EventLogQuery("C:\Windows\System32\winevt\Logs\Microsoft-Windows-Backup.evtx", PathType.FilePath)
-        Dim EreignisRelevant As Boolean = False
-        Dim Worker As String = ""
+        Dim Message As String = ""
 
         Dim eventsSession As EventLogReader
         Try
@@ -476,15 +473,7 @@ Public Class CL_Backup
         If eventsSession Is Nothing Then Exit Sub
 
         Dim A As Integer
-        Dim Timestamp As String
-        Dim Eventid As String
-        Dim Message As String
         A = 0
-        Timestamp = ""
-        Eventid = ""
-        Message = ""
-        Dim lastID As Integer
-        lastID = 0
         Dim aEventdetail As EventRecord
         aEventdetail = eventsSession.ReadEvent()
 
@@ -501,17 +490,16 @@ Public Class CL_Backup
                 If Not (DBB.ID_vorhanden(aEventdetail.RecordId.ToString)) Then
                     If Mail_aktiv = True Then
                         If BackuID_Pruefen_Relevant(aEventdetail.Id.ToString) = True Then
-                            EreignisRelevant = Backup_Pruefen(aEventdetail.Id.ToString)
-                            Worker = Message_aus_Log(aEventdetail.Id.ToString, aEventdetail.TimeCreated.Value.ToShortDateString, aEventdetail.TimeCreated.Value.ToLongTimeString)
+                            Message = Message_aus_Log(aEventdetail.Id.ToString, aEventdetail.TimeCreated.Value.ToShortDateString, aEventdetail.TimeCreated.Value.ToLongTimeString)
 
 
                         Else
                         End If
                         ' The entry is stored whether or not its ID is relevant. The ID list
                         ' filters only when the rows are built in Daten_aktualisieren.
-                        DBB.Backupeintrag_erstellen(aEventdetail.RecordId.ToString, aEventdetail.TimeCreated, aEventdetail.Id.ToString, Worker, 0, Date.Now)
+                        DBB.Backupeintrag_erstellen(aEventdetail.RecordId.ToString, aEventdetail.TimeCreated, aEventdetail.Id.ToString, Message, 0, Date.Now)
                     Else
-                        DBB.Backupeintrag_erstellen(aEventdetail.RecordId.ToString, aEventdetail.TimeCreated, aEventdetail.Id.ToString, Worker, 0, Date.Now)
+                        DBB.Backupeintrag_erstellen(aEventdetail.RecordId.ToString, aEventdetail.TimeCreated, aEventdetail.Id.ToString, Message, 0, Date.Now)
                     End If
                 End If
             End If
