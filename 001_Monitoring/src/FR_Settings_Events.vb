@@ -13,33 +13,33 @@ Public Class FR_Settings_Events
     End Sub
     Private Sub FR_Settings_Events_Load(sender As Object, e As EventArgs) Handles Me.Load
 
-        Dim x As New CL_DB_Events
+        Dim db As New CL_DB_Events
 
-        x.Sensor_auslesen_one(event_id)
+        db.Sensor_auslesen_one(event_id)
 
         ' Fields 2 to 5 are the level flags and 7 and 9 are the "All" flags, where 1 means ticked.
         ' Boxes are only ever ticked here, never cleared.
-        If x.Events_One(2) = 1 Then
+        If db.Events_One(2) = 1 Then
             cb_error.Checked = True
         End If
-        If x.Events_One(3) = 1 Then
+        If db.Events_One(3) = 1 Then
             cb_critical.Checked = True
         End If
-        If x.Events_One(4) = 1 Then
+        If db.Events_One(4) = 1 Then
             cb_warning.Checked = True
         End If
-        If x.Events_One(5) = 1 Then
+        If db.Events_One(5) = 1 Then
             cb_information.Checked = True
         End If
-        If x.Events_One(7) = 1 Then
+        If db.Events_One(7) = 1 Then
             cb_source.Checked = True
         End If
-        If x.Events_One(9) = 1 Then
+        If db.Events_One(9) = 1 Then
             cb_events.Checked = True
         End If
-        tb_id.Text = x.Events_One(8)
-        tb_source.Text = x.Events_One(6)
-        tb_interval.Text = x.Get_Update_Interval(event_id) 'Updateinterval einlesen
+        tb_id.Text = db.Events_One(8)
+        tb_source.Text = db.Events_One(6)
+        tb_interval.Text = db.Get_Update_Interval(event_id) 'Updateinterval einlesen
 
     End Sub
     Private Sub bt_next_Click(sender As Object, e As EventArgs) Handles bt_next.Click
@@ -54,7 +54,7 @@ Public Class FR_Settings_Events
         Dim source As String = tb_source.Text
         Dim eventid As String = tb_id.Text
 
-        Dim x As New CL_DB_Events
+        Dim db As New CL_DB_Events
 
         'Überprüfen welche Checkboxen angehakt sind
         If cb_all.Checked = True Then
@@ -97,12 +97,12 @@ Public Class FR_Settings_Events
                 Else
                     'in die DB schreiben
                     If event_id = 0 Then
-                        x.Sensor_Event_eintragen(Eventlog, show_error, show_critical, show_warning, show_information, source, show_source, eventid, show_events)
+                        db.Sensor_Event_eintragen(Eventlog, show_error, show_critical, show_warning, show_information, source, show_source, eventid, show_events)
                         Form1.DGV_einlesen()
                         Close()
                         Return
                     End If
-                    x.Sensor_Event_update(event_id, show_error, show_critical, show_warning, show_information, source, show_source, eventid, show_events)
+                    db.Sensor_Event_update(event_id, show_error, show_critical, show_warning, show_information, source, show_source, eventid, show_events)
 
                     'DGV refreshen
                     Form1.DGV_einlesen()
@@ -129,7 +129,7 @@ Public Class FR_Settings_Events
             If IsNumeric(tb_interval.Text) Then
                 ' CInt rounds a numeric entry to the nearest whole number, with halves going to
                 ' the even one, so 12.5 becomes 12. A value outside the Integer range throws.
-                x.Interval_Update(event_id, CInt(tb_interval.Text))
+                db.Interval_Update(event_id, CInt(tb_interval.Text))
                 MsgBox("Update sucessful.")
                 Close()
             End If

@@ -136,16 +136,11 @@ Public Class FR_Settings_SNMP
 
     Private Sub bt_add_sensor_Click(sender As Object, e As EventArgs) Handles bt_add_sensor.Click
         Dim DB_ID As New CL_DB_SNMP
-        Dim INt As Integer = 0
         Dim SNMP As New CL_SNMP
         Dim IP As String
         Dim OID As String
-        Dim Community As String
-        Dim Value As String
         IP = tb_ip.Text
         OID = tb_oid.Text
-        Community = tb_community.Text
-        Value = ""
         ' The sensor fields are saved only when IP and OID pass the checks. Otherwise nothing is
         ' saved and the form stays open.
         If (SNMP.IP_Check(IP) = True And SNMP.OID_Check(OID) = True) Then
