@@ -122,8 +122,8 @@ Public Class FR_Settings_Events
             End If
         End If
 
-        ' This is checked only after the settings above were saved. A non-numeric entry is skipped without a
-        ' message.
+        ' This is checked only after the settings above were saved. A non-numeric entry is skipped
+        ' without a message.
         If tb_interval.Text <> "" Then 'Interval updaten
 
             If IsNumeric(tb_interval.Text) Then
