@@ -99,7 +99,6 @@ Public Class CL_Mail
                 If tls = 0 Then System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls
                 If tls = 1 Then System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls11
                 If tls = 2 Then System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
-                If tls = 3 Then SmtpMail.EnableSsl = True
             Else
                 SmtpMail.EnableSsl = False
             End If
