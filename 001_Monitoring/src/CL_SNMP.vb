@@ -482,18 +482,22 @@ Public Class CL_SNMP
         Dim receiver As IPEndPoint = New IPEndPoint(ip, CInt(port))
 
         ' SNMPv3 discovery must come first. The report it returns carries the engine data the
-        ' following GetRequest needs. The timeout is 1000 ms.
-        Dim report As ReportMessage = Messenger.GetNextDiscovery(SnmpType.GetRequestPdu).GetResponse(console, receiver)
+        ' following GetRequest needs. The timeout is 1000 ms; a device that does not answer in
+        ' time gives "", as Wert_aus_SNMPknoten does.
+        Try
+            Dim report As ReportMessage = Messenger.GetNextDiscovery(SnmpType.GetRequestPdu).GetResponse(console, receiver)
 
-        Dim getRequest As New GetRequestMessage(VersionCode.V3, Messenger.NextMessageId, Messenger.NextRequestId, New Lextm.SharpSnmpLib.OctetString(user), New Variable() {New Variable(New ObjectIdentifier(Knoten))}, PrivacyDigest, Messenger.MaxMessageSize, report)
-        Dim response As ISnmpMessage = getRequest.GetResponse(console, receiver)
+            Dim getRequest As New GetRequestMessage(VersionCode.V3, Messenger.NextMessageId, Messenger.NextRequestId, New Lextm.SharpSnmpLib.OctetString(user), New Variable() {New Variable(New ObjectIdentifier(Knoten))}, PrivacyDigest, Messenger.MaxMessageSize, report)
+            Dim response As ISnmpMessage = getRequest.GetResponse(console, receiver)
 
 
-        ' With a single requested OID, this is that OID's value. If there were several, the last
-        ' one would win.
-        For Each v As Variable In response.Pdu.Variables
-            Wert_aus_SNMPknotenV3 = v.Data.ToString()
-        Next
+            ' With a single requested OID, this is that OID's value. If there were several, the last
+            ' one would win.
+            For Each v As Variable In response.Pdu.Variables
+                Wert_aus_SNMPknotenV3 = v.Data.ToString()
+            Next
+        Catch ex As Lextm.SharpSnmpLib.Messaging.TimeoutException
+        End Try
 
     End Function
 

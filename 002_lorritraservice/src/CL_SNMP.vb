@@ -412,16 +412,20 @@ Public Class CL_SNMP
         Dim e As New IPEndPoint(ip, port)
 
         ' SNMPv3 needs a discovery report (engine ID, boots, time) before an authenticated request
-        ' can be built, so this round trip must come first.
-        Dim report = Messenger.GetNextDiscovery(SnmpType.GetRequestPdu).GetResponse(timeout, e)
-        Dim message = New GetRequestMessage(VersionCode.V3, Messenger.NextMessageId, Messenger.NextRequestId, New Lextm.SharpSnmpLib.OctetString(user), New Variable() {New Variable(New ObjectIdentifier(Knoten))}, privacyProvider, Messenger.MaxMessageSize, report).GetResponse(timeout, e)
+        ' can be built, so this round trip must come first. A device that does not answer in time
+        ' leaves Result "", as in Wert_aus_SNMPknoten.
+        Try
+            Dim report = Messenger.GetNextDiscovery(SnmpType.GetRequestPdu).GetResponse(timeout, e)
+            Dim message = New GetRequestMessage(VersionCode.V3, Messenger.NextMessageId, Messenger.NextRequestId, New Lextm.SharpSnmpLib.OctetString(user), New Variable() {New Variable(New ObjectIdentifier(Knoten))}, privacyProvider, Messenger.MaxMessageSize, report).GetResponse(timeout, e)
 
 
-        For Each v In message.Pdu.Variables
+            For Each v In message.Pdu.Variables
 
-            Result = v.Data.ToString
+                Result = v.Data.ToString
 
-        Next
+            Next
+        Catch ex As Lextm.SharpSnmpLib.Messaging.TimeoutException
+        End Try
         Return Result
 
     End Function

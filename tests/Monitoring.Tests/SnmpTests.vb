@@ -13,9 +13,7 @@ Public Class Snmpd
     Private ReadOnly agent As Process
 
     Public Sub New()
-        Using frei As New Sockets.UdpClient(New IPEndPoint(IPAddress.Loopback, 0))
-            Port = CType(frei.Client.LocalEndPoint, IPEndPoint).Port.ToString()
-        End Using
+        Port = Freier_Port()
         Directory.CreateDirectory(Path.Combine(folder, "persist"))
         File.WriteAllLines(Path.Combine(folder, "snmpd.conf"), {
             "[snmp] persistentDir " & Path.Combine(folder, "persist"),
@@ -33,6 +31,13 @@ Public Class Snmpd
             If New CL_SNMP().Wert_aus_SNMPknoten("1.3.6.1.2.1.1.5.0", "127.0.0.1", "pubtest", "Version 2", Port) <> "" Then Exit For
         Next
     End Sub
+
+    ''' <summary>A UDP port of 127.0.0.1 that nothing listens on.</summary>
+    Public Shared Function Freier_Port() As String
+        Using frei As New Sockets.UdpClient(New IPEndPoint(IPAddress.Loopback, 0))
+            Return CType(frei.Client.LocalEndPoint, IPEndPoint).Port.ToString()
+        End Using
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         agent.Kill()
@@ -84,6 +89,9 @@ Public Class SnmpTests
                 db.Sensor_Service_eintragen("127.0.0.1", port, "pubtest", "Version 2", SysLocation, r.Item1, r.Item1, r.Item2, "", "", "", "SHA")
             Next
             db.Update_Mail_Body(5, "$snmpdesc: $snmpvalue $snmpcompare $snmpalarm")
+            ' A v3 device that does not answer gets an empty value, and the poll goes on.
+            db.Sensor_Service_eintragen("127.0.0.1", Snmpd.Freier_Port(), "", "Version 3", SysLocation, "silent", "Is", "23.5 C", "mduser", "authpass123", "privpass123", "MD5")
+            db.Mail_Aktiv_Update("9", 0)
             Dim snmp As New CL_SNMP
             snmp.snmp_aktualisieren_aktiv()
             Hauptfenster()
@@ -138,7 +146,9 @@ Public Class SnmpTests
         Dim db As New CL_DB_SNMP
         db.Sensor_Service_eintragen("127.0.0.1", port, "", "Version 3", SysLocation, "v3", "Lower Than", "24", "mduser", "authpass123", "privpass123", "MD5")
         db.Sensor_Service_eintragen("127.0.0.1", port, "", "Version 3", SysLocation, "v3", "Higher Than", "100", "mduser", "authpass123", "privpass123", "MD5")
+        db.Sensor_Service_eintragen("127.0.0.1", Snmpd.Freier_Port(), "", "Version 3", SysLocation, "silent", "Is", "23.5 C", "mduser", "authpass123", "privpass123", "MD5")
         db.Mail_Aktiv_Update("1", 0)
+        db.Mail_Aktiv_Update("3", 0)
         Dim service As New lorritra_service.CL_SNMP
 
         service.snmp_aktualisieren_aktiv()
