@@ -264,7 +264,7 @@ Public Class CL_SNMP
         If community = "" Then
             community = "public"
         End If
-        Dim snmp As SimpleSnmp = New SimpleSnmp(target, community)
+        Dim snmp As SimpleSnmp = New SimpleSnmp(target, If(Port = "", 161, CInt(Port)), community)
 
 
         ' An invalid target returns before clearing, so WALK_Value and Walk_Counter keep the
