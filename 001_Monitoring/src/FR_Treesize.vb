@@ -81,8 +81,8 @@ Public Class FR_Treesize
 
 
     ''' <summary>
-    ''' Size through the Scripting FileSystemObject. If the folder cannot be opened or sized, the
-    ''' exception is swallowed and the result stays 0.
+    ''' Size through the Scripting FileSystemObject. If a subfolder cannot be read, the size is
+    ''' summed from the files and subfolders that can be; a folder that cannot be listed gives 0.
     ''' </summary>
     Public Function FolderSize(strFolder As String) As Double
         'Object-Variables
@@ -105,7 +105,15 @@ Public Class FR_Treesize
             'Größe des Ordners ermitteln.
             FolderSize = objFolder.Size
         Catch ex As Exception
-
+            Try
+                For Each objFile As IO.FileInfo In New IO.DirectoryInfo(strFolder).GetFiles()
+                    FolderSize += objFile.Length
+                Next
+                For Each objSubfolder As IO.DirectoryInfo In New IO.DirectoryInfo(strFolder).GetDirectories()
+                    If (objSubfolder.Attributes And FileAttributes.ReparsePoint) = 0 Then FolderSize += FolderSize(objSubfolder.FullName)
+                Next
+            Catch
+            End Try
         End Try
     End Function
 
@@ -260,8 +268,7 @@ Public Class FR_Treesize
                 If (file.Attributes And FileAttributes.Hidden) <> FileAttributes.Hidden Then
                     dira(i, 0) = file.FullName
                     dira(i, 1) = file.Name
-                    ' FolderSize gives 0 when the folder cannot be read, so such a folder lists as
-                    ' 0 MB.
+                    ' A subfolder that cannot be read leaves its bytes out of the size.
                     dira(i, 2) = FolderSize(file.FullName)
                     ' The last write date goes into the column headed "Last Modified".
                     dira(i, 3) = file.LastWriteTime.ToShortDateString

@@ -1,5 +1,8 @@
 Public Class StorageTests
 
+    Private Declare Function chmod Lib "libc" (path As String, mode As Integer) As Integer
+    Private Declare Function seteuid Lib "libc" (euid As Integer) As Integer
+
     <Fact>
     Public Sub Added_sensor_is_evaluated_with_and_without_alarm()
         TestData.Fresh()
@@ -94,13 +97,23 @@ Public Class StorageTests
         File.WriteAllBytes(Path.Combine(root, "d.txt"), New Byte(2 * 1048576 - 1) {})
         File.SetLastWriteTime(Path.Combine(root, "d.txt"), New Date(2020, 1, 2))
         File.SetLastAccessTime(Path.Combine(root, "d.txt"), New Date(2021, 3, 4))
+        ' "part" holds 2 MB that can be read and a subfolder that cannot: the scan runs as nobody.
+        Directory.CreateDirectory(Path.Combine(root, "part", "locked"))
+        File.WriteAllBytes(Path.Combine(root, "part", "p.bin"), New Byte(2 * 1048576 - 1) {})
+        File.WriteAllBytes(Path.Combine(root, "part", "locked", "q.bin"), New Byte(524288 - 1) {})
+        chmod(Path.Combine(root, "part", "locked"), 0)
         Try
             Using tree As New FR_Treesize
                 tree.Scan_Folder = root
-                tree.Show()
+                seteuid(65534)
+                Try
+                    tree.Show()
+                Finally
+                    seteuid(0)
+                End Try
                 Dim liste As ListView = Teil(tree, "ListView1")
-                Assert.Equal({"big|3 MB|Directory", "small|1 MB|Directory", "d.txt|2 MB|File"}, Eintraege(liste))
-                Assert.Equal(New Date(2020, 1, 2).ToShortDateString, liste.Items(2).SubItems(3).Text)
+                Assert.Equal({"big|3 MB|Directory", "part|2 MB|Directory", "small|1 MB|Directory", "d.txt|2 MB|File"}, Eintraege(liste))
+                Assert.Equal(New Date(2020, 1, 2).ToShortDateString, liste.Items(3).SubItems(3).Text)
 
                 ' Return on a folder opens it; the up button goes back.
                 liste.FocusedItem = liste.Items(0)
@@ -111,6 +124,7 @@ Public Class StorageTests
                 Assert.Equal("big|3 MB|Directory", Eintraege(liste)(0))
             End Using
         Finally
+            chmod(Path.Combine(root, "part", "locked"), &O700)
             Directory.Delete(root, True)
         End Try
     End Sub
