@@ -196,7 +196,7 @@ Namespace Global.Lextm.SharpSnmpLib
                     Array.Resize(buf, n)
                     Return buf
                 Catch ex As SocketException
-                    Throw New Messaging.TimeoutException("no SNMP response from " & receiver.ToString())
+                    Throw New TimeoutException("no SNMP response from " & receiver.ToString())
                 End Try
             End Using
         End Function
@@ -286,13 +286,6 @@ Namespace Global.Lextm.SharpSnmpLib.Messaging
     Public Enum WalkMode
         WithinSubtree = 1
     End Enum
-
-    ''' <summary>No answer within the timeout.</summary>
-    Public Class TimeoutException : Inherits Exception
-        Public Sub New(message As String)
-            MyBase.New(message)
-        End Sub
-    End Class
 
     Public Class SnmpPdu
         Friend Tag As Byte, ErrorStatus As Long

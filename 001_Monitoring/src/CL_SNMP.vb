@@ -483,7 +483,7 @@ Public Class CL_SNMP
 
         ' SNMPv3 discovery must come first. The report it returns carries the engine data the
         ' following GetRequest needs. The timeout is 1000 ms; a device that does not answer in
-        ' time gives "", as Wert_aus_SNMPknoten does.
+        ' time, or refuses the request, gives "", as Wert_aus_SNMPknoten does.
         Try
             Dim report As ReportMessage = Messenger.GetNextDiscovery(SnmpType.GetRequestPdu).GetResponse(console, receiver)
 
@@ -496,7 +496,7 @@ Public Class CL_SNMP
             For Each v As Variable In response.Pdu.Variables
                 Wert_aus_SNMPknotenV3 = v.Data.ToString()
             Next
-        Catch ex As Lextm.SharpSnmpLib.Messaging.TimeoutException
+        Catch ex As Exception
         End Try
 
     End Function
@@ -559,11 +559,15 @@ Public Class CL_SNMP
         Dim receiver As IPEndPoint = New IPEndPoint(ip, CInt(Port))
 
         ' Discovery uses the GetBulk PDU type to match the bulk walk that follows. The 60000 ms
-        ' timeout applies to both steps.
-        Dim report As ReportMessage = Messenger.GetNextDiscovery(SnmpType.GetBulkRequestPdu).GetResponse(timeout, receiver)
-        ' WithinSubtree stops at the end of rootOid's subtree. bulk sets the max repetitions per
-        ' request, here 10.
-        Messenger.BulkWalk(VersionCode.V3, receiver, New Lextm.SharpSnmpLib.OctetString(user), rootOid, result, timeout, bulk, mode, PrivacyDigest, report)
+        ' timeout applies to both steps. A device that does not answer, or refuses the request,
+        ' leaves the rows read so far.
+        Try
+            Dim report As ReportMessage = Messenger.GetNextDiscovery(SnmpType.GetBulkRequestPdu).GetResponse(timeout, receiver)
+            ' WithinSubtree stops at the end of rootOid's subtree. bulk sets the max repetitions per
+            ' request, here 10.
+            Messenger.BulkWalk(VersionCode.V3, receiver, New Lextm.SharpSnmpLib.OctetString(user), rootOid, result, timeout, bulk, mode, PrivacyDigest, report)
+        Catch ex As Exception
+        End Try
 
         For Each v As Variable In result
             WALK_Value(counter, 0) = v.Id.ToString()

@@ -412,8 +412,8 @@ Public Class CL_SNMP
         Dim e As New IPEndPoint(ip, port)
 
         ' SNMPv3 needs a discovery report (engine ID, boots, time) before an authenticated request
-        ' can be built, so this round trip must come first. A device that does not answer in time
-        ' leaves Result "", as in Wert_aus_SNMPknoten.
+        ' can be built, so this round trip must come first. A device that does not answer in time,
+        ' or refuses the request, leaves Result "", as in Wert_aus_SNMPknoten.
         Try
             Dim report = Messenger.GetNextDiscovery(SnmpType.GetRequestPdu).GetResponse(timeout, e)
             Dim message = New GetRequestMessage(VersionCode.V3, Messenger.NextMessageId, Messenger.NextRequestId, New Lextm.SharpSnmpLib.OctetString(user), New Variable() {New Variable(New ObjectIdentifier(Knoten))}, privacyProvider, Messenger.MaxMessageSize, report).GetResponse(timeout, e)
@@ -424,7 +424,7 @@ Public Class CL_SNMP
                 Result = v.Data.ToString
 
             Next
-        Catch ex As Lextm.SharpSnmpLib.Messaging.TimeoutException
+        Catch ex As Exception
         End Try
         Return Result
 
@@ -498,11 +498,15 @@ Public Class CL_SNMP
         Dim result As IList(Of Variable) = New List(Of Variable)
         Dim e As New IPEndPoint(ip, Port)
 
-        Dim report = Messenger.GetNextDiscovery(SnmpType.GetBulkRequestPdu).GetResponse(timeout, e)
+        ' A device that does not answer, or refuses the request, leaves the rows read so far.
+        Try
+            Dim report = Messenger.GetNextDiscovery(SnmpType.GetBulkRequestPdu).GetResponse(timeout, e)
 
 
-        ' WithinSubtree stops at the first OID outside Knoten, fetching 10 entries per request.
-        Messenger.BulkWalk(VersionCode.V3, e, New Lextm.SharpSnmpLib.OctetString(user), objectId, result, timeout, maxRepetitions, mode, privacyProvider, report)
+            ' WithinSubtree stops at the first OID outside Knoten, fetching 10 entries per request.
+            Messenger.BulkWalk(VersionCode.V3, e, New Lextm.SharpSnmpLib.OctetString(user), objectId, result, timeout, maxRepetitions, mode, privacyProvider, report)
+        Catch ex As Exception
+        End Try
 
         For Each v As Variable In result
 

@@ -73,6 +73,10 @@ Public Class SnmpTests
         Assert.Equal({SysName, "OctetString", "testdevice"}, v3.Single(Function(z) z(0) = SysName))
         Assert.All(v2, Sub(z) Assert.StartsWith("1.3.6.1.2.1.1.", z(0)))
         Assert.Equal(v2.Select(Function(z) z(0)), v3.Select(Function(z) z(0)))
+
+        ' A v3 walk that the device refuses (wrong password) lists nothing.
+        snmp.WalkV3("1.3.6.1.2.1.1", "127.0.0.1", "mduser", "md5", "wrongpass123", "privpass123", port)
+        Assert.Empty(zeilen())
     End Sub
 
     <Fact>
@@ -89,9 +93,12 @@ Public Class SnmpTests
                 db.Sensor_Service_eintragen("127.0.0.1", port, "pubtest", "Version 2", SysLocation, r.Item1, r.Item1, r.Item2, "", "", "", "SHA")
             Next
             db.Update_Mail_Body(5, "$snmpdesc: $snmpvalue $snmpcompare $snmpalarm")
-            ' A v3 device that does not answer gets an empty value, and the poll goes on.
+            ' A v3 device that does not answer, or refuses a wrong password, gets an empty value,
+            ' and the poll goes on.
             db.Sensor_Service_eintragen("127.0.0.1", Snmpd.Freier_Port(), "", "Version 3", SysLocation, "silent", "Is", "23.5 C", "mduser", "authpass123", "privpass123", "MD5")
+            db.Sensor_Service_eintragen("127.0.0.1", port, "", "Version 3", SysLocation, "refused", "Is", "23.5 C", "mduser", "wrongpass123", "privpass123", "MD5")
             db.Mail_Aktiv_Update("9", 0)
+            db.Mail_Aktiv_Update("10", 0)
             Dim snmp As New CL_SNMP
             snmp.snmp_aktualisieren_aktiv()
             Hauptfenster()
