@@ -147,7 +147,7 @@ Public Class CL_SNMP
         Dim laenge As String = "1234567890-.,"
         Dim testworld = Text
         Dim sb As New StringBuilder
-        For intposition As Integer = 0 To testworld.Length - 1
+        For intposition As Integer = 0 To Len(testworld) - 1
             If InStr(laenge, testworld.Substring(intposition, 1)) <> 0 Then
                 sb.Append(testworld.Substring(intposition, 1))
             End If

@@ -153,7 +153,7 @@ Public Class SnmpTests
         Dim db As New CL_DB_SNMP
         db.Sensor_Service_eintragen("127.0.0.1", port, "", "Version 3", SysLocation, "v3", "Lower Than", "24", "mduser", "authpass123", "privpass123", "MD5")
         db.Sensor_Service_eintragen("127.0.0.1", port, "", "Version 3", SysLocation, "v3", "Higher Than", "100", "mduser", "authpass123", "privpass123", "MD5")
-        db.Sensor_Service_eintragen("127.0.0.1", Snmpd.Freier_Port(), "", "Version 3", SysLocation, "silent", "Is", "23.5 C", "mduser", "authpass123", "privpass123", "MD5")
+        db.Sensor_Service_eintragen("127.0.0.1", Snmpd.Freier_Port(), "", "Version 3", SysLocation, "silent", "Lower Than", "24", "mduser", "authpass123", "privpass123", "MD5")
         db.Mail_Aktiv_Update("1", 0)
         db.Mail_Aktiv_Update("3", 0)
         Dim service As New lorritra_service.CL_SNMP
