@@ -371,7 +371,7 @@ Public Class CL_Eventlog
                             Message_aus_Log = s
                         End If
                     End If
-                    Eventlogs(writeline - 1, writecol) = s
+                    If writecol <= Eventlogs.GetUpperBound(1) Then Eventlogs(writeline - 1, writecol) = s
                 End If
             End If
         Next

@@ -372,7 +372,7 @@ Public Class CL_Eventlog
                     End If
 
 
-                    Eventmessage_array(Event_security - 1, Event_blockcounter) = ar2cc
+                    If Event_blockcounter <= Eventmessage_array.GetUpperBound(1) Then Eventmessage_array(Event_security - 1, Event_blockcounter) = ar2cc
                 End If
 
 

@@ -41,7 +41,7 @@ Public Class ServiceTests
             db.Interval_Update("1", 300)
             Dim lauf = Dienst()
             lauf.Zeitplan_ausfuehren()
-            Diagnostics.EventLog.WriteEntry("Application Error", "disk full", Diagnostics.EventLogEntryType.Error, 1000)
+            Diagnostics.EventLog.WriteEntry("Application Error", String.Join(vbLf, Enumerable.Repeat("disk full at /srv", 100)), Diagnostics.EventLogEntryType.Error, 1000)
             lauf.Zeitplan_ausfuehren()
             sink.Stop()
 
