@@ -851,7 +851,8 @@ Public Class Form1
     ''' Each prefix test stands alone and uses Contains, so every test that matches opens its
     ''' window. This relies on no prefix occurring inside another sensor ID. The current prefixes
     ''' meet that rule, and a new one must too. Replace strips the prefix to give the stored sensor
-    ''' ID, so "snmp12" becomes "12".
+    ''' ID, so "snmp12" becomes "12". A window of the same type that is still open is closed first,
+    ''' so the one shown loads the clicked sensor.
     ''' </summary>
     Private Sub dgv_sensor_CellDoubleClick_1(sender As Object, e As DataGridViewCellEventArgs) Handles dgv_sensor.CellDoubleClick
         Dim sel_row_det As String = ""
@@ -862,58 +863,70 @@ Public Class Form1
             i_sel_row = dgv_sensor.CurrentRow.Index
             sel_row_det = dgv_sensor(0, i_sel_row).Value
             If sel_row_det.Contains("storage_free") = True Then
+                FR_Analyse_Storage_Aavilable.Close()
                 FR_Analyse_Storage_Aavilable.Storage_ID = Replace(sel_row_det, "storage_free", "")
                 FR_Analyse_Storage_Aavilable.Show()
             End If
             If sel_row_det.Contains("backup") = True Then
+                FR_Analyse_Backup.Close()
                 FR_Analyse_Backup.Backup_ID = Replace(sel_row_det, "backup", "")
                 FR_Analyse_Backup.Show()
             End If
             If sel_row_det.Contains("cpu") = True Then
+                FR_Analyse_CPU.Close()
                 FR_Analyse_CPU.CPU_ID = Replace(sel_row_det, "cpu", "")
                 FR_Analyse_CPU.Show()
             End If
             If sel_row_det.Contains("event") = True Then
+                FR_Analyse_Events.Close()
                 FR_Analyse_Events.Event_ID = Replace(sel_row_det, "event", "")
                 FR_Analyse_Events.Show()
             End If
             If sel_row_det.Contains("network") = True Then
+                FR_Analyse_Network.Close()
                 FR_Analyse_Network.Network_Id = Replace(sel_row_det, "network", "")
                 FR_Analyse_Network.Label2.Text = "Network - " & dgv_sensor(3, i_sel_row).Value
                 FR_Analyse_Network.Show()
             End If
             If sel_row_det.Contains("ping") = True Then
+                FR_Analyse_Ping.Close()
                 FR_Analyse_Ping.Ping_ID = Replace(sel_row_det, "ping", "")
                 FR_Analyse_Ping.Label2.Text = dgv_sensor(3, i_sel_row).Value
                 FR_Analyse_Ping.Show()
             End If
             If sel_row_det.Contains("service") = True Then
+                FR_Analyse_Service.Close()
                 FR_Analyse_Service.Service_ID = Replace(sel_row_det, "service", "")
                 FR_Analyse_Service.Label2.Text = dgv_sensor(3, i_sel_row).Value
                 FR_Analyse_Service.Show()
             End If
             If sel_row_det.Contains("smart") = True Then
+                FR_Analyse_Smart.Close()
                 FR_Analyse_Smart.SMART_ID = Replace(sel_row_det, "smart", "")
                 FR_Analyse_Smart.Label2.Text = dgv_sensor(3, i_sel_row).Value
                 FR_Analyse_Smart.Show()
             End If
             If sel_row_det.Contains("snmp") = True Then
+                FR_Analyse_SNMP.Close()
                 FR_Analyse_SNMP.SNMP_ID = Replace(sel_row_det, "snmp", "")
                 FR_Analyse_SNMP.Label2.Text = dgv_sensor(3, i_sel_row).Value
                 FR_Analyse_SNMP.Show()
             End If
             If sel_row_det.Contains("dhcpsc") = True Then
+                FR_Analyse_DHCP.Close()
                 FR_Analyse_DHCP.DHCP_ID = Replace(sel_row_det, "dhcpsc", "")
                 FR_Analyse_DHCP.Label2.Text = dgv_sensor(3, i_sel_row).Value
                 FR_Analyse_DHCP.Show()
             End If
             If sel_row_det.Contains("dhcpip") = True Then
+                FR_Analyse_DHCP_IP.Close()
                 FR_Analyse_DHCP_IP.DHCP_ID = Replace(sel_row_det, "dhcpip", "")
                 FR_Analyse_DHCP_IP.Label2.Text = dgv_sensor(3, i_sel_row).Value
                 FR_Analyse_DHCP_IP.Show()
             End If
 
             If sel_row_det.Contains("rds") = True Then
+                FR_Analyse_RDS.Close()
                 FR_Analyse_RDS.RDS_ID = Replace(sel_row_det, "rds", "")
                 FR_Analyse_RDS.Label2.Text = dgv_sensor(3, i_sel_row).Value
                 FR_Analyse_RDS.Show()

@@ -33,6 +33,13 @@ Public Class PingTests
             Dim mail = Assert.Single(sink.Messages)
             Assert.Equal(Environment.MachineName & ": no..such is unavailable", mail.Subject)
             Assert.StartsWith("no..such is unavailable from " & Environment.MachineName & " (", mail.Body)
+
+            ' A double-click on the second sensor while the first one's window is open shows the second.
+            Doppelklick(Sensorzeile("ping1").Cells(2))
+            Doppelklick(Sensorzeile("ping2").Cells(2))
+            Dim analyse = Standard("FR_Analyse_Ping")
+            Assert.True(Teil(analyse, "bt_reset_alarm").Visible)
+            analyse.Close()
         End Using
     End Sub
 End Class
